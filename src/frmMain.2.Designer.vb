@@ -1,0 +1,53 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents FileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ConfigurazioneToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Friend WithEvents EsciToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImageList1 As ImageList
+    Friend WithEvents tbtnInviaSDI As ToolStrip
+    Friend WithEvents SplitContainer1 As SplitContainer
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents tsprogressbar As ToolStripProgressBar
+    Friend WithEvents tslabel As ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents tbtnVisualizza As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents FattureToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NuovaFatturaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PrivatoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PubblicaAmministrazioneToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImportaFattureToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripSeparator
+    Friend WithEvents AggiornaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents tbtncreafaprivato As ToolStripMenuItem
+    Friend WithEvents tbntcreafatturapa As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents GuidaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TabelleToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TipiPagamentoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ClientiToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ProdottiToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents lstinvii As ListView
+    Friend WithEvents File As ColumnHeader
+    Friend WithEvents ColumnHeader1 As ColumnHeader
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents tsFilter As ToolStripButton
+    Friend WithEvents InfoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents tbtnArchivia As ToolStripButton
+    Friend WithEvents ArchiviaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SplitContainer2 As SplitContainer
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents tsmVisualizza As ToolStripMenuItem
+    Friend WithEvents tsmModifica As ToolStripMenuItem
+    Friend WithEvents tsmElimina As ToolStripMenuItem
+    Friend WithEvents tsmDuplica As ToolStripMenuItem
+    Friend WithEvents LeggiDaDataToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents pnlFatture As Panel
+    Friend WithEvents ContiCorrentiBancariToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents pnlMainCont As Panel
+    Friend WithEvents ApriArchivioToolStripMenuItem As ToolStripMenuItem
+End Class
