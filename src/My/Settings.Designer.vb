@@ -1900,7 +1900,7 @@ Namespace My
      Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
     Friend Module MySettingsProperty
         
-        <Global.System.ComponentModel.Design.ObjectProviderLimitationAttribute()>  _
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
         Friend ReadOnly Property Settings() As Global.DallaNix.My.MySettings
             Get
                 Return Global.DallaNix.My.MySettings.Default
