@@ -114,7 +114,7 @@ Partial Public Class clsmain
         ms.Position = 0
         ' The reader is left undisposed because disposing it would also close the stream that may
         ' be returned.
-        Dim theString As String = New IO.StreamReader(ms).ReadToEnd
+        Dim theString As String = New System.IO.StreamReader(ms).ReadToEnd
 
 
         'TRY TO CONVERT THE STRING FROM BASE64IF YES THEN GET THE NEW STREAM
@@ -127,7 +127,7 @@ Partial Public Class clsmain
 
 
         If Not IsNothing(newBytes) Then
-            ms = New IO.MemoryStream(newBytes)
+            ms = New System.IO.MemoryStream(newBytes)
         End If
 
         Return ms
@@ -286,7 +286,7 @@ Partial Public Class clsmain
     End Function
 
     Private Shared Sub readMessages(folder As IMailFolder, _mainform As frmMain, _lastread As Date, _messaggi As Long, firmeko As String, force As Boolean)
-        Dim uids As IList(Of UniqueId)
+        Dim uids As IList(Of MailKit.UniqueId)
         Dim BLMainForm As frmMain = _mainform
         Dim conn As SQLiteConnection = openConn()
         Dim tbl_uids As Data.DataSet
@@ -343,7 +343,7 @@ Partial Public Class clsmain
                                                        BLMainForm.finestraAggiorna.writeline("Scaricato file fattura " & filename)
                                                    End Sub)
 
-                            Dim ms As New IO.MemoryStream()
+                            Dim ms As New System.IO.MemoryStream()
 
                             attch.Content.DecodeTo(ms)
                             ms.Flush()
@@ -408,12 +408,12 @@ Partial Public Class clsmain
                                                        BLMainForm.finestraAggiorna.writeline("Scaricato file notifica " & attch.FileName)
                                                    End Sub)
 
-                            Dim sr As IO.MemoryStream = New IO.MemoryStream
+                            Dim sr As System.IO.MemoryStream = New System.IO.MemoryStream
                             attch.Content.DecodeTo(sr)
                             sr.Flush()
 
                             writefile(getUserPath("notifiche") & filename, sr)
-                            Dim strString As String = New IO.StreamReader(sr).ReadToEnd
+                            Dim strString As String = New System.IO.StreamReader(sr).ReadToEnd
                             sr.Close()
 
                             If message.Subject.ToLower.Contains("ricevuta di consegna") Then
@@ -457,7 +457,7 @@ Partial Public Class clsmain
             Try
                 Using client As New ImapClient()
                     client.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf AcceptAllCertifications)
-                    client.Connect(My.Settings.emailserver, My.Settings.emailport, SecureSocketOptions.Auto)
+                    client.Connect(My.Settings.emailserver, CInt(My.Settings.emailport), SecureSocketOptions.Auto)
 
                     ' On this server DIGEST-MD5 is removed so that authentication uses another
                     ' mechanism.
@@ -531,7 +531,7 @@ Partial Public Class clsmain
             Try
                 Using client As New ImapClient()
                     client.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf AcceptAllCertifications)
-                    client.Connect(My.Settings.emailserver, My.Settings.emailport, SecureSocketOptions.Auto)
+                    client.Connect(My.Settings.emailserver, CInt(My.Settings.emailport), SecureSocketOptions.Auto)
 
                     If My.Settings.emailserver.ToLower = "mail.postacert.it.net" Then
                         client.AuthenticationMechanisms.Remove("DIGEST-MD5")

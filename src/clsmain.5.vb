@@ -27,21 +27,21 @@ Imports AutoUpdaterDotNET
 
 Partial Public Class clsmain
     Public Shared Function DeserializeScarti(xml As String) As RicevutaScarto
-        Dim doc As New Xml.XmlDocument
+        Dim doc As New System.Xml.XmlDocument
         doc.LoadXml(xml)
-        Dim rootnode As Xml.XmlNode = doc.DocumentElement
+        Dim rootnode As System.Xml.XmlNode = doc.DocumentElement
         Dim resp As New RicevutaScarto
-        For Each node As Xml.XmlNode In rootnode.ChildNodes
+        For Each node As System.Xml.XmlNode In rootnode.ChildNodes
             Select Case node.Name
                 Case "IdentificativoSdI" : resp.IdentificativoSdI = node.InnerText
                 Case "NomeFile" : resp.NomeFile = node.InnerText
                 Case "DataOraRicezione" : resp.DataOraRicezione = node.InnerText
                 Case "ListaErrori"
                     Dim error_list As New List(Of Errore)
-                    For Each listanode As Xml.XmlNode In node.ChildNodes
+                    For Each listanode As System.Xml.XmlNode In node.ChildNodes
                         If listanode.Name = "Errore" Then
                             Dim error_item As New Errore
-                            For Each error_node As Xml.XmlNode In listanode.ChildNodes
+                            For Each error_node As System.Xml.XmlNode In listanode.ChildNodes
                                 Select Case error_node.Name
                                     Case "Codice" : error_item.Codice = error_node.InnerText
                                     Case "Descrizione" : error_item.Descrizione = error_node.InnerText
@@ -61,7 +61,7 @@ Partial Public Class clsmain
         Try
             Dim logger = New ProtocolLogger(Console.OpenStandardOutput())
             Using client As New ImapClient(logger)
-                client.Connect(My.Settings.emailserver, My.Settings.emailport, CType(My.Settings.emailSSO, MailKit.Security.SecureSocketOptions))
+                client.Connect(My.Settings.emailserver, CInt(My.Settings.emailport), CType(My.Settings.emailSSO, MailKit.Security.SecureSocketOptions))
                 If My.Settings.emailserver.ToLower = "mail.postacert.it.net" Then
                     client.AuthenticationMechanisms.Remove("DIGEST-MD5")
                 End If
@@ -78,11 +78,11 @@ Partial Public Class clsmain
             Dim logger = New ProtocolLogger(Console.OpenStandardOutput())
             Using client As New MailKit.Net.Smtp.SmtpClient(logger)
                 If usepec = True Then
-                    client.Connect(My.Settings.emailsmtpserver, My.Settings.emailsmtpport, CType(My.Settings.emailsmtpSSO, MailKit.Security.SecureSocketOptions))
+                    client.Connect(My.Settings.emailsmtpserver, CInt(My.Settings.emailsmtpport), CType(My.Settings.emailsmtpSSO, MailKit.Security.SecureSocketOptions))
                     client.Authenticate(My.Settings.emailuser, clsmain.decode(My.Settings.emailpassword))
                 Else
                     client.SslProtocols = SslProtocols.None
-                    client.Connect(My.Settings.nmailSMTP, My.Settings.nmailporta, MailKit.Security.SecureSocketOptions.Auto)
+                    client.Connect(My.Settings.nmailSMTP, CInt(My.Settings.nmailporta), MailKit.Security.SecureSocketOptions.Auto)
                     client.Authenticate(My.Settings.nmailuser, clsmain.decode(My.Settings.nmailpassword))
                 End If
 
@@ -96,12 +96,12 @@ Partial Public Class clsmain
         Using client As New MailKit.Net.Smtp.SmtpClient
             Dim from_address As String = My.Settings.emailaddress
             If usepec = True Then
-                client.Connect(My.Settings.emailsmtpserver, My.Settings.emailsmtpport, MailKit.Security.SecureSocketOptions.Auto)
+                client.Connect(My.Settings.emailsmtpserver, CInt(My.Settings.emailsmtpport), MailKit.Security.SecureSocketOptions.Auto)
                 client.Authenticate(My.Settings.emailuser, clsmain.decode(My.Settings.emailpassword))
             Else
                 from_address = My.Settings.nemailaddress
                 client.SslProtocols = SslProtocols.None
-                client.Connect(My.Settings.nmailSMTP, My.Settings.nmailporta, MailKit.Security.SecureSocketOptions.Auto)
+                client.Connect(My.Settings.nmailSMTP, CInt(My.Settings.nmailporta), MailKit.Security.SecureSocketOptions.Auto)
                 client.Authenticate(My.Settings.nmailuser, clsmain.decode(My.Settings.nmailpassword))
             End If
 
@@ -132,7 +132,7 @@ Partial Public Class clsmain
             Try
                 Using imap_client As New ImapClient()
 
-                    imap_client.Connect(My.Settings.emailserver, My.Settings.emailport, MailKit.Security.SecureSocketOptions.Auto)
+                    imap_client.Connect(My.Settings.emailserver, CInt(My.Settings.emailport), MailKit.Security.SecureSocketOptions.Auto)
                     If My.Settings.emailserver.ToLower = "mail.postacert.it.net" Then
                         imap_client.AuthenticationMechanisms.Remove("DIGEST-MD5")
                     End If
@@ -284,7 +284,7 @@ Partial Public Class clsmain
         store.Open(OpenFlags.ReadOnly)
         Dim readedvalues As String() = My.Settings.NODBproviderfirma.Split(",")
         For Each certificate As X509Certificate2 In store.Certificates
-            For Each val In readedvalues
+            For Each val As String In readedvalues
                 If certificate.Issuer.ToLower.Contains(val.ToLower) Then
                     If ritorno.FindAll(Function(r) r.SerialNumber = certificate.SerialNumber).Count = 0 Then ritorno.Add(certificate)
                 End If

@@ -24,6 +24,8 @@ Partial Public Class frmFatturaOrdinaria
 
     Public Sub New()
         InitializeComponent()
+        ' The DDT grid lives in partDatiDDT; its date errors get this form's message.
+        AddHandler PartDatiDDT1.dgvDatiDDT.DataError, AddressOf dgvDatiDDT_DataError
     End Sub
 
     'Form overrides dispose to clean up the component list.

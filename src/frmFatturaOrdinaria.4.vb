@@ -244,4 +244,23 @@ Partial Public Class frmFatturaOrdinaria
         ' True marks the invoice as new for loading and for the modules.
         loadfattura(True)
     End Sub
+
+    ''' <summary>
+    ''' For a new variation note: the customer of the invoice fo is looked up in fa_cliente as the
+    ''' Enter key in P.IVA (or, without one, in CF) does, and fo is listed in Dati fatture collegate.
+    ''' </summary>
+    Public Sub collegaFattura(fo As FatturaOrdinaria)
+        With fo.FatturaElettronicaHeader.CessionarioCommittente.DatiAnagrafici
+            If Not IsNothing(.IdFiscaleIVA) AndAlso .IdFiscaleIVA.IdCodice <> "" Then
+                idCodiceDatiAnagrafici.Text = .IdFiscaleIVA.IdCodice
+                idCodiceDatiAnagrafici_KeyDown(idCodiceDatiAnagrafici, New KeyEventArgs(Keys.Enter))
+            Else
+                codiceFiscale.Text = .CodiceFiscale
+                codiceFiscale_KeyDown(codiceFiscale, New KeyEventArgs(Keys.Enter))
+            End If
+        End With
+        Dim doc As DatiGeneraliDocumento = fo.FatturaElettronicaBody(0).DatiGenerali.DatiGeneraliDocumento
+        fbodyitem.DatiGenerali.DatiFattureCollegate.Add(New DatiFattureCollegate With {.IdDocumento = doc.Numero, .Data = doc.Data})
+        checkmodulo(True, "PartDatiFattureCollegate1")
+    End Sub
 End Class

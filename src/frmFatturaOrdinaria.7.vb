@@ -78,7 +78,7 @@ Partial Public Class frmFatturaOrdinaria
             If Not IsNothing(f.FatturaElettronicaBody(0).DatiGenerali.DatiGeneraliDocumento.DatiRitenuta) Then f.FatturaElettronicaBody(0).DatiGenerali.DatiGeneraliDocumento.DatiRitenuta.RemoveAll(Function(p) p.ImportoRitenuta = 0 AndAlso p.AliquotaRitenuta = 0)
             ' A cassa row is removed only when its amount is zero and its rate, VAT rate and
             ' ImponibileCassa are all zero or missing.
-            If Not IsNothing(f.FatturaElettronicaBody(0).DatiGenerali.DatiGeneraliDocumento.DatiCassaPrevidenziale) Then f.FatturaElettronicaBody(0).DatiGenerali.DatiGeneraliDocumento.DatiCassaPrevidenziale.RemoveAll(Function(p) p.ImportoContributoCassa = 0 AndAlso ((IsNothing(p.Aliquota) OrElse p.Aliquota = 0) AndAlso (IsNothing(p.AliquotaIVA) OrElse p.AliquotaIVA = 0) AndAlso (IsNothing(p.ImponibileCassa))))
+            If Not IsNothing(f.FatturaElettronicaBody(0).DatiGenerali.DatiGeneraliDocumento.DatiCassaPrevidenziale) Then f.FatturaElettronicaBody(0).DatiGenerali.DatiGeneraliDocumento.DatiCassaPrevidenziale.RemoveAll(Function(p) p.ImportoContributoCassa = 0 AndAlso ((IsNothing(p.AlCassa) OrElse p.AlCassa = 0) AndAlso (IsNothing(p.AliquotaIVA) OrElse p.AliquotaIVA = 0) AndAlso (IsNothing(p.ImponibileCassa))))
             Dim val = f.Validate()
             Dim ctlerr As Control = showErrorMessages(Me, val)
             If Not IsNothing(ctlerr) Then

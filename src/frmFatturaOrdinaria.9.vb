@@ -162,7 +162,7 @@ Partial Public Class frmFatturaOrdinaria
                                                 ' then pushed to the end of the month it falls in.
                                                 ' From 20 January, 45 days gives 6 March and then 31
                                                 ' March.
-                                                nd = DateAdd(DateInterval.Day, rata(0), fbodyitem.DatiGenerali.DatiGeneraliDocumento.Data)
+                                                nd = DateAdd(DateInterval.Day, CDbl(rata(0)), fbodyitem.DatiGenerali.DatiGeneraliDocumento.Data)
                                                 Dim n As Integer
                                                 n = DateTime.DaysInMonth(nd.Year, nd.Month)
                                                 Dim finemese As Date = New Date(nd.Year, nd.Month, n)
@@ -173,7 +173,7 @@ Partial Public Class frmFatturaOrdinaria
                                     End If
                                     ' A zero-day term leaves DataScadenzaPagamento unset.
                                     If rnew.GiorniTerminiPagamento > 0 Then
-                                        rnew.DataScadenzaPagamento = DateAdd(DateInterval.Day, rnew.GiorniTerminiPagamento, fbodyitem.DatiGenerali.DatiGeneraliDocumento.Data)
+                                        rnew.DataScadenzaPagamento = DateAdd(DateInterval.Day, CDbl(rnew.GiorniTerminiPagamento), fbodyitem.DatiGenerali.DatiGeneraliDocumento.Data)
                                     End If
                                     ' Each instalment is its percentage of the total, rounded to
                                     ' cents half away from zero, and the rounding remainder goes

@@ -35,6 +35,22 @@ Partial Public Class frmFatturaOrdinaria
         Return False
     End Function
     ''' <summary>
+    ''' Shows only the panel of the selected section and loads (carica) the part of every ticked or
+    ''' selected section, so each ticked part holds the invoice before Avanti saves it. Ticking a
+    ''' section runs it too, and colours the item as checkmodulo does.
+    ''' </summary>
+    Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstmoduli.SelectedIndexChanged, lstmoduli.ItemChecked
+        If IsNothing(f) Then Exit Sub
+        For Each c As Control In SplitContainer1.Panel2.Controls
+            Dim item As ListViewItem = getItemFromTag(c.Name)
+            c.Visible = Not IsNothing(item) AndAlso item.Selected
+            If Not IsNothing(item) Then
+                item.ForeColor = If(item.Checked, Color.Black, Color.Gray)
+                If (item.Checked Or item.Selected) AndAlso Not c.Name.StartsWith("pnl") Then CObj(c).carica(f, bindingSource, _new, Me)
+            End If
+        Next
+    End Sub
+    ''' <summary>
     ''' Walks up the parent chain until a container's Name matches a module tag. Containers with an
     ''' empty Name are skipped.
     ''' </summary>

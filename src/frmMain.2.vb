@@ -384,8 +384,8 @@ Partial Public Class frmMain
             ' its column size (80, 30, 11); a 27-character IBAN is kept whole. An IBAN already in
             ' the table is not inserted again.
             If Not IsNothing(My.Settings.BANCANome) AndAlso My.Settings.BANCANome <> "" Then
-                If IsNothing(clsmain.getSqlValue("select id from tbl_banche where iban='" & Left(My.Settings.BANCAIban, 30).Replace("'", "''") & "'", Nothing)) Then
-                    clsmain.execsql("insert into tbl_banche (banca,iban,bic) values ('" & Left(My.Settings.BANCANome, 80).Replace("'", "''") & "','" & Left(My.Settings.BANCAIban, 30).Replace("'", "''") & "','" & Left(My.Settings.BANCASwift, 11).Replace("'", "''") & "')", conn)
+                If IsNothing(clsmain.getSqlValue("select id from tbl_banche where iban='" & Strings.Left(My.Settings.BANCAIban, 30).Replace("'", "''") & "'", Nothing)) Then
+                    clsmain.execsql("insert into tbl_banche (banca,iban,bic) values ('" & Strings.Left(My.Settings.BANCANome, 80).Replace("'", "''") & "','" & Strings.Left(My.Settings.BANCAIban, 30).Replace("'", "''") & "','" & Strings.Left(My.Settings.BANCASwift, 11).Replace("'", "''") & "')", conn)
                     ' id_banca=1 is the row just inserted only if tbl_banche had no rows before,
                     ' since AUTOINCREMENT starts at 1. Step 15 links any MP05 method still without
                     ' a bank to the lowest bank id.

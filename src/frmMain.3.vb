@@ -197,7 +197,8 @@ Partial Public Class frmMain
         Me.Cursor = Cursors.WaitCursor
         _load = True
 
-        lstfatture.ListViewItemSorter = lvwColumnSorter
+        ' A virtual list is never sorted by its comparer (.NET skips the sort; Mono would throw).
+        If Not lstfatture.VirtualMode Then lstfatture.ListViewItemSorter = lvwColumnSorter
         lstfatture.ContextMenuStrip = ContextMenuStrip1
 
 

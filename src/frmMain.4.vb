@@ -341,8 +341,8 @@ Partial Public Class frmMain
                         ' The path is read from the selected row, so the file must be deleted
                         ' before that row is removed below.
                         Dim f As String = clsmain.getUserPath(folder) & dtFatture.Rows(lstfatture.SelectedIndices(0))("File")
-                        If File.Exists(f) Then
-                            File.Delete(f)
+                        If IO.File.Exists(f) Then
+                            IO.File.Delete(f)
                         End If
                         dtFatture.Rows.Remove(dtFatture.Rows(lstfatture.SelectedIndices(0)))
                         ' The list is virtual, so its size must follow the table after every

@@ -355,6 +355,60 @@ Partial Public Class frmMain
         SemplificataToolStripMenuItem_Click(Nothing, Nothing)
     End Sub
 
+    ''' <summary>
+    ''' Opens the invoice form on a new document of the given format and group; a variation note
+    ''' for an issued invoice also gets that invoice's customer and a reference to it.
+    ''' </summary>
+    Private Sub creaFatturaOrdinaria(tipo As Instance, gruppo As gruppoTipoDocumento, Optional collegata As Ordinaria.FatturaOrdinaria = Nothing)
+        Dim frm As New frmFatturaOrdinaria()
+        frm.creaFattura(tipo, gruppo)
+        If Not IsNothing(collegata) Then frm.collegaFattura(collegata)
+        If frm.ShowDialog = DialogResult.OK Then
+            tw_AfterSelect(tw, Nothing)
+            conteggioNodi()
+        End If
+    End Sub
+
+    Private Sub CreaFatturaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles CreaFatturaToolStripMenuItem1.Click, FatturaTD01ToolStripMenuItem.Click
+        creaFatturaOrdinaria(Instance.Privati, gruppoTipoDocumento.Fattura)
+    End Sub
+
+    Private Sub CreaNotaDiVariazioneToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles CreaNotaDiVariazioneToolStripMenuItem1.Click, NoteDiVariazioneToolStripMenuItem.Click
+        creaFatturaOrdinaria(Instance.Privati, gruppoTipoDocumento.NotaVariazione)
+    End Sub
+
+    Private Sub CreaAutofatturaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles CreaAutofatturaToolStripMenuItem1.Click, AutofattureToolStripMenuItem.Click
+        creaFatturaOrdinaria(Instance.Privati, gruppoTipoDocumento.Autofattura)
+    End Sub
+
+    Private Sub CreaFatturaToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles CreaFatturaToolStripMenuItem2.Click, CreaFatturaToolStripMenuItem.Click
+        creaFatturaOrdinaria(Instance.PubblicaAmministrazione, gruppoTipoDocumento.Fattura)
+    End Sub
+
+    Private Sub CreaNotaDiVariazioneToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles CreaNotaDiVariazioneToolStripMenuItem2.Click, CreaNotaDiVariazioneToolStripMenuItem.Click
+        creaFatturaOrdinaria(Instance.PubblicaAmministrazione, gruppoTipoDocumento.NotaVariazione)
+    End Sub
+
+    Private Sub CreaAutofatturaToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles CreaAutofatturaToolStripMenuItem2.Click, CreaAutofatturaToolStripMenuItem.Click
+        creaFatturaOrdinaria(Instance.PubblicaAmministrazione, gruppoTipoDocumento.Autofattura)
+    End Sub
+
+    ''' <summary>
+    ''' A variation note for the selected issued invoice, which the menu offers only once that
+    ''' invoice can no longer be edited. The note keeps the invoice's format (FPA12 or FPR12).
+    ''' </summary>
+    Private Sub mnuNotaVar_Click(sender As Object, e As EventArgs) Handles mnuNotaVar.Click
+        Dim dr As DataRow = dtFatture.Rows(lstfatture.SelectedIndices(0))
+        Dim fo As Ordinaria.FatturaOrdinaria = clsmain.readFatturaElettronica(getUserPath(getFolderFromEsito(dr("esito"), dr("direzione"))) & dr("File"), False)
+        If IsNothing(fo) Then
+            MessageBox.Show("Impossibile trovare il file " & dr("File"))
+        ElseIf fo.FatturaElettronicaHeader.DatiTrasmissione.FormatoTrasmissione = "FPA12" Then
+            creaFatturaOrdinaria(Instance.PubblicaAmministrazione, gruppoTipoDocumento.NotaVariazione, fo)
+        Else
+            creaFatturaOrdinaria(Instance.Privati, gruppoTipoDocumento.NotaVariazione, fo)
+        End If
+    End Sub
+
     Private Sub RinominaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RinominaToolStripMenuItem.Click
         Dim currfile As String = dtFatture.Rows(lstfatture.SelectedIndices(0)).Item("File")
         Dim newname As String = InputBox("Nuovo nome file", "Rinomina Fattura", currfile)

@@ -310,9 +310,9 @@ Partial Public Class frmMain
                         ' The form is chosen by the file's version. Ordinaria and
                         ' PubblicaAmministrazione share the same form.
                         Select Case getFatturaVersione(getUserPath(path) & dtFatture.Rows(lstfatture.SelectedIndices(0)).Item("File"))
-                            Case DallaNix.FatturaVersione.Ordinaria, DallaNix.FatturaVersione.PubblicaAmministrazione
+                            Case clsmain.FatturaVersione.Ordinaria, clsmain.FatturaVersione.PubblicaAmministrazione
                                 FormToLoad = New frmFatturaOrdinaria
-                            Case DallaNix.FatturaVersione.Semplificata
+                            Case clsmain.FatturaVersione.Semplificata
                                 FormToLoad = New frmFatturaSemplificata
                         End Select
 

@@ -8,7 +8,7 @@ Public Class frmProdottiGest
         ' these loops throws.
         For Each x As ToolStripMenuItem In ContextMenuStrip1.Items
             For Each o As ToolStripMenuItem In x.DropDown.Items
-                AddHandler o.Click, AddressOf AnnoDataFatturaToolStripMenuItem_Click
+                AddHandler o.Click, Sub(s, ev) AnnoDataFatturaToolStripMenuItem_Click(s)
             Next
         Next
 
@@ -226,7 +226,7 @@ Public Class frmProdottiGest
             ' rounded to My.Settings.fadecimali places with halves rounded away from zero. For
             ' example, 122 at a rate of 22 gives 100. It runs on every key release, but only while
             ' the text is numeric.
-            txtpu.Text = Math.Round(txtPrezzoconIva.Text / (1 + (ddAliquota.SelectedValue / 100)), My.Settings.fadecimali, MidpointRounding.AwayFromZero)
+            txtpu.Text = Math.Round(txtPrezzoconIva.Text / (1 + (ddAliquota.SelectedValue / 100)), CInt(My.Settings.fadecimali), MidpointRounding.AwayFromZero)
         End If
     End Sub
 End Class

@@ -88,7 +88,7 @@ Public Class frmRigaFatturaOrdinaria
             End If
             If _riga.AliquotaIVA > 0 Then
                 ' Gross price = net + net/100 × rate. For example, 100 at 22 gives 122.
-                txtPrezzoconIva.Text = Math.Round(_riga.PrezzoUnitario + ((_riga.PrezzoUnitario / 100) * _riga.AliquotaIVA), My.Settings.fadecimali, MidpointRounding.AwayFromZero)
+                txtPrezzoconIva.Text = Math.Round(_riga.PrezzoUnitario + ((_riga.PrezzoUnitario / 100) * _riga.AliquotaIVA), CInt(My.Settings.fadecimali), MidpointRounding.AwayFromZero)
             End If
             If clsmain.hasCassa(_frmFatturaOrdinaria.DettagliLineeSoggetteACassa, _riga.NumeroLinea) Then chkCassaPrev.Checked = True
         End If
@@ -119,7 +119,7 @@ Public Class frmRigaFatturaOrdinaria
         Next
         ' Quantity Nothing counts as 1. Worked case: price 100, SC 10% then MG amount 5 gives 95,
         ' and quantity 2 gives 190, rounded to fadecimali with halves away from zero.
-        _riga.PrezzoTotale = Math.Round(prezzo * If(_riga.Quantita, 1), My.Settings.fadecimali, MidpointRounding.AwayFromZero)
+        _riga.PrezzoTotale = Math.Round(prezzo * If(_riga.Quantita, 1), CInt(My.Settings.fadecimali), MidpointRounding.AwayFromZero)
         txtprezzototale.Text = _riga.PrezzoTotale
     End Sub
 
@@ -329,7 +329,7 @@ Public Class frmRigaFatturaOrdinaria
         If IsNumeric(txtPrezzoconIva.Text) Then
             ' This is the inverse of the gross price: net = gross / (1 + rate/100). For example,
             ' 122 at 22 gives 100. It runs on each key release while the text is numeric.
-            txtpu.Text = Math.Round(CDbl(txtPrezzoconIva.Text) / (1 + (ddAliquota.SelectedValue / 100)), My.Settings.fadecimali, MidpointRounding.AwayFromZero)
+            txtpu.Text = Math.Round(CDbl(txtPrezzoconIva.Text) / (1 + (ddAliquota.SelectedValue / 100)), CInt(My.Settings.fadecimali), MidpointRounding.AwayFromZero)
         End If
     End Sub
 

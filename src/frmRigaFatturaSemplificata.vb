@@ -61,7 +61,7 @@ Public Class frmRigaFatturaSemplificata
                     ' with halves away from zero. For example, 100 at 22 gives 122.00 with two
                     ' decimals. This only runs when editing a line whose rate is above zero, so
                     ' zero-rate lines show no gross price.
-                    txtPrezzoconIva.Text = Math.Round(_riga.Importo + (_riga.Importo / 100 * _riga.DatiIVA.Aliquota), My.Settings.fadecimali, MidpointRounding.AwayFromZero)
+                    txtPrezzoconIva.Text = Math.Round(_riga.Importo + (_riga.Importo / 100 * _riga.DatiIVA.Aliquota), CInt(My.Settings.fadecimali), MidpointRounding.AwayFromZero)
                 End If
             End If
         End If
@@ -216,7 +216,7 @@ Public Class frmRigaFatturaSemplificata
             ' Works back from the gross price to the net one: gross / (1 + rate/100). For example,
             ' 122 at 22 gives 100. Text that is not numeric is ignored, so txtpu keeps its last
             ' value while the user types.
-            txtpu.Text = Math.Round(CDbl(txtPrezzoconIva.Text) / (1 + (Me.ddAliquota.SelectedValue / 100)), My.Settings.fadecimali, MidpointRounding.AwayFromZero)
+            txtpu.Text = Math.Round(CDbl(txtPrezzoconIva.Text) / (1 + (Me.ddAliquota.SelectedValue / 100)), CInt(My.Settings.fadecimali), MidpointRounding.AwayFromZero)
         End If
     End Sub
 

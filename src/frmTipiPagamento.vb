@@ -359,7 +359,7 @@ Public Class frmTipiPagamento
 
     End Sub
 
-    Private Sub grdmetodi_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub grdmetodi_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdmetodi.CellContentClick
         If e.ColumnIndex = 2 Then
             For Each row As DataGridViewRow In grdmetodi.Rows
                 If row.Index <> e.RowIndex Then

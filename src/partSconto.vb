@@ -60,6 +60,17 @@ Public Class partSconto
         RaiseEvent changed()
     End Sub
 
+    ''' <summary>
+    ''' The choice goes to the invoice form, which then applies the discounts to each VAT rate's
+    ''' taxable amount instead of to the net to pay.
+    ''' </summary>
+    Private Sub chkApplicaSconto_CheckedChanged(sender As Object, e As EventArgs) Handles chkApplicaSconto.CheckedChanged
+        If Not IsNothing(frmfatt) Then
+            frmfatt.applicaScontoMaggiorazioneAImponibile = chkApplicaSconto.Checked
+            RaiseEvent changed()
+        End If
+    End Sub
+
     Private Sub btnadd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnadd.Click
         Dim fed As New frmScontiMaggiorazioni
         fed._frmpadre = Me

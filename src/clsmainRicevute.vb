@@ -1,0 +1,97 @@
+Imports System.Data.SQLite
+Imports System.Xml
+Imports DallaNix.Ricevute
+
+Partial Public Class clsmain
+    Public Shared Function DeserializeConsegna(xml As String) As RicevutaConsegna
+        Dim doc As New XmlDocument
+        doc.LoadXml(xml)
+        Dim resp As New RicevutaConsegna
+        For Each node As XmlNode In doc.DocumentElement.ChildNodes
+            Select Case node.Name
+                Case "NomeFile" : resp.NomeFile = node.InnerText
+                Case "DataOraRicezione" : resp.DataOraRicezione = node.InnerText
+            End Select
+        Next
+        Return resp
+    End Function
+
+    Public Shared Function DeserializeMancatiRecapiti(xml As String) As NotificaMancataConsegna
+        Dim doc As New XmlDocument
+        doc.LoadXml(xml)
+        Dim resp As New NotificaMancataConsegna
+        For Each node As XmlNode In doc.DocumentElement.ChildNodes
+            Select Case node.Name
+                Case "NomeFile" : resp.NomeFile = node.InnerText
+                Case "DataOraRicezione" : resp.DataOraRicezione = node.InnerText
+            End Select
+        Next
+        Return resp
+    End Function
+
+    Public Shared Function DeserializeNotificaEsito(xml As String) As NotificaEsito
+        Dim doc As New XmlDocument
+        doc.LoadXml(xml)
+        Dim resp As New NotificaEsito
+        For Each node As XmlNode In doc.DocumentElement.ChildNodes
+            Select Case node.Name
+                Case "NomeFile" : resp.NomeFile = node.InnerText
+                Case "EsitoCommittente"
+                    For Each esito_node As XmlNode In node.ChildNodes
+                        If esito_node.Name = "Esito" Then resp.Esito = esito_node.InnerText
+                    Next
+            End Select
+        Next
+        Return resp
+    End Function
+
+    ''' <summary>
+    ''' Each memorizza* records a notice on the issued invoice whose file name is the NomeFile of
+    ''' the notice: esito (the tree states: 2 Accettate after a delivery receipt, 1 Errori after a
+    ''' rejection, 3 Mancata Consegna), the notice file (in "notifiche") and, from the date-time
+    ''' the SDI received the invoice, DataRicezioneInvio (the "Data Invio" column). The date is
+    ''' taken as written, e.g. 2019-01-10 from 2019-01-10T10:23:45.000+01:00. Every sent state
+    ''' keeps its file in "inviate" (getFolderFromEsito), so no file is moved.
+    ''' </summary>
+    Public Shared Sub memorizzaRicetutaConsegne(ricevuta As RicevutaConsegna, fileName As String, conn As SQLiteConnection)
+        eseguiSql("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
+                  CInt(Stati.Accettate), fileName, ricevuta.DataOraRicezione.Substring(0, 10), ricevuta.NomeFile)
+    End Sub
+
+    ''' <summary>
+    ''' A rejected zip (NomeFile is the name of the sent batch) also marks its tbl_invii row, which
+    ''' the "Storico Invii" errors node lists.
+    ''' </summary>
+    Public Shared Sub memorizzascarti(ricevuta As RicevutaScarto, fileName As String, conn As SQLiteConnection)
+        eseguiSql("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
+                  CInt(Stati.NonRecapitata), fileName, ricevuta.DataOraRicezione.Substring(0, 10), ricevuta.NomeFile)
+        eseguiSql("update tbl_invii set esitomsg=@p0 where file=@p1", conn, fileName, ricevuta.NomeFile)
+    End Sub
+
+    Public Shared Sub memorizzamancataconsegna(ricevuta As NotificaMancataConsegna, fileName As String, conn As SQLiteConnection)
+        eseguiSql("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
+                  CInt(Stati.mancataconsegna), fileName, ricevuta.DataOraRicezione.Substring(0, 10), ricevuta.NomeFile)
+    End Sub
+
+    ''' <summary>
+    ''' The notice goes into NotificaEsito, not esitomsg, which keeps the delivery receipt. EC01
+    ''' (accepted by the public administration) gives Accettate, EC02 (refused) gives NonRecapitata, the Errori node, where the invoice can be corrected.
+    ''' </summary>
+    Public Shared Sub memorizzanotificaesito(ricevuta As NotificaEsito, fileName As String, conn As SQLiteConnection)
+        Dim esito As Stati = Stati.Accettate
+        If ricevuta.Esito = "EC02" Then esito = Stati.NonRecapitata
+        eseguiSql("update tbl_fatture set esito=@p0,NotificaEsito=@p1 where file=@p2", conn, CInt(esito), fileName, ricevuta.NomeFile)
+    End Sub
+
+    ''' <summary>
+    ''' Runs sql with the values bound in order to @p0, @p1, ...
+    ''' </summary>
+    Private Shared Sub eseguiSql(sql As String, conn As SQLiteConnection, ParamArray valori() As Object)
+        Using cmd As New SQLiteCommand(sql, conn)
+            For i As Integer = 0 To valori.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, valori(i))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+End Class
