@@ -112,19 +112,12 @@ Partial Public Class clsmain
                     ImponibileTotaleDocumento += bodyitem.Importo
                     If Not IsNothing(bodyitem.DatiIVA.Imposta) Then
                         IvaTotale += bodyitem.DatiIVA.Imposta
-                        ' ImportoTotaleDocumento is set only while it is still zero, so in
-                        ' practice the first line with VAT data sets it and later lines leave it
-                        ' unchanged.
-                        If ImportoTotaleDocumento = 0 Then
-                            ImportoTotaleDocumento += bodyitem.Importo + bodyitem.DatiIVA.Imposta
-                        End If
+                        ImportoTotaleDocumento += bodyitem.Importo + bodyitem.DatiIVA.Imposta
                     ElseIf Not IsNothing(bodyitem.DatiIVA.Aliquota) Then
                         ' VAT is rounded half away from zero, so 10.10 at 5% gives 0.505 and
                         ' rounds to 0.51 rather than 0.50.
                         IvaTotale = IvaTotale + Math.Round(bodyitem.Importo / 100 * bodyitem.DatiIVA.Aliquota, 2, MidpointRounding.AwayFromZero) 'round 2 decimals
-                        If ImportoTotaleDocumento = 0 Then
-                            ImportoTotaleDocumento += bodyitem.Importo + Math.Round(bodyitem.Importo / 100 * bodyitem.DatiIVA.Aliquota, 2, MidpointRounding.AwayFromZero)
-                        End If
+                        ImportoTotaleDocumento += bodyitem.Importo + Math.Round(bodyitem.Importo / 100 * bodyitem.DatiIVA.Aliquota, 2, MidpointRounding.AwayFromZero)
                     End If
                 Next
                 ' The taxable total is derived here and replaces the sum built up in the loop; for

@@ -228,16 +228,21 @@ Partial Public Class clsmain
             formattingEnabled = True
         Else
             propertyName = "Text"
+            ' A null value is shown as an empty text box.
+            nullValue = String.Empty
             If nullable Then
                 formattingEnabled = True
-                ' With nullable set, a null value is shown as an empty text box.
-                nullValue = String.Empty
             End If
         End If
         ' Clearing first lets the method be called again on the same control; adding a second
         ' binding to the same property raises an exception.
         control.DataBindings.Clear()
-        control.DataBindings.Add(propertyName, BindingSource, dataMember, formattingEnabled, DataSourceUpdateMode.OnPropertyChanged, nullValue)
+        ' Mono's BindingSource cannot follow a path with dots, so such a path binds to the object
+        ' itself; an empty control writes Nothing back, not DBNull; an empty date shows the
+        ' picker's own date.
+        Dim b As New Binding(propertyName, If(dataMember.Contains("."), BindingSource.DataSource, BindingSource), dataMember, formattingEnabled, DataSourceUpdateMode.OnPropertyChanged, nullValue) With {.DataSourceNullValue = Nothing}
+        If propertyName = "Value" Then AddHandler b.Format, Sub(s, e) If IsNothing(e.Value) Then e.Value = CType(control, DateTimePicker).Value
+        control.DataBindings.Add(b)
     End Sub
 
     Public Shared Function checkTableExist(ByVal conn As SQLiteConnection, ByVal tabella As String) As Boolean

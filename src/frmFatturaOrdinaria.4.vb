@@ -246,21 +246,24 @@ Partial Public Class frmFatturaOrdinaria
     End Sub
 
     ''' <summary>
-    ''' For a new variation note: the customer of the invoice fo is looked up in fa_cliente as the
-    ''' Enter key in P.IVA (or, without one, in CF) does, and fo is listed in Dati fatture collegate.
+    ''' For a new variation note: fo is listed in Dati fatture collegate and, once the form is shown
+    ''' (when its controls write into the invoice), the customer of fo is looked up in fa_cliente as
+    ''' the Enter key in P.IVA (or, without one, in CF) does.
     ''' </summary>
     Public Sub collegaFattura(fo As FatturaOrdinaria)
-        With fo.FatturaElettronicaHeader.CessionarioCommittente.DatiAnagrafici
-            If Not IsNothing(.IdFiscaleIVA) AndAlso .IdFiscaleIVA.IdCodice <> "" Then
-                idCodiceDatiAnagrafici.Text = .IdFiscaleIVA.IdCodice
-                idCodiceDatiAnagrafici_KeyDown(idCodiceDatiAnagrafici, New KeyEventArgs(Keys.Enter))
-            Else
-                codiceFiscale.Text = .CodiceFiscale
-                codiceFiscale_KeyDown(codiceFiscale, New KeyEventArgs(Keys.Enter))
-            End If
-        End With
         Dim doc As DatiGeneraliDocumento = fo.FatturaElettronicaBody(0).DatiGenerali.DatiGeneraliDocumento
         fbodyitem.DatiGenerali.DatiFattureCollegate.Add(New DatiFattureCollegate With {.IdDocumento = doc.Numero, .Data = doc.Data})
         checkmodulo(True, "PartDatiFattureCollegate1")
+        AddHandler Shown, Sub()
+                              With fo.FatturaElettronicaHeader.CessionarioCommittente.DatiAnagrafici
+                                  If Not IsNothing(.IdFiscaleIVA) AndAlso .IdFiscaleIVA.IdCodice <> "" Then
+                                      idCodiceDatiAnagrafici.Text = .IdFiscaleIVA.IdCodice
+                                      idCodiceDatiAnagrafici_KeyDown(idCodiceDatiAnagrafici, New KeyEventArgs(Keys.Enter))
+                                  Else
+                                      codiceFiscale.Text = .CodiceFiscale
+                                      codiceFiscale_KeyDown(codiceFiscale, New KeyEventArgs(Keys.Enter))
+                                  End If
+                              End With
+                          End Sub
     End Sub
 End Class

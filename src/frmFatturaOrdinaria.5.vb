@@ -441,7 +441,7 @@ Partial Public Class frmFatturaOrdinaria
         ' A stored method that cannot be selected is ignored and loading continues.
         If Not IsNothing(_oldmetodo) Then
             Try
-                ddmetodopag.SelectedValue = _oldmetodo
+                clsmain.ddselectvaluerow(ddmetodopag, _oldmetodo)
             Catch ex As Exception
             End Try
         End If

@@ -299,7 +299,7 @@ Partial Public Class frmFatturaOrdinaria
                 For Each pagamento As pagamenti In lstpagamenti
                     ' Payments not yet tied to an invoice belong to the invoice just stored.
                     If pagamento.id_fattura = 0 Then pagamento.id_fattura = idfattura
-                    addPagamento(pagamento.id_fattura, pagamento.Importo, pagamento.DataRiferimento, pagamento.DataEsecuzione, pagamento.numerorigadettaglio, , pagamento.Riferimento)
+                    addPagamento(pagamento.id_fattura, pagamento.Importo, pagamento.DataRiferimento, pagamento.DataEsecuzione, pagamento.nbody, pagamento.numerorigadettaglio, pagamento.Riferimento)
                     execsql("update fa_dettaglio_pagamenti set pagata=1 where id_fattura=" & pagamento.id_fattura & " And numeroRiga=" & pagamento.numerorigadettaglio, cn)
                 Next
 

@@ -44,7 +44,9 @@ Partial Public Class frmFatturaOrdinaria
                     Dim f As New frmRegPagamenti
                     f._frmFatturaOrdinaria = Me
                     f.id_fattura = _curfatturaid
-                    f.txtImporto.Text = dgDettagliPagamenti.Rows(e.RowIndex).Cells(3).Value
+                    f._numeroRiga = e.RowIndex + 1
+                    f._dataRiferimento = fbodyitem.DatiGenerali.DatiGeneraliDocumento.Data
+                    f.txtImporto.Text = dgDettagliPagamenti.Rows(e.RowIndex).Cells(4).Value
                     If f.ShowDialog() <> DialogResult.OK Then
                         dgDettagliPagamenti.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = False
                     End If
@@ -227,7 +229,7 @@ Partial Public Class frmFatturaOrdinaria
                         If _oldmetodo = "" Then
                             ddmetodopag.SelectedIndex = 0
                         Else
-                            ddmetodopag.SelectedValue = _oldmetodo
+                            ddselectvaluerow(ddmetodopag, _oldmetodo)
                         End If
                     Else
                         If Not IsDBNull(ddmetodopag.SelectedValue) Then

@@ -148,10 +148,11 @@ Public Class frmImportFatture
                         If chkGiàPagate.Checked Then
                             For Each id As Long In CType(newidorders, List(Of Long))
                                 execsql("update tbl_fatture set saldata=true where id=" & id, conn)
-                                execsql("update fa_dettaglio_pagamenti set pagata=true where id=" & id, conn)
+                                execsql("update fa_dettaglio_pagamenti set pagata=true where id_fattura=" & id, conn)
                                 Dim idx As Short = 0
-                                For Each body As FatturaElettronica.Ordinaria.FatturaElettronicaBody.DatiPagamento.DatiPagamento In e.FatturaElettronicaBody(idx).DatiPagamento
-                                    If versione = 0 Then
+                                ' A simplified invoice has no DatiPagamento: one payment per body.
+                                For Each body In If(versione = 1, e.FatturaElettronicaBody, e.FatturaElettronicaBody(idx).DatiPagamento)
+                                    If versione <> 1 Then
                                         Dim dpag As Short = 1
                                         For Each dp As FatturaElettronica.Ordinaria.FatturaElettronicaBody.DatiPagamento.DettaglioPagamento In body.DettaglioPagamento
                                             ' Each DettaglioPagamento gets its own row numbered

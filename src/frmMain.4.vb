@@ -183,7 +183,7 @@ Partial Public Class frmMain
         tw_AfterSelect(tw, Nothing)
         conteggioNodi()
     End Sub
-    Private Sub tbtnDIaggiorna_Click_1(sender As Object, e As EventArgs) Handles tbtnDIaggiorna.Click
+    Private Sub tbtnDIaggiorna_Click_1(sender As Object, e As EventArgs) Handles tbtnDIaggiorna.Click, AggiornaToolStripMenuItem.Click
 
         ' A plugin that exposes getMessages takes over receiving entirely, and the built-in PEC
         ' path below is not used.
@@ -443,7 +443,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub PubblicaAmministrazioneToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PubblicaAmministrazioneToolStripMenuItem.Click
+    Private Sub PubblicaAmministrazioneToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PubblicaAmministrazioneToolStripMenuItem.Click, tbntcreafatturapa.Click
 
     End Sub
 
@@ -515,6 +515,12 @@ Partial Public Class frmMain
     Private Sub InfoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InfoToolStripMenuItem.Click
         Dim f As New frmInfo
         f.ShowDialog()
+    End Sub
+
+    ' Shown only when the loaded plugin has showImpostazioni (carica); the plugin gets the main
+    ' window, as in its other hooks.
+    Private Sub ImpostazioniPluginToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImpostazioniPluginToolStripMenuItem.Click
+        plugin.showImpostazioni(Me)
     End Sub
 
     Private Sub ClientiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClientiToolStripMenuItem.Click

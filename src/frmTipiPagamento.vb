@@ -327,15 +327,15 @@ Public Class frmTipiPagamento
 
     Private Sub grdmetodi_RowStateChanged(sender As Object, e As DataGridViewRowStateChangedEventArgs) Handles grdmetodi.RowStateChanged
         If _load = False Then
-            If e.StateChanged = DataGridViewElementStates.Selected Then
-                If grdmetodi.SelectedRows.Count > 0 Then
+            If (e.StateChanged And DataGridViewElementStates.Selected) = DataGridViewElementStates.Selected Then
+                If e.Row.Selected Then
                     If btnSalva.Enabled = True Then
                         If MessageBox.Show(Me, "Salvare i cambiamenti apportati?", "Informazione", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
                             btnsalva_Click(Nothing, Nothing)
                         End If
                     End If
-                    If IsDBNull(grdmetodi.SelectedRows(0).Cells(0).Value) = False Then
-                        _curid = grdmetodi.SelectedRows(0).Cells(0).Value
+                    If IsDBNull(e.Row.Cells(0).Value) = False Then
+                        _curid = e.Row.Cells(0).Value
                         loaddata(_curid)
                         btnElimina.Enabled = True
                         btnSalva.Enabled = False

@@ -45,7 +45,7 @@ Public Class partBollo
                     txtImportoBollo.Enabled = True
                     Dim trovato As Boolean = False
                     For Each row In frmfatt.benieservizilist
-                        If row.CodiceArticolo.Count > 0 AndAlso row.CodiceArticolo(0).CodiceTipo = "CI" And row.CodiceArticolo(0).CodiceValore = "BOLLO" Then
+                        If row.CodiceArticolo.Count > 0 AndAlso row.CodiceArticolo(0).CodiceTipo = "CI" AndAlso row.CodiceArticolo(0).CodiceValore = "BOLLO" Then
                             trovato = True
                             Exit For
                         End If
@@ -146,7 +146,7 @@ Public Class partBollo
         Dim row As DettaglioLinee
         Dim CassaPrev As Boolean = False
         For Each row1 In frmfatt.benieservizilist
-            If row1.CodiceArticolo.Count > 0 AndAlso row1.CodiceArticolo(0).CodiceTipo = "CI" And row1.CodiceArticolo(0).CodiceValore = "BOLLO" Then
+            If row1.CodiceArticolo.Count > 0 AndAlso row1.CodiceArticolo(0).CodiceTipo = "CI" AndAlso row1.CodiceArticolo(0).CodiceValore = "BOLLO" Then
                 row = row1
             End If
         Next

@@ -63,7 +63,10 @@ Namespace FatturaElettronica
 
     End Class
 
-    ''' <summary>A block whose optional elements depend on each other (an xs:choice).</summary>
+    ''' <summary>
+    ''' A required block whose optional elements depend on each other (an xs:choice): written even
+    ''' when all it holds is zero, as the rate 0.00 of an exempt line.
+    ''' </summary>
     Friend Interface ISaltaElementi
         Function Salta(nome As String) As Boolean
     End Interface
@@ -117,7 +120,7 @@ Namespace FatturaElettronica
                 If v Is Nothing Then Continue For
                 Dim valori As IEnumerable = If(Lista(p.PropertyType), CType(v, IList), {v})
                 For Each x In valori
-                    If x Is Nothing OrElse (Not x.GetType.IsValueType AndAlso Not HaContenuto(x) AndAlso Not Lista(p.PropertyType)) Then Continue For
+                    If x Is Nothing OrElse (Not x.GetType.IsValueType AndAlso Not HaContenuto(x) AndAlso Not Lista(p.PropertyType) AndAlso Not TypeOf x Is ISaltaElementi) Then Continue For
                     If TypeOf x Is String AndAlso CStr(x) = "" Then Continue For
                     If Semplice(x.GetType) Then
                         w.WriteElementString(p.Name, Testo(p, x))

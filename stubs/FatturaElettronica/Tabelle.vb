@@ -6,7 +6,8 @@ Namespace FatturaElettronica.Tabelle
     Public Class Tabella
         Private ReadOnly _dati As String
 
-        Public Property Codice As String
+        ''' <summary>Text, but a Decimal for the VAT rates, so it matches AliquotaIVA in a binding.</summary>
+        Public Property Codice As Object
         Public Property Nome As String
         Public Property Descrizione As String
 
@@ -29,7 +30,7 @@ Namespace FatturaElettronica.Tabelle
 
         Private Function Crea(codice As String, nome As String) As Tabella
             Dim t = CType(Activator.CreateInstance(Me.GetType), Tabella)
-            t.Codice = codice
+            t.Codice = If(TypeOf t Is Aliquote, CObj(Decimal.Parse(codice, Globalization.CultureInfo.InvariantCulture)), codice)
             t.Nome = nome
             t.Descrizione = nome
             Return t

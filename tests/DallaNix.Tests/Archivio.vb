@@ -14,8 +14,13 @@ Public Class Archivio
     ''' <summary>
     ''' The program reads its template database, stylesheets and schema from
     ''' Application.StartupPath, which in a test run is the test host's folder: they are put there.
+    ''' The settings are first read after this, from a settings folder of this run only.
     ''' </summary>
     Shared Sub New()
+        ' Each test run keeps its user settings and default archive folder to itself.
+        Dim dati = Path.Combine(Path.GetTempPath(), "dallanix-test-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", dati)
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", dati)
         For Each f In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory).Where(Function(x) x.EndsWith(".xsl") OrElse x.EndsWith(".xsd") OrElse x.EndsWith(".sqlite"))
             File.Copy(f, Path.Combine(Application.StartupPath, Path.GetFileName(f)), True)
         Next
