@@ -886,33 +886,37 @@ Partial Class frmMain
         '
         'ColumnHeader3
         '
-        Me.ColumnHeader3.Tag = "File"
+        Me.ColumnHeader3.Tag = "NumeroRif"
         Me.ColumnHeader3.Text = "Numero Riferimento"
         Me.ColumnHeader3.Width = 128
         '
         'ColumnHeader4
         '
-        Me.ColumnHeader4.Tag = "DataInvio"
+        Me.ColumnHeader4.Tag = "DataRif"
         Me.ColumnHeader4.Text = "Data Riferimento"
         Me.ColumnHeader4.Width = 137
         '
         'ColumnHeader5
         '
+        Me.ColumnHeader5.Tag = "Denominazione"
         Me.ColumnHeader5.Text = "Fornitore"
         Me.ColumnHeader5.Width = 121
         '
         'ColumnHeader6
         '
+        Me.ColumnHeader6.Tag = "Descrizione"
         Me.ColumnHeader6.Text = "Descrizione"
         Me.ColumnHeader6.Width = 167
         '
         'ColumnHeader15
         '
+        Me.ColumnHeader15.Tag = "ImportoTotaleDocumento"
         Me.ColumnHeader15.Text = "Importo"
         Me.ColumnHeader15.Width = 108
         '
         'ColumnHeader16
         '
+        Me.ColumnHeader16.Tag = "Saldata"
         Me.ColumnHeader16.Text = "Saldata"
         '
         'ContextMenuStrip2
