@@ -15,7 +15,7 @@ Public Class frmCategoriaDettaglio
     Private Sub frmCategoriaDettaglio_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim idcat = getSqlValue("select id_categoria from tbl_fatture_righe  where descrizione='" + _descrizione.Replace("'", "''") + "' and id_fattura=(select id from tbl_fatture where id_cliente=" + CStr(_id_cf) + ")", Nothing)
 
-        If Not (IsNothing(idcat)) Then
+        If Not (IsNothing(idcat)) AndAlso Not IsDBNull(idcat) Then
 
             DdCategorie1.value = CStr(idcat)
         End If

@@ -230,7 +230,12 @@ Partial Public Class frmConfigurazione
         _autocompilanomeutente = txtPECEmail.Text = "" OrElse txtPECEmail.Text = txtEmailPec.Text
     End Sub
 
+    ''' <summary>
+    ''' The panel that Load shows while no PEC address is saved covers the server fields: once an
+    ''' address is typed they are shown.
+    ''' </summary>
     Private Sub txtEmailPec_TextChanged(sender As Object, e As EventArgs) Handles txtEmailPec.TextChanged
         If _autocompilanomeutente Then txtPECEmail.Text = txtEmailPec.Text
+        If txtEmailPec.Text <> "" Then pnlParametriEmail.Visible = False
     End Sub
 End Class

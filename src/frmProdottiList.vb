@@ -26,7 +26,8 @@ Public Class frmProdottiList
 
             ' The hidden column 0 is the id read by edit and delete, so the select must keep id
             ' first.
-            gdv.Columns(0).Width = 0
+            ' The narrowest width a column takes (Mono refuses 0, below MinimumWidth).
+            gdv.Columns(0).Width = gdv.Columns(0).MinimumWidth
             gdv.Columns(0).Visible = False
             gdv.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
             gdv.Columns(2).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill

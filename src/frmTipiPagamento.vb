@@ -73,7 +73,8 @@ Public Class frmTipiPagamento
     End Sub
     Public Sub setgrd(Optional valori As String = "")
 
-
+        ' Unbound while the rows are added: Mono's grid adds a blank row of its own otherwise.
+        Me.grdscaglioni.DataSource = Nothing
         tbl.Rows.Clear()
 
         If valori <> "" Then
