@@ -41,10 +41,11 @@ Partial Public Class clsmain
         Catch ex As Exception
             esitoLettura = "Errore lettura PEC: " & ex.Message
         End Try
+        ' The refresh writes its own status text, so the outcome of the reading is shown after it.
         _me.BeginInvoke(Sub()
                             _me.finestraAggiorna.Hide()
-                            _me.tslabel.Text = esitoLettura
                             _me.refeshthree()
+                            _me.tslabel.Text = esitoLettura
                         End Sub)
     End Sub
 

@@ -11,6 +11,10 @@
 # Stop with stop.sh RUNDIR.
 set -e
 RUNDIR=${1:-/tmp/dallanix-mail}
+# Servers already on these ports (another run's) would get this run's mail: stop here.
+for port in 10024 10143 10587; do
+  if (exec 3<>"/dev/tcp/127.0.0.1/$port") 2>/dev/null; then echo "port $port already in use" >&2; exit 1; fi
+done
 mkdir -p "$RUNDIR"
 chmod 755 "$RUNDIR"
 : > "$RUNDIR/users"
