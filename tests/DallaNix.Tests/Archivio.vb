@@ -21,6 +21,12 @@ Public Class Archivio
         Dim dati = Path.Combine(Path.GetTempPath(), "dallanix-test-" & Guid.NewGuid().ToString("N"))
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", dati)
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", dati)
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                            Try
+                                                                Directory.Delete(dati, True)
+                                                            Catch
+                                                            End Try
+                                                        End Sub
         For Each f In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory).Where(Function(x) x.EndsWith(".xsl") OrElse x.EndsWith(".xsd") OrElse x.EndsWith(".sqlite"))
             File.Copy(f, Path.Combine(Application.StartupPath, Path.GetFileName(f)), True)
         Next
