@@ -54,7 +54,7 @@ Partial Public Class clsmain
     ''' keeps its file in "inviate" (getFolderFromEsito), so no file is moved.
     ''' </summary>
     Public Shared Sub memorizzaRicetutaConsegne(ricevuta As RicevutaConsegna, fileName As String, conn As SQLiteConnection)
-        eseguiSql("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
+        execsqlParam("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
                   CInt(Stati.Accettate), fileName, ricevuta.DataOraRicezione.Substring(0, 10), ricevuta.NomeFile)
     End Sub
 
@@ -63,13 +63,13 @@ Partial Public Class clsmain
     ''' the "Storico Invii" errors node lists.
     ''' </summary>
     Public Shared Sub memorizzascarti(ricevuta As RicevutaScarto, fileName As String, conn As SQLiteConnection)
-        eseguiSql("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
+        execsqlParam("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
                   CInt(Stati.NonRecapitata), fileName, ricevuta.DataOraRicezione.Substring(0, 10), ricevuta.NomeFile)
-        eseguiSql("update tbl_invii set esitomsg=@p0 where file=@p1", conn, fileName, ricevuta.NomeFile)
+        execsqlParam("update tbl_invii set esitomsg=@p0 where file=@p1", conn, fileName, ricevuta.NomeFile)
     End Sub
 
     Public Shared Sub memorizzamancataconsegna(ricevuta As NotificaMancataConsegna, fileName As String, conn As SQLiteConnection)
-        eseguiSql("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
+        execsqlParam("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
                   CInt(Stati.mancataconsegna), fileName, ricevuta.DataOraRicezione.Substring(0, 10), ricevuta.NomeFile)
     End Sub
 
@@ -80,18 +80,7 @@ Partial Public Class clsmain
     Public Shared Sub memorizzanotificaesito(ricevuta As NotificaEsito, fileName As String, conn As SQLiteConnection)
         Dim esito As Stati = Stati.Accettate
         If ricevuta.Esito = "EC02" Then esito = Stati.NonRecapitata
-        eseguiSql("update tbl_fatture set esito=@p0,NotificaEsito=@p1 where file=@p2", conn, CInt(esito), fileName, ricevuta.NomeFile)
+        execsqlParam("update tbl_fatture set esito=@p0,NotificaEsito=@p1 where file=@p2", conn, CInt(esito), fileName, ricevuta.NomeFile)
     End Sub
 
-    ''' <summary>
-    ''' Runs sql with the values bound in order to @p0, @p1, ...
-    ''' </summary>
-    Private Shared Sub eseguiSql(sql As String, conn As SQLiteConnection, ParamArray valori() As Object)
-        Using cmd As New SQLiteCommand(sql, conn)
-            For i As Integer = 0 To valori.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valori(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
 End Class
