@@ -25,11 +25,10 @@ Namespace Ricevute
     End Class
 
     ''' <summary>
-    ''' Notifica di mancata consegna (MC) of the SDI.
+    ''' Notifica di mancata consegna (MC) of the SDI: the same data as a delivery receipt.
     ''' </summary>
     Public Class NotificaMancataConsegna
-        Public Property NomeFile As String
-        Public Property DataOraRicezione As String
+        Inherits RicevutaConsegna
     End Class
 
     ''' <summary>

@@ -41,54 +41,42 @@ Partial Public Class clsmain
         Return getSqlRowParam(sql, conn)
     End Function
 
-    ' The ...Param forms take the values of @p0, @p1 ... in order.
-    Private Shared Function comandoSql(sql As String, conn As SQLiteConnection, valori() As Object) As SQLiteCommand
-        Dim cmd As New SQLiteCommand(sql, conn)
-        For i As Integer = 0 To valori.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, If(valori(i), DBNull.Value))
-        Next
-        Return cmd
-    End Function
-
-    Private Shared Function execsqlParam(sql As String, conn As SQLiteConnection, ParamArray valori() As Object) As Integer
+    ' The ...Param forms take the values of @p0, @p1 ... in order (Nothing is NULL). With no
+    ' connection, one is opened for that statement only.
+    Private Shared Function eseguiComando(Of T)(sql As String, conn As SQLiteConnection, valori() As Object, lavoro As Func(Of SQLiteCommand, T)) As T
         Dim chiudi As Boolean = IsNothing(conn)
         If chiudi Then conn = openConn()
         Try
-            Using cmd = comandoSql(sql, conn, valori)
-                Return cmd.ExecuteNonQuery()
+            Using cmd As New SQLiteCommand(sql, conn)
+                For i As Integer = 0 To valori.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, If(valori(i), DBNull.Value))
+                Next
+                Return lavoro(cmd)
             End Using
         Finally
             If chiudi Then conn.Close()
         End Try
     End Function
 
-    Private Shared Function getSqlValueParam(sql As String, conn As SQLiteConnection, ParamArray valori() As Object) As Object
-        Dim chiudi As Boolean = IsNothing(conn)
-        If chiudi Then conn = openConn()
-        Try
-            Using cmd = comandoSql(sql, conn, valori)
-                Return cmd.ExecuteScalar()
-            End Using
-        Finally
-            If chiudi Then conn.Close()
-        End Try
+    Friend Shared Function execsqlParam(sql As String, conn As SQLiteConnection, ParamArray valori() As Object) As Integer
+        Return eseguiComando(sql, conn, valori, Function(cmd) cmd.ExecuteNonQuery())
     End Function
 
-    Private Shared Function getSqlDatasetParam(sql As String, conn As SQLiteConnection, ParamArray valori() As Object) As DataSet
-        Dim chiudi As Boolean = IsNothing(conn)
-        If chiudi Then conn = openConn()
-        Try
-            Using da As New SQLiteDataAdapter(comandoSql(sql, conn, valori))
-                Dim ds As New DataSet
-                da.Fill(ds)
-                Return ds
-            End Using
-        Finally
-            If chiudi Then conn.Close()
-        End Try
+    Friend Shared Function getSqlValueParam(sql As String, conn As SQLiteConnection, ParamArray valori() As Object) As Object
+        Return eseguiComando(sql, conn, valori, Function(cmd) cmd.ExecuteScalar())
     End Function
 
-    Private Shared Function getSqlRowParam(sql As String, conn As SQLiteConnection, ParamArray valori() As Object) As DataRow
+    Friend Shared Function getSqlDatasetParam(sql As String, conn As SQLiteConnection, ParamArray valori() As Object) As DataSet
+        Return eseguiComando(sql, conn, valori, Function(cmd)
+                                                    Dim ds As New DataSet
+                                                    Using da As New SQLiteDataAdapter(cmd)
+                                                        da.Fill(ds)
+                                                    End Using
+                                                    Return ds
+                                                End Function)
+    End Function
+
+    Friend Shared Function getSqlRowParam(sql As String, conn As SQLiteConnection, ParamArray valori() As Object) As DataRow
         Dim ds As DataSet = getSqlDatasetParam(sql, conn, valori)
         If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then Return ds.Tables(0).Rows(0)
         Return Nothing

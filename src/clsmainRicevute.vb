@@ -4,22 +4,18 @@ Imports DallaNix.Ricevute
 
 Partial Public Class clsmain
     Public Shared Function DeserializeConsegna(xml As String) As RicevutaConsegna
-        Dim doc As New XmlDocument
-        doc.LoadXml(xml)
-        Dim resp As New RicevutaConsegna
-        For Each node As XmlNode In doc.DocumentElement.ChildNodes
-            Select Case node.Name
-                Case "NomeFile" : resp.NomeFile = node.InnerText
-                Case "DataOraRicezione" : resp.DataOraRicezione = node.InnerText
-            End Select
-        Next
-        Return resp
+        Return leggiRicevuta(Of RicevutaConsegna)(xml)
     End Function
 
     Public Shared Function DeserializeMancatiRecapiti(xml As String) As NotificaMancataConsegna
+        Return leggiRicevuta(Of NotificaMancataConsegna)(xml)
+    End Function
+
+    ''' <summary>The file name and reception time that a delivery or non-delivery receipt carries.</summary>
+    Private Shared Function leggiRicevuta(Of T As {RicevutaConsegna, New})(xml As String) As T
         Dim doc As New XmlDocument
         doc.LoadXml(xml)
-        Dim resp As New NotificaMancataConsegna
+        Dim resp As New T
         For Each node As XmlNode In doc.DocumentElement.ChildNodes
             Select Case node.Name
                 Case "NomeFile" : resp.NomeFile = node.InnerText

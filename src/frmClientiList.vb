@@ -10,19 +10,10 @@ Public Class frmClientiList
     Public Sub vis()
         ' An empty search lists every row; otherwise the text is matched anywhere in the name, the
         ' VAT number or the tax code.
-        Dim cn As SQLiteConnection = openConn()
-        Dim cmd As New SQLiteCommand("select id, Denominazione, Nome, Cognome, PartitaIva as 'Partita IVA', CodiceFiscale as 'Codice Fiscale', Comune, " &
-                                     "case when fornitore then 'Fornitore' else 'Cliente' end as Tipo from fa_cliente " &
-                                     "where @cerca = '' or Denominazione like @like or Nome like @like or Cognome like @like or PartitaIva like @like or CodiceFiscale like @like " &
-                                     "order by coalesce(Denominazione, Cognome || ' ' || Nome)", cn)
-        cmd.Parameters.AddWithValue("@cerca", txtCerca.Text)
-        cmd.Parameters.AddWithValue("@like", "%" & txtCerca.Text & "%")
-        Dim dt As New DataTable
-        Dim da As New SQLiteDataAdapter(cmd)
-        da.Fill(dt)
-        cn.Close()
-
-        gdv.DataSource = dt
+        gdv.DataSource = getSqlDatasetParam("select id, Denominazione, Nome, Cognome, PartitaIva as 'Partita IVA', CodiceFiscale as 'Codice Fiscale', Comune, " &
+                                            "case when fornitore then 'Fornitore' else 'Cliente' end as Tipo from fa_cliente " &
+                                            "where @p0 = '' or Denominazione like @p1 or Nome like @p1 or Cognome like @p1 or PartitaIva like @p1 or CodiceFiscale like @p1 " &
+                                            "order by coalesce(Denominazione, Cognome || ' ' || Nome)", Nothing, txtCerca.Text, "%" & txtCerca.Text & "%").Tables(0)
         ' The hidden column 0 is the id read by edit and delete.
         gdv.Columns(0).Visible = False
         gdv.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
@@ -61,11 +52,7 @@ Public Class frmClientiList
         If MessageBox.Show(Me, "Eliminare definitivamente il cliente/fornitore selezionato?", "Attenzione", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
             ' Invoices of the deleted row keep their data; their id_cliente is set to NULL by the
             ' table's foreign key.
-            Dim cn As SQLiteConnection = openConn()
-            Dim cmd As New SQLiteCommand("delete from fa_cliente where id=@id", cn)
-            cmd.Parameters.AddWithValue("@id", CLng(gdv.SelectedRows(0).Cells(0).Value))
-            cmd.ExecuteNonQuery()
-            cn.Close()
+            execsqlParam("delete from fa_cliente where id=@p0", Nothing, CLng(gdv.SelectedRows(0).Cells(0).Value))
             vis()
         End If
     End Sub

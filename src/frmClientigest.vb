@@ -24,15 +24,8 @@ Public Class frmClientigest
         ddRegimeFiscale.DataSource = clsmain.addEmptyVoiceToList(New FatturaElettronica.Tabelle.RegimeFiscale().List.ToList, New FatturaElettronica.Tabelle.RegimeFiscale With {.Codice = "", .Nome = "..."}, True)
 
         If _id <> 0 Then
-            Dim cn As SQLiteConnection = openConn()
-            Dim cmd As New SQLiteCommand("select * from fa_cliente where id=@id", cn)
-            cmd.Parameters.AddWithValue("@id", _id)
-            Dim dt As New DataTable
-            Dim da As New SQLiteDataAdapter(cmd)
-            da.Fill(dt)
-            cn.Close()
-            If dt.Rows.Count > 0 Then
-                Dim rw As DataRow = dt.Rows(0)
+            Dim rw As DataRow = getSqlRowParam("select * from fa_cliente where id=@p0", Nothing, _id)
+            If Not IsNothing(rw) Then
                 For Each campo As String In campi
                     If Not IsDBNull(rw(campo)) Then casella(campo).Text = rw(campo)
                 Next

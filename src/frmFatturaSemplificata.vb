@@ -49,11 +49,7 @@ Public Class frmFatturaSemplificata
             ' the user settings and in tbl_settings.
             My.Settings.progressivoInvioFatture += 1
             My.Settings.Save()
-            Dim cn As SQLiteConnection = openConn()
-            Dim cmd As New SQLiteCommand("update tbl_settings set value=@valore where key='progressivoInvioFatture'", cn)
-            cmd.Parameters.AddWithValue("@valore", My.Settings.progressivoInvioFatture.ToString)
-            cmd.ExecuteNonQuery()
-            cn.Close()
+            execsqlParam("update tbl_settings set value=@p0 where key='progressivoInvioFatture'", Nothing, My.Settings.progressivoInvioFatture.ToString)
 
             With f.FatturaElettronicaHeader.DatiTrasmissione
                 .ProgressivoInvio = My.Settings.progressivoInvioFatture
