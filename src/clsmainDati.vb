@@ -83,6 +83,19 @@ Partial Public Class clsmain
     End Function
 
     ''' <summary>
+    ''' Stores the values (Nothing is NULL) in those columns of fa_cliente: a new row when id is 0,
+    ''' otherwise the row with that id.
+    ''' </summary>
+    Friend Shared Sub scriviCliente(colonne As String(), valori As Object(), id As Long)
+        Dim posti = colonne.Select(Function(c, i) "@p" & i)
+        If id = 0 Then
+            execsqlParam("insert into fa_cliente (" & String.Join(",", colonne) & ") values (" & String.Join(",", posti) & ")", Nothing, valori)
+        Else
+            execsqlParam("update fa_cliente set " & String.Join(",", colonne.Zip(posti, Function(c, p) c & "=" & p)) & " where id=@p" & colonne.Length, Nothing, valori.Concat({CObj(id)}).ToArray)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Copies every setting whose name does not start with NODB into tbl_settings of the current
     ''' archive, as text written with the invariant culture.
     ''' </summary>

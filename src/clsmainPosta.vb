@@ -55,15 +55,7 @@ Partial Public Class clsmain
     ''' nor the metadata file (name_MT_nnn.xml).
     ''' </summary>
     Public Shared Function getFatturaAtt(message As MimeMessage) As MimePart
-        For Each part As MimePart In partiMime(message)
-            If Not IsNothing(part.FileName) Then
-                Dim nome As String = part.FileName.ToLower
-                If (nome.EndsWith(".xml") OrElse nome.EndsWith(".p7m")) AndAlso nome <> "daticert.xml" AndAlso Not nome.Contains("_mt_") Then
-                    Return part
-                End If
-            End If
-        Next
-        Return Nothing
+        Return allegato(message, Function(nome) (nome.EndsWith(".xml") OrElse nome.EndsWith(".p7m")) AndAlso nome <> "daticert.xml" AndAlso Not nome.Contains("_mt_"))
     End Function
 
     ''' <summary>
@@ -71,15 +63,15 @@ Partial Public Class clsmain
     ''' the same markers frmImportFatture uses.
     ''' </summary>
     Public Shared Function getNotificaAtt(message As MimeMessage) As MimePart
-        For Each part As MimePart In partiMime(message)
-            If Not IsNothing(part.FileName) Then
-                Dim nome As String = part.FileName.ToUpper
-                If nome.Contains("_RC_") OrElse nome.Contains("_NS_") OrElse nome.Contains("_MC_") OrElse nome.Contains("_NE_") Then
-                    Return part
-                End If
-            End If
-        Next
-        Return Nothing
+        Return allegato(message, Function(nome) nome.Contains("_rc_") OrElse nome.Contains("_ns_") OrElse nome.Contains("_mc_") OrElse nome.Contains("_ne_"))
+    End Function
+
+    ''' <summary>
+    ''' The first MIME part, attached messages included, whose file name in lower case passes
+    ''' scelta; Nothing when there is none.
+    ''' </summary>
+    Private Shared Function allegato(message As MimeMessage, scelta As Func(Of String, Boolean)) As MimePart
+        Return partiMime(message).FirstOrDefault(Function(part) Not IsNothing(part.FileName) AndAlso scelta(part.FileName.ToLower))
     End Function
 
     ''' <summary>

@@ -50,8 +50,12 @@ Partial Public Class clsmain
     ''' keeps its file in "inviate" (getFolderFromEsito), so no file is moved.
     ''' </summary>
     Public Shared Sub memorizzaRicetutaConsegne(ricevuta As RicevutaConsegna, fileName As String, conn As SQLiteConnection)
+        memorizzaEsito(Stati.Accettate, fileName, ricevuta.DataOraRicezione, ricevuta.NomeFile, conn)
+    End Sub
+
+    Private Shared Sub memorizzaEsito(esito As Stati, fileName As String, dataOraRicezione As String, nomeFile As String, conn As SQLiteConnection)
         execsqlParam("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
-                  CInt(Stati.Accettate), fileName, ricevuta.DataOraRicezione.Substring(0, 10), ricevuta.NomeFile)
+                  CInt(esito), fileName, dataOraRicezione.Substring(0, 10), nomeFile)
     End Sub
 
     ''' <summary>
@@ -59,14 +63,12 @@ Partial Public Class clsmain
     ''' the "Storico Invii" errors node lists.
     ''' </summary>
     Public Shared Sub memorizzascarti(ricevuta As RicevutaScarto, fileName As String, conn As SQLiteConnection)
-        execsqlParam("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
-                  CInt(Stati.NonRecapitata), fileName, ricevuta.DataOraRicezione.Substring(0, 10), ricevuta.NomeFile)
+        memorizzaEsito(Stati.NonRecapitata, fileName, ricevuta.DataOraRicezione, ricevuta.NomeFile, conn)
         execsqlParam("update tbl_invii set esitomsg=@p0 where file=@p1", conn, fileName, ricevuta.NomeFile)
     End Sub
 
     Public Shared Sub memorizzamancataconsegna(ricevuta As NotificaMancataConsegna, fileName As String, conn As SQLiteConnection)
-        execsqlParam("update tbl_fatture set esito=@p0,esitomsg=@p1,DataRicezioneInvio=@p2 where file=@p3", conn,
-                  CInt(Stati.mancataconsegna), fileName, ricevuta.DataOraRicezione.Substring(0, 10), ricevuta.NomeFile)
+        memorizzaEsito(Stati.mancataconsegna, fileName, ricevuta.DataOraRicezione, ricevuta.NomeFile, conn)
     End Sub
 
     ''' <summary>

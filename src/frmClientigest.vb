@@ -1,5 +1,4 @@
 Option Compare Text
-Imports System.Data.SQLite
 
 Public Class frmClientigest
     ''' <summary>
@@ -44,26 +43,13 @@ Public Class frmClientigest
     End Sub
 
     Private Sub btnSalva_Click(sender As Object, e As EventArgs) Handles btnSalva.Click
-        Dim sql As String
-        If _id = 0 Then
-            sql = "insert into fa_cliente (" & String.Join(",", campi) & ",regimefiscale,fornitore,id_cat_spesa) values (@" & String.Join(",@", campi) & ",@regimefiscale,@fornitore,@id_cat_spesa)"
-        Else
-            sql = "update fa_cliente set " & String.Join(",", campi.Select(Function(c) c & "=@" & c)) & ",regimefiscale=@regimefiscale,fornitore=@fornitore,id_cat_spesa=@id_cat_spesa where id=@id"
-        End If
-
-        Dim cn As SQLiteConnection = openConn()
-        Dim cmd As New SQLiteCommand(sql, cn)
         ' Empty fields are stored as NULL, as the invoice forms do.
-        For Each campo As String In campi
-            cmd.Parameters.AddWithValue("@" & campo, If(casella(campo).Text = "", CObj(DBNull.Value), casella(campo).Text))
-        Next
-        cmd.Parameters.AddWithValue("@regimefiscale", If(IsNothing(ddRegimeFiscale.SelectedValue) OrElse ddRegimeFiscale.SelectedValue = "", CObj(DBNull.Value), ddRegimeFiscale.SelectedValue))
-        cmd.Parameters.AddWithValue("@fornitore", chkFornitore.Checked)
+        Dim valori As New List(Of Object)(campi.Select(Function(c) If(casella(c).Text = "", Nothing, casella(c).Text)))
+        valori.Add(If(IsNothing(ddRegimeFiscale.SelectedValue) OrElse ddRegimeFiscale.SelectedValue = "", Nothing, ddRegimeFiscale.SelectedValue))
+        valori.Add(chkFornitore.Checked)
         ' ddCategorie gives the text "NULL" when no category is chosen.
-        cmd.Parameters.AddWithValue("@id_cat_spesa", If(DdCategorie1.value = "NULL", CObj(DBNull.Value), CLng(DdCategorie1.value)))
-        cmd.Parameters.AddWithValue("@id", _id)
-        cmd.ExecuteNonQuery()
-        cn.Close()
+        valori.Add(If(DdCategorie1.value = "NULL", Nothing, CObj(CLng(DdCategorie1.value))))
+        scriviCliente(campi.Concat({"regimefiscale", "fornitore", "id_cat_spesa"}).ToArray, valori.ToArray, _id)
 
         Me.DialogResult = DialogResult.OK
         Me.Close()

@@ -1,6 +1,5 @@
 Option Compare Text
 
-Imports System.Data.SQLite
 Imports System.IO
 Imports System.Xml
 Imports FatturaElettronica.Extensions
@@ -45,14 +44,9 @@ Public Class frmFatturaSemplificata
     Private Sub loadfattura(ByVal _nuova As Boolean)
         _new = _nuova
         If _nuova Then
-            ' As for the ordinary invoice, a new invoice uses up a progressive at once, kept equal in
-            ' the user settings and in tbl_settings.
-            My.Settings.progressivoInvioFatture += 1
-            My.Settings.Save()
-            execsqlParam("update tbl_settings set value=@p0 where key='progressivoInvioFatture'", Nothing, My.Settings.progressivoInvioFatture.ToString)
-
             With f.FatturaElettronicaHeader.DatiTrasmissione
-                .ProgressivoInvio = My.Settings.progressivoInvioFatture
+                ' As for the ordinary invoice, a new invoice uses up a progressive at once.
+                .ProgressivoInvio = getNextInvioFatture()
                 .IdTrasmittente.IdCodice = My.Settings.CDFAmministratore
                 If My.Settings.CPPREIVA <> "" Then
                     .IdTrasmittente.IdPaese = My.Settings.CPPREIVA
@@ -106,22 +100,24 @@ Public Class frmFatturaSemplificata
         nazioneSede.ValueMember = "Codice"
         nazioneSede.DataSource = New IdPaese().List.ToList
 
-        lega(codiceDestinatario, "FatturaElettronicaHeader.DatiTrasmissione.CodiceDestinatario")
-        lega(PECDestinatario, "FatturaElettronicaHeader.DatiTrasmissione.PECDestinatario")
-        lega(idPaeseDatiAnagrafici, "FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.IdFiscaleIVA.IdPaese")
-        lega(idCodiceDatiAnagrafici, "FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.IdFiscaleIVA.IdCodice")
-        lega(codiceFiscale, "FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.CodiceFiscale")
-        lega(denominazione, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Denominazione")
-        lega(nome, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Nome")
-        lega(cognome, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Cognome")
-        lega(indirizzoSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.Indirizzo")
-        lega(numeroCivicoSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.NumeroCivico")
-        lega(capSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.CAP")
-        lega(comuneSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.Comune")
-        lega(provinciaSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.Provincia")
-        lega(nazioneSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.Nazione")
-        lega(numeroDocumento, "FatturaElettronicaBody.DatiGenerali.DatiGeneraliDocumento.Numero")
-        lega(dataDocumento, "FatturaElettronicaBody.DatiGenerali.DatiGeneraliDocumento.Data")
+        ' Every path is relative to f, so validation errors find their control.
+        Dim bs As New BindingSource With {.DataSource = f}
+        SetDataBindings(bs, codiceDestinatario, "FatturaElettronicaHeader.DatiTrasmissione.CodiceDestinatario")
+        SetDataBindings(bs, PECDestinatario, "FatturaElettronicaHeader.DatiTrasmissione.PECDestinatario")
+        SetDataBindings(bs, idPaeseDatiAnagrafici, "FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.IdFiscaleIVA.IdPaese")
+        SetDataBindings(bs, idCodiceDatiAnagrafici, "FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.IdFiscaleIVA.IdCodice")
+        SetDataBindings(bs, codiceFiscale, "FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.CodiceFiscale")
+        SetDataBindings(bs, denominazione, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Denominazione")
+        SetDataBindings(bs, nome, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Nome")
+        SetDataBindings(bs, cognome, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Cognome")
+        SetDataBindings(bs, indirizzoSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.Indirizzo")
+        SetDataBindings(bs, numeroCivicoSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.NumeroCivico")
+        SetDataBindings(bs, capSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.CAP")
+        SetDataBindings(bs, comuneSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.Comune")
+        SetDataBindings(bs, provinciaSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.Provincia")
+        SetDataBindings(bs, nazioneSede, "FatturaElettronicaHeader.CessionarioCommittente.AltriDatiIdentificativi.Sede.Nazione")
+        SetDataBindings(bs, numeroDocumento, "FatturaElettronicaBody.DatiGenerali.DatiGeneraliDocumento.Numero")
+        SetDataBindings(bs, dataDocumento, "FatturaElettronicaBody.DatiGenerali.DatiGeneraliDocumento.Data")
 
         DataGridView1.Columns.Clear()
         DataGridView1.AutoGenerateColumns = False
@@ -136,36 +132,13 @@ Public Class frmFatturaSemplificata
     End Sub
 
     ''' <summary>
-    ''' Binds a control as clsmain.SetDataBindings does, but to f itself rather than through a
-    ''' BindingSource: under Mono a BindingSource gives no currency manager for a path with more
-    ''' than one dot. Every path is relative to f, so validation errors find their control.
-    ''' </summary>
-    Private Sub lega(ctl As Control, percorso As String)
-        Dim proprieta As String = "Text"
-        If TypeOf ctl Is ComboBox Then proprieta = "SelectedValue"
-        If TypeOf ctl Is DateTimePicker Then proprieta = "Value"
-        Dim lg As New Binding(proprieta, f, percorso, TypeOf ctl Is DateTimePicker, DataSourceUpdateMode.OnPropertyChanged, Nothing)
-        ' Under Mono an empty control would otherwise write DBNull into the string property.
-        lg.DataSourceNullValue = Nothing
-        ctl.DataBindings.Clear()
-        ctl.DataBindings.Add(lg)
-    End Sub
-
-    ''' <summary>
     ''' Copies the lines into the body and shows the document total: each line's amount plus its
-    ''' VAT, taken from Imposta when given or else from the rate, rounded to cents away from zero.
+    ''' VAT, taken from Imposta when given or else from the rate, rounded to cents away from zero,
+    ''' as fatturestoredata sums it.
     ''' </summary>
     Public Sub setDatiRiepilogo(lst As BindingList(Of FatturaElettronicaBody.DatiBeniServizi.DatiBeniServizi))
         fbodyitem.DatiBeniServizi = lst.ToList
-        Dim totdoc As Decimal
-        For Each riga As FatturaElettronicaBody.DatiBeniServizi.DatiBeniServizi In lst
-            totdoc += riga.Importo
-            If Not IsNothing(riga.DatiIVA.Imposta) Then
-                totdoc += riga.DatiIVA.Imposta
-            ElseIf Not IsNothing(riga.DatiIVA.Aliquota) Then
-                totdoc += Math.Round(riga.Importo / 100 * riga.DatiIVA.Aliquota, 2, MidpointRounding.AwayFromZero)
-            End If
-        Next
+        Dim totdoc As Decimal = lst.Sum(Function(riga) riga.Importo + If(riga.DatiIVA.Imposta, Math.Round(riga.Importo / 100 * riga.DatiIVA.Aliquota, 2, MidpointRounding.AwayFromZero)))
         lbltotaledoc.Text = "€ " & Format(totdoc, "#,##0.00")
         ' An edited line changes in place, so the grid is told to redraw every row.
         lst.ResetBindings()
@@ -269,29 +242,14 @@ Public Class frmFatturaSemplificata
     Private Sub salvaCliente()
         Dim cc = f.FatturaElettronicaHeader.CessionarioCommittente
         Dim iva = cc.IdentificativiFiscali.IdFiscaleIVA
-        Dim valori As New Dictionary(Of String, Object) From {
-            {"PartitaIva", If(IsNothing(iva), Nothing, iva.IdCodice)}, {"PartitaIvaPre", If(IsNothing(iva), Nothing, iva.IdPaese)},
-            {"CodiceFiscale", cc.IdentificativiFiscali.CodiceFiscale}, {"Denominazione", cc.AltriDatiIdentificativi.Denominazione},
-            {"Nome", cc.AltriDatiIdentificativi.Nome}, {"Cognome", cc.AltriDatiIdentificativi.Cognome},
-            {"Indirizzo", cc.AltriDatiIdentificativi.Sede.Indirizzo}, {"Civico", cc.AltriDatiIdentificativi.Sede.NumeroCivico},
-            {"Cap", cc.AltriDatiIdentificativi.Sede.CAP}, {"Comune", cc.AltriDatiIdentificativi.Sede.Comune},
-            {"Provincia", cc.AltriDatiIdentificativi.Sede.Provincia}, {"Nazione", cc.AltriDatiIdentificativi.Sede.Nazione},
-            {"CodiceDestinatario", f.FatturaElettronicaHeader.DatiTrasmissione.CodiceDestinatario},
-            {"PECDestinatario", f.FatturaElettronicaHeader.DatiTrasmissione.PECDestinatario}}
-        Dim cn As SQLiteConnection = openConn()
-        Dim cmd As New SQLiteCommand("select id from fa_cliente where PartitaIva is @PartitaIva and CodiceFiscale is @CodiceFiscale", cn)
-        For Each v In valori
-            cmd.Parameters.AddWithValue("@" & v.Key, If(v.Value, DBNull.Value))
-        Next
-        Dim idcliente As Object = cmd.ExecuteScalar()
-        If IsNothing(idcliente) Then
-            cmd.CommandText = "insert into fa_cliente (" & String.Join(",", valori.Keys) & ") values (@" & String.Join(",@", valori.Keys) & ")"
-        Else
-            cmd.CommandText = "update fa_cliente set " & String.Join(",", valori.Keys.Select(Function(k) k & "=@" & k)) & " where id=@id"
-            cmd.Parameters.AddWithValue("@id", idcliente)
-        End If
-        cmd.ExecuteNonQuery()
-        cn.Close()
+        Dim valori As Object()
+        With cc.AltriDatiIdentificativi
+            valori = {If(IsNothing(iva), Nothing, iva.IdCodice), cc.IdentificativiFiscali.CodiceFiscale, If(IsNothing(iva), Nothing, iva.IdPaese),
+                .Denominazione, .Nome, .Cognome, .Sede.Indirizzo, .Sede.NumeroCivico, .Sede.CAP, .Sede.Comune, .Sede.Provincia, .Sede.Nazione,
+                f.FatturaElettronicaHeader.DatiTrasmissione.CodiceDestinatario, f.FatturaElettronicaHeader.DatiTrasmissione.PECDestinatario}
+        End With
+        Dim idcliente As Object = getSqlValueParam("select id from fa_cliente where PartitaIva is @p0 and CodiceFiscale is @p1", Nothing, valori(0), valori(1))
+        scriviCliente({"PartitaIva", "CodiceFiscale", "PartitaIvaPre", "Denominazione", "Nome", "Cognome", "Indirizzo", "Civico", "Cap", "Comune", "Provincia", "Nazione", "CodiceDestinatario", "PECDestinatario"}, valori, If(idcliente, 0))
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

@@ -67,12 +67,6 @@ Namespace ICSharpCode.TextEditor.Document
             End Get
         End Property
 
-        Public ReadOnly Property TotalNumberOfLines As Integer
-            Get
-                Return LineSegmentCollection.Count
-            End Get
-        End Property
-
         Public Function GetLineSegment(lineNumber As Integer) As LineSegment
             Return LineSegmentCollection(lineNumber)
         End Function
