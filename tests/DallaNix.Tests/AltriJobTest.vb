@@ -291,7 +291,7 @@ Public Class AltriJobTest
                     End Sub))
             a.Main.tbtncreaaltrauscita.PerformClick()
             Assert.Equal(2, d.Messaggi.Where(Function(m) m = "Importo,data e almeno uno dei dati identificativi sono obbligatori").Count)
-            Assert.Equal(50.5D, CDec(a.Valore("select ImportoTotaleDocumento from tbl_altre_uscite where Denominazione='Fornitore Uno' and PartitaIvaPre='IT' and PartitaIva='01234567893' and saldata and DataRif='" & Anno & "-03-03'")))
+            Assert.Equal(50.5D, CDec(a.Valore("select ImportoTotaleDocumento from tbl_altre_uscite where Denominazione='Fornitore Uno' and PartitaIvaPre='IT' and PartitaIva='01234567893' and saldata and DataRif=@p0", Anno & "-03-03")))
             ' The list is read again when the node is selected.
             Seleziona(a, "ndAUPagate")
             Assert.Equal(1, a.Main.lstAltreUscite.VirtualListSize)

@@ -49,10 +49,18 @@ Public Class Archivio
         Main.carica()
     End Sub
 
-    ''' <summary>A value of the archive's database, read with the program's own data access.</summary>
-    Public Function Valore(sql As String) As Object
-        Return DallaNix.clsmain.getSqlValue(sql, Nothing)
+    ''' <summary>
+    ''' A value of the archive's database, read with the program's own data access; the values
+    ''' given are @p0, @p1 ... of the query.
+    ''' </summary>
+    Public Function Valore(sql As String, ParamArray valori() As Object) As Object
+        Return DallaNix.clsmain.getSqlValueParam(sql, Nothing, valori)
     End Function
+
+    ''' <summary>Runs a statement on the archive's database, as Valore reads.</summary>
+    Friend Shared Sub Sql(testo As String, ParamArray valori() As Object)
+        DallaNix.clsmain.execsqlParam(testo, Nothing, valori)
+    End Sub
 
     Public Function Percorso(cartellaArchivio As String) As String
         Return DallaNix.clsmain.getUserPath(cartellaArchivio)

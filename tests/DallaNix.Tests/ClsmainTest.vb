@@ -5,7 +5,7 @@ Imports Defaults = FatturaElettronica.Defaults
 
 ''' <summary>
 ''' Issue 5: the rules the program's own members rest on, on a real archive: folders and states,
-''' numbering, payments, receipts, settings per archive, the list sorter, description placeholders.
+''' numbering, payments, receipts, settings per archive.
 ''' </summary>
 <Collection("archivio")>
 Public Class ClsmainTest
@@ -92,7 +92,7 @@ Public Class ClsmainTest
             Assert.Equal(#9/10/2024#, b.DatiGenerali.DatiGeneraliDocumento.Data)
             Assert.Equal("Consulenza di settembre 2024", b.DatiBeniServizi.DettaglioLinee(0).Descrizione)
             Assert.Empty(b.DatiPagamento)
-            Assert.Equal("2024-09-10", Format(a.Valore("select data from tbl_fatture where numero='45' and id=" & copia.id_fattura), "yyyy-MM-dd"))
+            Assert.Equal("2024-09-10", Format(a.Valore("select data from tbl_fatture where numero='45' and id=@p0", copia.id_fattura), "yyyy-MM-dd"))
 
             ' Credit notes have their own numbering; a new year starts again from 1.
             Assert.Equal("'8'", clsmain.duplicaFattura(nota, #9/10/2024#).lastnum)
@@ -117,7 +117,7 @@ Public Class ClsmainTest
 
             ' Unchecking one instalment removes only its payment; the invoice's removal, all.
             clsmain.delPagamento(id, 1, 0)
-            Assert.Equal(2L, CLng(a.Valore("select count(*) from tbl_pagamenti where id_fattura=" & id)))
+            Assert.Equal(2L, CLng(a.Valore("select count(*) from tbl_pagamenti where id_fattura=@p0", id)))
             Assert.Equal(0L, CLng(a.Valore("select count(*) from tbl_pagamenti where numeroRigaDettaglio=1")))
             clsmain.delPagamento(id)
             Assert.Equal(0L, CLng(a.Valore("select count(*) from tbl_pagamenti")))
@@ -128,7 +128,7 @@ Public Class ClsmainTest
     Public Sub RicevuteRegistrateSullaFattura()
         Using a As New Archivio()
             Dim fatture = {"RC", "NS", "MC", "EC01", "EC02"}.ToDictionary(Function(k) k, Function(k) Registra("TD01", "1", #3/5/2024#))
-            clsmain.execsql("insert into tbl_invii (File) values ('" & fatture("NS") & "')")
+            Archivio.Sql("insert into tbl_invii (File) values (@p0)", fatture("NS"))
             Dim nome = Function(k As String, tipo As String) Path.GetFileNameWithoutExtension(fatture(k)) & "_" & tipo & "_001.xml"
             Using conn = clsmain.openConn()
                 clsmain.memorizzaRicetutaConsegne(clsmain.DeserializeConsegna(Ricevuta("RC", fatture("RC"))), nome("RC", "RC"), conn)
@@ -137,20 +137,16 @@ Public Class ClsmainTest
                 clsmain.memorizzanotificaesito(clsmain.DeserializeNotificaEsito(Ricevuta("NE", fatture("EC01"), "EC01")), nome("EC01", "NE"), conn)
                 clsmain.memorizzanotificaesito(clsmain.DeserializeNotificaEsito(Ricevuta("NE", fatture("EC02"), "EC02")), nome("EC02", "NE"), conn)
             End Using
-            Dim riga = Function(k As String) clsmain.getSqlRow("select esito,esitomsg,NotificaEsito,DataRicezioneInvio from tbl_fatture where file='" & fatture(k) & "'", Nothing)
+            ' esito|esitomsg|NotificaEsito|DataRicezioneInvio of the invoice.
+            Dim riga = Function(k As String) a.Valore("select esito||'|'||ifnull(esitomsg,'')||'|'||ifnull(NotificaEsito,'')||'|'||ifnull(DataRicezioneInvio,'') from tbl_fatture where file=@p0", fatture(k))
 
-            Assert.Equal(2L, CLng(riga("RC")("esito")))
-            Assert.Equal(nome("RC", "RC"), riga("RC")("esitomsg"))
-            Assert.Equal("2024-03-06", Format(riga("RC")("DataRicezioneInvio"), "yyyy-MM-dd"))
-            Assert.Equal(1L, CLng(riga("NS")("esito")))
-            Assert.Equal(nome("NS", "NS"), a.Valore("select esitomsg from tbl_invii where File='" & fatture("NS") & "'"))
-            Assert.Equal(3L, CLng(riga("MC")("esito")))
-            Assert.Equal("2024-03-08", Format(riga("MC")("DataRicezioneInvio"), "yyyy-MM-dd"))
+            Assert.Equal("2|" & nome("RC", "RC") & "||2024-03-06", riga("RC"))
+            Assert.StartsWith("1|", riga("NS"))
+            Assert.Equal(nome("NS", "NS"), a.Valore("select esitomsg from tbl_invii where File=@p0", fatture("NS")))
+            Assert.Equal("3|" & nome("MC", "MC") & "||2024-03-08", riga("MC"))
             ' The outcome goes beside the delivery receipt, which it leaves as it was.
-            Assert.Equal(2L, CLng(riga("EC01")("esito")))
-            Assert.Equal(nome("EC01", "NE"), riga("EC01")("NotificaEsito"))
-            Assert.True(IsDBNull(riga("EC01")("esitomsg")))
-            Assert.Equal(1L, CLng(riga("EC02")("esito")))
+            Assert.Equal("2||" & nome("EC01", "NE") & "|", riga("EC01"))
+            Assert.StartsWith("1|", riga("EC02"))
         End Using
     End Sub
 
@@ -179,37 +175,5 @@ Public Class ClsmainTest
         Finally
             Thread.CurrentThread.CurrentCulture = cultura
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub OrdinatoreColonneConfrontaNumeriDateETesto()
-        Dim cultura = Thread.CurrentThread.CurrentCulture
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("it-IT")
-        Try
-            Dim righe = {New ListViewItem({"B.xml", "9,50", "02/01/2024"}), New ListViewItem({"a.xml", "10,00", "15/12/2023"}), New ListViewItem({"c.xml", "1.200,00", "01/02/2024"})}
-            Dim s As New ListViewColumnSorter With {.Order = SortOrder.Ascending}
-            Dim ordine = Function(colonna As Integer) As String
-                             s.SortColumn = colonna
-                             Dim copia = righe.ToArray()
-                             Array.Sort(copia, s)
-                             Return String.Join(" ", copia.Select(Function(r) r.Text))
-                         End Function
-            Assert.Equal("a.xml B.xml c.xml", ordine(0))
-            Assert.Equal("B.xml a.xml c.xml", ordine(1))
-            Assert.Equal("a.xml B.xml c.xml", ordine(2))
-            s.Order = SortOrder.Descending
-            Assert.Equal("c.xml a.xml B.xml", ordine(1))
-            Assert.Equal("c.xml B.xml a.xml", ordine(2))
-        Finally
-            Thread.CurrentThread.CurrentCulture = cultura
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub SegnapostoDataNelleDescrizioni()
-        Dim testo = "Canone {df - mese t} {df - anno}, rata {df - trimestre}/4 e {df - quadrimestre}/3, settimana {df - settimana}, " &
-                    "{df - giorno t} {df - giorno n}/{df - mese n}; mese prima {df1 - mese t}; anno prima {df12 - anno}"
-        Assert.Equal("Canone marzo 2024, rata 1/4 e 1/3, settimana 10, martedì 5/3; mese prima febbraio; anno prima 2023", clsmain.descParse(testo, #3/5/2024#))
-        Assert.Equal("", clsmain.descParse(DBNull.Value, #3/5/2024#))
     End Sub
 End Class

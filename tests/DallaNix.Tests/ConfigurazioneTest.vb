@@ -6,26 +6,9 @@
 <Collection("archivio")>
 Public Class ConfigurazioneTest
 
-    ''' <summary>
-    ''' Runs the steps on the modal form once Dialoghi's handler has returned and the form has been
-    ''' painted (under Mono a timer does not tick again inside its own Tick, so message boxes opened
-    ''' there could not be answered). An error is recorded among the messages and closes the form.
-    ''' </summary>
-    Private Shared Sub Dopo(d As Dialoghi, f As Form, passi As Action)
-        f.BeginInvoke(Sub()
-                          Application.DoEvents()
-                          Try
-                              passi()
-                          Catch ex As Exception
-                              d.Messaggi.Add(ex.ToString())
-                              f.Close()
-                          End Try
-                      End Sub)
-    End Sub
-
     ''' <summary>Opens File > Configurazione, runs the steps, then Fine on the last tab.</summary>
     Private Shared Sub Configura(a As Archivio, d As Dialoghi, passi As Action(Of DallaNix.frmConfigurazione))
-        d.Gestisci(Of DallaNix.frmConfigurazione)(Sub(f) Dopo(d, f,
+        d.Gestisci(Of DallaNix.frmConfigurazione)(Sub(f) TabelleTest.Dopo(d, f,
             Sub()
                 passi(f)
                 While f.btnAvanti.Visible
@@ -90,7 +73,7 @@ Public Class ConfigurazioneTest
                 archivi.list.Add(New DallaNix.clsArchivio With {.nome = "uno", .path = a.Cartella, .predefino = True})
                 archivi.list.Add(New DallaNix.clsArchivio With {.nome = "due", .path = secondo})
                 DallaNix.My.Settings.NODBArchivi = Newtonsoft.Json.JsonConvert.SerializeObject(archivi)
-                d.Gestisci(Of DallaNix.frmGestioneArchiviList)(Sub(f) Dopo(d, f,
+                d.Gestisci(Of DallaNix.frmGestioneArchiviList)(Sub(f) TabelleTest.Dopo(d, f,
                     Sub()
                         f.lstArchivi.Items.Cast(Of ListViewItem).First(Function(i) i.Tag = secondo).Selected = True
                         f.btnAvanti.PerformClick()

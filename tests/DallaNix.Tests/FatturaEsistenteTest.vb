@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports DallaNix
 Imports FatturaElettronica.Ordinaria
 Imports FatturaElettronica.Ordinaria.FatturaElettronicaBody
@@ -56,11 +55,7 @@ Public Class FatturaEsistenteTest
         clsmain.writefile(file, f)
         clsmain.fatturestoredata(f, file, ricevuta, Nothing)
         If Not ricevuta Then
-            Using conn = clsmain.openConn(), cmd As New SQLiteCommand("update tbl_fatture set esito=@e where file=@f", conn)
-                cmd.Parameters.AddWithValue("@e", esito)
-                cmd.Parameters.AddWithValue("@f", Path.GetFileName(file))
-                cmd.ExecuteNonQuery()
-            End Using
+            Archivio.Sql("update tbl_fatture set esito=@p0 where file=@p1", esito, Path.GetFileName(file))
         End If
         Return Path.GetFileName(file)
     End Function
@@ -73,12 +68,6 @@ Public Class FatturaEsistenteTest
         l.SelectedIndices.Clear()
         l.SelectedIndices.Add(Enumerable.Range(0, l.VirtualListSize).First(Function(i) l.Items(i).Text = file))
     End Sub
-
-    Private Function Elenco(a As Archivio, nodo As String) As List(Of String)
-        a.Main.tw.SelectedNode = a.Main.tw.Nodes.Find(nodo, True)(0)
-        Dim l = a.Main.lstfatture
-        Return Enumerable.Range(0, l.VirtualListSize).Select(Function(i) l.Items(i).Text).ToList()
-    End Function
 
     <Fact>
     Public Sub VisualizzaMostraNumeroETotale()
@@ -107,7 +96,7 @@ Public Class FatturaEsistenteTest
             Assert.Equal(html, esporta)
             ' The attachment is written to temp to be opened (opening it needs the desktop: under Mono it fails with a message).
             Assert.Equal("nota", IO.File.ReadAllText(Directory.GetFiles(a.Percorso("temp"), "*-nota.txt").Single()))
-            Assert.True(CBool(a.Valore("select letto from tbl_fatture where file='" & file & "'")))
+            Assert.True(CBool(a.Valore("select letto from tbl_fatture where file=@p0", file)))
         End Using
     End Sub
 
@@ -124,8 +113,8 @@ Public Class FatturaEsistenteTest
                                                End Sub)
             a.Main.tsmDuplica.PerformClick()
             Assert.Equal("43", numero)
-            Assert.Equal(1L, CLng(a.Valore("select count(*) from tbl_fatture where numero='43' and data='" & Format(Today, "yyyy-MM-dd") & "'")))
-            Assert.Equal(3, Elenco(a, "ndDaInviare").Count)
+            Assert.Equal(1L, CLng(a.Valore("select count(*) from tbl_fatture where numero='43' and data=@p0", Format(Today, "yyyy-MM-dd"))))
+            Assert.Equal(3, FatturaTest.Elenco(a, "ndDaInviare").Count)
         End Using
     End Sub
 
@@ -141,8 +130,8 @@ Public Class FatturaEsistenteTest
             a.Main.SpostaToolStripMenuItem.PerformClick()
             Assert.False(IO.File.Exists(a.Percorso("da inviare") & file))
             Assert.True(IO.File.Exists(a.Percorso("inviate") & file))
-            Assert.Empty(Elenco(a, "ndDaInviare"))
-            Assert.Equal({file}, Elenco(a, "ndErrori"))
+            Assert.Empty(FatturaTest.Elenco(a, "ndDaInviare"))
+            Assert.Equal({file}, FatturaTest.Elenco(a, "ndErrori"))
         End Using
     End Sub
 
@@ -170,7 +159,7 @@ Public Class FatturaEsistenteTest
                                                            For riga = 0 To 1
                                                                d.Gestisci(Of frmRegPagamenti)(Sub(r) r.btnSalva.PerformClick())
                                                                g.dgDettagliPagamenti.Rows(riga).Cells(4).Value = True
-                                                               saldate.Add(CBool(a.Valore("select saldata from tbl_fatture where file='" & file & "'")))
+                                                               saldate.Add(CBool(a.Valore("select saldata from tbl_fatture where file=@p0", file)))
                                                            Next
                                                            g.btnSalva.PerformClick()
                                                            v.Close()
@@ -178,8 +167,8 @@ Public Class FatturaEsistenteTest
             a.Main.tbtnVisualizza.PerformClick()
             Assert.Equal({False, True}, saldate)
             Assert.Equal(2L, CLng(a.Valore("select count(*) from tbl_pagamenti where Uscita=61")))
-            Assert.Empty(Elenco(a, "ndDaPagare"))
-            Assert.Equal({file}, Elenco(a, "ndPagate"))
+            Assert.Empty(FatturaTest.Elenco(a, "ndDaPagare"))
+            Assert.Equal({file}, FatturaTest.Elenco(a, "ndPagate"))
         End Using
     End Sub
 
@@ -195,7 +184,7 @@ Public Class FatturaEsistenteTest
                                          v.Close()
                                      End Sub)
             a.Main.tbtnVisualizza.PerformClick()
-            Assert.Equal(1L, CLng(a.Valore("select RinnovaOgni from tbl_fatture where file='" & file & "'")))
+            Assert.Equal(1L, CLng(a.Valore("select RinnovaOgni from tbl_fatture where file=@p0", file)))
             a.Main.tw.SelectedNode = a.Main.tw.Nodes.Find("ndstatistiche", True)(0)
             Dim g = a.Main.Statistiche1.dgDaRinnovare
             g.Rows(0).Selected = True
@@ -236,7 +225,7 @@ Public Class FatturaEsistenteTest
             Assert.Equal(2, d.Messaggi.Count)
             Assert.True(rossa)
             Assert.Contains("<Numero>10</Numero>", IO.File.ReadAllText(a.Percorso("da inviare") & file))
-            Assert.True(CBool(a.Valore("select editedWeditor from tbl_fatture where file='" & file & "'")))
+            Assert.True(CBool(a.Valore("select editedWeditor from tbl_fatture where file=@p0", file)))
         End Using
     End Sub
 End Class

@@ -120,7 +120,7 @@ Public Class FatturaTest
 
     Private Shared Sub MetodoPagamento(f As frmFatturaOrdinaria, nome As String)
         Sezione(f, "pnlMetodoPagamento")
-        f.ddmetodopag.SelectedValue = clsmain.getSqlValue("select id from tbl_metodi_pagamento where nome_pagamento='" & nome & "'", Nothing)
+        f.ddmetodopag.SelectedIndex = f.ddmetodopag.FindStringExact(nome)
     End Sub
 
     ''' <summary>Avanti through the ticked sections; on the last one it saves.</summary>
@@ -132,7 +132,7 @@ Public Class FatturaTest
     End Sub
 
     ''' <summary>The files of the list under the tree node.</summary>
-    Private Shared Function Elenco(a As Archivio, nodo As String) As List(Of String)
+    Friend Shared Function Elenco(a As Archivio, nodo As String) As List(Of String)
         a.Main.tw.SelectedNode = a.Main.tw.Nodes.Find(nodo, True)(0)
         Dim l = a.Main.lstfatture
         Return Enumerable.Range(0, l.VirtualListSize).Select(Function(i) l.Items(i).Text).ToList()
@@ -250,7 +250,7 @@ Public Class FatturaTest
             Assert.Equal("1 " & Today.ToString("yyyy-MM-dd"), generali.DatiFattureCollegate.Single().IdDocumento & " " & CDate(generali.DatiFattureCollegate.Single().Data).ToString("yyyy-MM-dd"))
             ' The customer of the invoice.
             Assert.Equal("12345678903 Rossi Mario Srl", nota.FatturaElettronicaHeader.CessionarioCommittente.DatiAnagrafici.IdFiscaleIVA.IdCodice & " " & nota.FatturaElettronicaHeader.CessionarioCommittente.DatiAnagrafici.Anagrafica.Denominazione)
-            Assert.Equal("TD04|122", a.Valore("select Tipo||'|'||ImportoTotaleDocumento from tbl_fatture where file='" & file & "'"))
+            Assert.Equal("TD04|122", a.Valore("select Tipo||'|'||ImportoTotaleDocumento from tbl_fatture where file=@p0", file))
         End Using
     End Sub
 

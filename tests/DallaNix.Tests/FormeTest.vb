@@ -55,7 +55,7 @@ Public Class FormeTest
             Assert.Equal("€ " & Format(112.08D, "#,##0.00"), totale)
             Assert.Equal(1, a.Main.lstfatture.VirtualListSize)
             Dim file = a.Main.lstfatture.Items(0).Text
-            Assert.Equal("TD07|S1|112.08|Bar Centrale", a.Valore("select Tipo||'|'||numero||'|'||ImportoTotaleDocumento||'|'||CCDenominazione from tbl_fatture where file='" & file & "'"))
+            Assert.Equal("TD07|S1|112.08|Bar Centrale", a.Valore("select Tipo||'|'||numero||'|'||ImportoTotaleDocumento||'|'||CCDenominazione from tbl_fatture where file=@p0", file))
             Dim letta = clsmain.readFatturaElettronicaSemplificata(a.Percorso("da inviare") & file, False)
             Assert.Equal({"Pranzo di lavoro", "Giornale"}, letta.FatturaElettronicaBody(0).DatiBeniServizi.Select(Function(r) r.Descrizione))
             Assert.Equal("Ditta Prova Srl", letta.FatturaElettronicaHeader.CedentePrestatore.Denominazione)
@@ -71,7 +71,7 @@ Public Class FormeTest
             End Sub)
             Assert.Equal(2, righe)
             Assert.Equal("Pranzo di lavoro", clsmain.readFatturaElettronicaSemplificata(a.Percorso("da inviare") & file, False).FatturaElettronicaBody(0).DatiBeniServizi.Single().Descrizione)
-            Assert.Equal(110D, CDec(a.Valore("select ImportoTotaleDocumento from tbl_fatture where file='" & file & "'")))
+            Assert.Equal(110D, CDec(a.Valore("select ImportoTotaleDocumento from tbl_fatture where file=@p0", file)))
             Assert.Equal(1L, CLng(a.Valore("select count(*) from tbl_fatture")))
         End Using
     End Sub

@@ -26,18 +26,9 @@ Public Class MainTest
         DallaNix.My.Settings.Save()
     End Sub
 
-    Private Shared Sub Sql(testo As String, ParamArray valori() As Object)
-        Using conn = DallaNix.clsmain.openConn(), cmd As New SQLiteCommand(testo, conn)
-            For i = 0 To valori.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, If(valori(i), DBNull.Value))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     ''' <summary>An invoice row with the columns the list and the counts read.</summary>
     Private Shared Sub Fattura(file As String, numero As String, data As Date, importo As Decimal, direzione As Boolean, Optional esito As Object = Nothing)
-        Sql("insert into tbl_fatture (File,numero,Tipo,data,ImportoTotaleDocumento,CCDenominazione,anno,mese,piva,cdf,direzione,esito,saldata,letto) values (@p0,@p1,'TD01',@p2,@p3,'Rossi Srl',@p4,@p5,'01234567890','',@p6,@p7,0,0)",
+        Archivio.Sql("insert into tbl_fatture (File,numero,Tipo,data,ImportoTotaleDocumento,CCDenominazione,anno,mese,piva,cdf,direzione,esito,saldata,letto) values (@p0,@p1,'TD01',@p2,@p3,'Rossi Srl',@p4,@p5,'01234567890','',@p6,@p7,0,0)",
             file, numero, data.ToString("yyyy-MM-dd"), importo, data.Year, data.Month, direzione, esito)
     End Sub
 
@@ -206,10 +197,10 @@ Public Class MainTest
     <Fact>
     Public Sub AltreUsciteEStoricoInviiConConteggi()
         Using a As New Archivio()
-            Sql("insert into tbl_altre_uscite (Denominazione,NumeroRif,DataRif,ImportoTotaleDocumento,Descrizione,Saldata) values (@p0,@p1,@p2,@p3,@p4,0)", "Enel", "A1", "2023-02-01", 50.5D, "Luce")
-            Sql("insert into tbl_invii (File,DataInvio) values (@p0,@p1)", "IT01234567890_1.zip", "2023-02-02")
+            Archivio.Sql("insert into tbl_altre_uscite (Denominazione,NumeroRif,DataRif,ImportoTotaleDocumento,Descrizione,Saldata) values (@p0,@p1,@p2,@p3,@p4,0)", "Enel", "A1", "2023-02-01", 50.5D, "Luce")
+            Archivio.Sql("insert into tbl_invii (File,DataInvio) values (@p0,@p1)", "IT01234567890_1.zip", "2023-02-02")
             Fattura("IT01234567890_00001.xml", "1", New Date(2023, 3, 15), 10D, False, 0)
-            Sql("update tbl_fatture set id_invio=1")
+            Archivio.Sql("update tbl_fatture set id_invio=1")
             a.Main.refeshthree()
             Assert.Equal("Altre Uscite (1)", Nodo(a, "ndAU").Text)
             Assert.Equal("Pagate", Nodo(a, "ndAUPagate").Text)

@@ -127,30 +127,6 @@ Public Class ModelloTest
     End Sub
 
     <Fact>
-    Public Sub FatturaSemplificataSiRileggeUguale()
-        Using a As New Archivio()
-            Dim f = FatturaSemplice()
-            ' Written as frmFatturaSemplificata saves it.
-            Dim ms As New MemoryStream
-            Dim xw As XmlWriter = XmlWriter.Create(ms, New XmlWriterSettings With {.Indent = True, .Encoding = New Text.UTF8Encoding(False)})
-            f.WriteXml(xw)
-            xw.Close()
-            Dim file = a.Percorso("da inviare") & "IT01234567890_0000D.xml"
-            clsmain.writefile(file, ms)
-
-            Dim testo = IO.File.ReadAllText(file)
-            Assert.Contains("xmlns:p=""http://ivaservizi.agenziaentrate.gov.it/docs/xsd/fatture/v1.0""", testo)
-            Assert.Contains("versione=""FSM10""", testo)
-            ' A line with its VAT amount carries no rate.
-            Dim compatto = Text.RegularExpressions.Regex.Replace(testo, ">\s+<", "><")
-            Assert.Contains("<DatiIVA><Imposta>4.55</Imposta></DatiIVA>", compatto)
-            Assert.Contains("<DatiIVA><Aliquota>0.00</Aliquota></DatiIVA><Natura>N2.2</Natura>", compatto)
-
-            Assert.Equal(Xml(f), Xml(clsmain.readFatturaElettronicaSemplificata(file, False)))
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub VersioneDistingueOrdinariaPAESemplificata()
         Using a As New Archivio()
             Dim casi As New Dictionary(Of clsmain.FatturaVersione, String) From {

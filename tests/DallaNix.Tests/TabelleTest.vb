@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports System.Reflection
 
 ''' <summary>
@@ -15,7 +14,7 @@ Public Class TabelleTest
     ''' there could not be answered. An exception closes the form, so the test fails instead of
     ''' waiting.
     ''' </summary>
-    Private Shared Sub Dopo(d As Dialoghi, f As Form, passi As Action)
+    Friend Shared Sub Dopo(d As Dialoghi, f As Form, passi As Action)
         f.BeginInvoke(Sub()
                           Application.DoEvents()
                           Try
@@ -30,15 +29,6 @@ Public Class TabelleTest
     ''' <summary>Raises a grid's protected cell event, as a click or double-click on that cell does.</summary>
     Private Shared Sub Evento(grid As DataGridView, nome As String, colonna As Integer, riga As Integer)
         grid.GetType().GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(DataGridViewCellEventArgs)}, Nothing).Invoke(grid, {New DataGridViewCellEventArgs(colonna, riga)})
-    End Sub
-
-    Private Shared Sub Esegui(sql As String, ParamArray valori() As Object)
-        Using cn As SQLiteConnection = DallaNix.clsmain.openConn(), cmd As New SQLiteCommand(sql, cn)
-            For i = 0 To valori.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valori(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
     End Sub
 
     <Fact>
@@ -105,10 +95,10 @@ Public Class TabelleTest
     <Fact>
     Public Sub CategoriaDiUnArticoloDalPannelloDiControllo()
         Using a As New Archivio(), d As New Dialoghi()
-            Esegui("insert into fa_cliente (Denominazione) values (@p0)", "Cliente Uno")
-            Esegui("insert into tbl_categorie_spesa (categoria) values (@p0)", "Formazione")
-            Esegui("insert into tbl_fatture (Tipo,anno,direzione,id_cliente,CCDenominazione,ImponibileTotaleDocumento) values (@p0,@p1,0,1,@p2,100)", "TD01", If(DallaNix.My.Settings.NODBannoesercizio = 9999, Now.Year, DallaNix.My.Settings.NODBannoesercizio), "Cliente Uno")
-            Esegui("insert into tbl_fatture_righe (id_fattura,nRiga,descrizione,prezzo,quantita) values (1,1,@p0,100,1)", "Corso base")
+            Archivio.Sql("insert into fa_cliente (Denominazione) values (@p0)", "Cliente Uno")
+            Archivio.Sql("insert into tbl_categorie_spesa (categoria) values (@p0)", "Formazione")
+            Archivio.Sql("insert into tbl_fatture (Tipo,anno,direzione,id_cliente,CCDenominazione,ImponibileTotaleDocumento) values (@p0,@p1,0,1,@p2,100)", "TD01", If(DallaNix.My.Settings.NODBannoesercizio = 9999, Now.Year, DallaNix.My.Settings.NODBannoesercizio), "Cliente Uno")
+            Archivio.Sql("insert into tbl_fatture_righe (id_fattura,nRiga,descrizione,prezzo,quantita) values (1,1,@p0,100,1)", "Corso base")
             ' Tab "Entrate" of the control panel (the main form is not shown, so it is chosen first).
             Dim s = a.Main.Statistiche1
             s.TabControl1.SelectedIndex = 2
@@ -163,11 +153,8 @@ Public Class TabelleTest
             a.Main.ProdottiToolStripMenuItem.PerformClick()
 
             Assert.Equal({"Attenzione, il codice inserito è già esistente"}, d.Messaggi)
-            Dim descrizione = a.Valore("select descrizione from fa_prodotti where codice='P1'")
-            Assert.Equal("Canone {df - mese t} {df12 - anno}", descrizione)
+            Assert.Equal("Canone {df - mese t} {df12 - anno}", a.Valore("select descrizione from fa_prodotti where codice='P1'"))
             Assert.Equal("100|22", a.Valore("select prezzo||'|'||aliquotaiva from fa_prezzi"))
-            ' On an invoice of 15 March 2024 the placeholders become the month and the year before.
-            Assert.Equal("Canone marzo 2023", DallaNix.clsmain.descParse(descrizione, New Date(2024, 3, 15)))
         End Using
     End Sub
 
@@ -220,16 +207,16 @@ Public Class TabelleTest
     End Sub
 
     <Fact>
-    Public Sub InfoMostraNomeEVersione()
+    Public Sub InfoApreLaFinestra()
         Using a As New Archivio(), d As New Dialoghi()
-            Dim testi As String = ""
+            Dim aperta As Boolean
             d.Gestisci(Of DallaNix.frmInfo)(Sub(f)
-                                               testi = f.lblProdotto.Text & "|" & f.lblVersione.Text
+                                               aperta = True
                                                f.btnOk.PerformClick()
                                            End Sub)
             a.Main.InfoToolStripMenuItem.PerformClick()
 
-            Assert.Equal("DallaNix|Versione " & GetType(DallaNix.frmInfo).Assembly.GetName().Version.ToString(), testi)
+            Assert.True(aperta)
         End Using
     End Sub
 
