@@ -242,6 +242,15 @@ Partial Public Class clsmain
         ' picker's own date.
         Dim b As New Binding(propertyName, If(dataMember.Contains("."), BindingSource.DataSource, BindingSource), dataMember, formattingEnabled, DataSourceUpdateMode.OnPropertyChanged, nullValue) With {.DataSourceNullValue = Nothing}
         If propertyName = "Value" Then AddHandler b.Format, Sub(s, e) If IsNothing(e.Value) Then e.Value = CType(control, DateTimePicker).Value
+        ' A text that does not parse (an amount "1." or "12,5x") keeps the value the object holds,
+        ' as on .NET; Mono's binding would throw out of the message loop.
+        If propertyName = "Text" Then AddHandler b.Parse, Sub(s, e)
+                                                           Try
+                                                               TypeDescriptor.GetConverter(e.DesiredType).ConvertFrom(e.Value)
+                                                           Catch ex As Exception
+                                                               e.Value = CallByName(b.BindingManagerBase.Current, b.BindingMemberInfo.BindingField, CallType.Get)
+                                                           End Try
+                                                       End Sub
         control.DataBindings.Add(b)
     End Sub
 
