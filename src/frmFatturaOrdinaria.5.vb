@@ -487,6 +487,8 @@ Partial Public Class frmFatturaOrdinaria
                 fbodyitem.DatiGenerali.DatiGeneraliDocumento.TipoDocumento = My.Settings.faTipoPredefinito
                 ' Setting the value in code does not raise SelectionChangeCommitted, which fires
                 ' only on user changes, so the handler is called by hand.
+                ' Under Mono the combo does not show the type set above yet: it is selected first.
+                ddtipodocumento.SelectedValue = My.Settings.faTipoPredefinito
                 ddtipodocumento_SelectionChangeCommitted(ddtipodocumento, Nothing)
             End If
         Else
