@@ -157,6 +157,8 @@ Partial Public Class frmFatturaOrdinaria
                                                 Dim n As Integer
                                                 n = DateTime.DaysInMonth(nd.Year, nd.Month)
                                                 Dim finemese As Date = New Date(nd.Year, nd.Month, n)
+                                                ' At the invoice's time of day, so that whole days are counted.
+                                                finemese = finemese.Add(nd.TimeOfDay)
                                                 rnew.GiorniTerminiPagamento = DateDiff(DateInterval.Day, fbodyitem.DatiGenerali.DatiGeneraliDocumento.Data, finemese)
                                             Case Else
                                                 Dim nd As Date
@@ -168,6 +170,8 @@ Partial Public Class frmFatturaOrdinaria
                                                 Dim n As Integer
                                                 n = DateTime.DaysInMonth(nd.Year, nd.Month)
                                                 Dim finemese As Date = New Date(nd.Year, nd.Month, n)
+                                                ' At the invoice's time of day, so that whole days are counted.
+                                                finemese = finemese.Add(nd.TimeOfDay)
                                                 rnew.GiorniTerminiPagamento = DateDiff(DateInterval.Day, fbodyitem.DatiGenerali.DatiGeneraliDocumento.Data, finemese)
                                         End Select
                                     Else
