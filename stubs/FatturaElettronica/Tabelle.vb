@@ -215,7 +215,30 @@ Namespace FatturaElettronica.Tabelle
                        "PLN|Zloty polacco;CZK|Corona ceca;HUF|Fiorino ungherese;RON|Leu romeno;BGN|Lev bulgaro;RSD|Dinaro serbo;ALL|Lek albanese;TRY|Lira turca;" &
                        "RUB|Rublo russo;UAH|Grivnia ucraina;INR|Rupia indiana;BRL|Real brasiliano;ARS|Peso argentino;CLP|Peso cileno;MXN|Peso messicano;ZAR|Rand sudafricano;" &
                        "HKD|Dollaro di Hong Kong;SGD|Dollaro di Singapore;KRW|Won sudcoreano;THB|Baht thailandese;IDR|Rupia indonesiana;MYR|Ringgit malese;PHP|Peso filippino;" &
-                       "AED|Dirham degli Emirati Arabi Uniti;SAR|Riyal saudita;ILS|Nuovo siclo israeliano;MAD|Dirham marocchino;EGP|Sterlina egiziana;TND|Dinaro tunisino")
+                       "AED|Dirham degli Emirati Arabi Uniti;SAR|Riyal saudita;ILS|Nuovo siclo israeliano;MAD|Dirham marocchino;EGP|Sterlina egiziana;TND|Dinaro tunisino;" &
+                       "AFN|Afghani afghano;AMD|Dram armeno;AOA|Kwanza angolano;AWG|Fiorino arubano;AZN|Manat azero;BAM|Marco convertibile della Bosnia-Erzegovina;" &
+                       "BBD|Dollaro di Barbados;BDT|Taka bengalese;BHD|Dinaro del Bahrein;BIF|Franco del Burundi;BMD|Dollaro delle Bermuda;BND|Dollaro del Brunei;" &
+                       "BOB|Boliviano;BOV|Mvdol boliviano;BSD|Dollaro delle Bahamas;BTN|Ngultrum del Bhutan;BWP|Pula del Botswana;BYN|Rublo bielorusso;BZD|Dollaro del Belize;" &
+                       "CDF|Franco congolese;CHE|Euro WIR;CHW|Franco WIR;CLF|Unidad de Fomento cilena;COP|Peso colombiano;COU|Unidad de Valor Real colombiana;" &
+                       "CRC|Colón costaricano;CUP|Peso cubano;CVE|Escudo capoverdiano;DJF|Franco gibutiano;DOP|Peso dominicano;DZD|Dinaro algerino;ERN|Nakfa eritreo;" &
+                       "ETB|Birr etiope;FJD|Dollaro delle Figi;FKP|Sterlina delle Falkland;GEL|Lari georgiano;GHS|Cedi ghanese;GIP|Sterlina di Gibilterra;GMD|Dalasi gambiano;" &
+                       "GNF|Franco guineano;GTQ|Quetzal guatemalteco;GYD|Dollaro della Guyana;HNL|Lempira honduregna;HTG|Gourde haitiano;IQD|Dinaro iracheno;" &
+                       "IRR|Rial iraniano;JMD|Dollaro giamaicano;JOD|Dinaro giordano;KES|Scellino keniota;KGS|Som kirghiso;KHR|Riel cambogiano;KMF|Franco delle Comore;" &
+                       "KPW|Won nordcoreano;KWD|Dinaro kuwaitiano;KYD|Dollaro delle Isole Cayman;KZT|Tenge kazako;LAK|Kip laotiano;LBP|Lira libanese;LKR|Rupia singalese;" &
+                       "LRD|Dollaro liberiano;LSL|Loti del Lesotho;LYD|Dinaro libico;MDL|Leu moldavo;MGA|Ariary malgascio;MKD|Denar macedone;MMK|Kyat birmano;" &
+                       "MNT|Tugrik mongolo;MOP|Pataca di Macao;MRU|Ouguiya mauritana;MUR|Rupia mauriziana;MVR|Rufiyaa delle Maldive;MWK|Kwacha malawiano;" &
+                       "MXV|Unidad de Inversión messicana;MZN|Metical mozambicano;NAD|Dollaro namibiano;NGN|Naira nigeriana;NIO|Córdoba nicaraguense;NPR|Rupia nepalese;" &
+                       "OMR|Rial dell'Oman;PAB|Balboa panamense;PEN|Sol peruviano;PGK|Kina della Papua Nuova Guinea;PKR|Rupia pakistana;PYG|Guaraní paraguaiano;" &
+                       "QAR|Riyal del Qatar;RWF|Franco ruandese;SBD|Dollaro delle Isole Salomone;SCR|Rupia delle Seychelles;SDG|Sterlina sudanese;SHP|Sterlina di Sant'Elena;" &
+                       "SLE|Leone della Sierra Leone;SOS|Scellino somalo;SRD|Dollaro surinamese;SSP|Sterlina sudsudanese;STN|Dobra di São Tomé e Príncipe;" &
+                       "SVC|Colón salvadoregno;SYP|Lira siriana;SZL|Lilangeni dello eSwatini;TJS|Somoni tagiko;TMT|Manat turkmeno;TOP|Pa'anga tongano;" &
+                       "TTD|Dollaro di Trinidad e Tobago;TWD|Nuovo dollaro taiwanese;TZS|Scellino tanzaniano;UGX|Scellino ugandese;USN|Dollaro USA (giorno successivo);" &
+                       "UYI|Peso uruguaiano in unità indicizzate;UYU|Peso uruguaiano;UYW|Unidad previsional uruguaiana;UZS|Som uzbeko;VED|Bolívar digitale venezuelano;" &
+                       "VES|Bolívar sovrano venezuelano;VND|Dong vietnamita;VUV|Vatu di Vanuatu;WST|Tala samoano;XAF|Franco CFA BEAC;XAG|Argento;XAU|Oro;" &
+                       "XBA|Unità composita europea (EURCO);XBB|Unità monetaria europea (UME-6);XBC|Unità di conto europea 9 (UCE-9);XBD|Unità di conto europea 17 (UCE-17);" &
+                       "XCD|Dollaro dei Caraibi orientali;XCG|Fiorino dei Caraibi;XDR|Diritti speciali di prelievo;XOF|Franco CFA BCEAO;XPD|Palladio;XPF|Franco CFP;" &
+                       "XPT|Platino;XSU|Sucre;XTS|Codice riservato alle prove;XUA|Unità di conto della Banca africana di sviluppo;XXX|Nessuna valuta;YER|Rial yemenita;" &
+                       "ZMW|Kwacha zambiano;ZWG|Oro dello Zimbabwe (ZiG)")
         End Sub
     End Class
 
