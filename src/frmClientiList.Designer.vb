@@ -90,7 +90,11 @@ Partial Class frmClientiList
         Me.gdv.BackgroundColor = System.Drawing.Color.AliceBlue
         Me.gdv.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.gdv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!)
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         Me.gdv.DefaultCellStyle = DataGridViewCellStyle2
         Me.gdv.Dock = System.Windows.Forms.DockStyle.Fill
         Me.gdv.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
