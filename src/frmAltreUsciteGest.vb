@@ -11,6 +11,13 @@ Public Class frmAltreUsciteGest
     ''' Written unquoted into the statement, so it is stored as SQL NULL. No code here changes it.
     ''' </summary>
     Private id_cliente As String = "NULL"
+    Private _idcategoria As Long
+
+    Private Sub frmAltreUsciteGest_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' Set once the form is shown, since under Mono the category control fills its list only
+        ' after this form's Load (as in frmClientigest).
+        If _idcategoria <> 0 Then DdCategorie1.ddCategoria.SelectedValue = _idcategoria
+    End Sub
 
     ''' <summary>
     ''' Fills the country list and the autocomplete lists, then loads the row for _id when it is not
@@ -66,7 +73,7 @@ Public Class frmAltreUsciteGest
                     txtData.Text = Format(row.Item("datarif"), "dd/MM/yyyy")
                 End If
                 If Not IsDBNull(row.Item("id_categoria")) Then
-                    DdCategorie1.value = row.Item("id_categoria")
+                    _idcategoria = row.Item("id_categoria")
 
                 End If
 

@@ -1,6 +1,7 @@
 Public Class frmCategoriaDettaglio
     Public _descrizione As String
     Public _id_cf As Long
+    Private _idcategoria As Long
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Close()
@@ -17,7 +18,13 @@ Public Class frmCategoriaDettaglio
 
         If Not (IsNothing(idcat)) AndAlso Not IsDBNull(idcat) Then
 
-            DdCategorie1.value = CStr(idcat)
+            _idcategoria = idcat
         End If
+    End Sub
+
+    Private Sub frmCategoriaDettaglio_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' Set once the form is shown, since under Mono the category control fills its list only
+        ' after this form's Load (as in frmClientigest).
+        If _idcategoria <> 0 Then DdCategorie1.ddCategoria.SelectedValue = _idcategoria
     End Sub
 End Class
