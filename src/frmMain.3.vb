@@ -400,7 +400,7 @@ Partial Public Class frmMain
             archivio.nome = "(predefinito)"
             archivio.path = ArchDefault
             My.Settings.NODBCurDirectory = ArchDefault
-            If Not IsNothing(My.Settings.CPDenominazione) Then
+            If Not String.IsNullOrEmpty(My.Settings.CPDenominazione) Then
                 archivio.nome = My.Settings.CPDenominazione
             End If
             archivio.predefino = True
