@@ -87,6 +87,8 @@ Partial Public Class clsmain
     ''' archive, as text written with the invariant culture.
     ''' </summary>
     Public Shared Sub MySettingsToDB()
+        ' No archive is open (Gestione archivi blanks the path it could not find): nothing to write to.
+        If My.Settings.NODBCurDirectory = "" Then Return
         Dim conn As SQLiteConnection = openConn()
         Using tr As SQLiteTransaction = conn.BeginTransaction()
             For Each p As SettingsProperty In My.Settings.Properties
