@@ -409,10 +409,10 @@ Public Class statistichenew
             Dim serieiva As New DataVisualization.Charting.Series
             Dim serieUscite As New DataVisualization.Charting.Series
 
-            Dim totaleiva As Long = 0
+            Dim totaleiva As Decimal = 0
 
-            ' mese numbers the quarter labels. contmese counts the rows returned by the query, not
-            ' calendar months.
+            ' mese is the quarter of the row's month, for the labels. contmese counts the rows
+            ' returned by the query, so that the next row can be read.
             Dim mese As Short = 1
             Dim contmese As Short = 1
             Dim aggiuntoinserie As Boolean
@@ -431,16 +431,15 @@ Public Class statistichenew
                             End If
 
                         End If
-                        ' A quarter point is emitted after every third returned row, and the
-                        ' running sum is then reset. With twelve monthly rows this gives four
-                        ' quarters.
-                        If contmese Mod 3 = 0 Then
+                        ' A quarter point is emitted at the last month of the quarter or when
+                        ' the next row is in another quarter, and the running sum is then reset.
+                        mese = (CInt(r.Item("mese")) + 2) \ 3
+                        If CInt(r.Item("mese")) Mod 3 = 0 OrElse (contmese < ds.Tables(0).Rows.Count AndAlso (CInt(ds.Tables(0).Rows(contmese).Item("mese")) + 2) \ 3 <> mese) Then
 
                             Dim pointa As New DataVisualization.Charting.DataPoint
                             pointa.Label = "€ " & Format(totaleiva, clsmain.formatFromDecimali)
                             pointa.YValues(0) = totaleiva
                             pointa.AxisLabel = mese & "° Trimestre"
-                            mese += 1
                             If totaleiva > 0 Then
                                 pointa.Color = Color.LightCoral
                             Else
@@ -511,8 +510,8 @@ Public Class statistichenew
                 contmese += 1
             Next
 
-            ' Rows left over after the last full group of three become one more quarter point. For
-            ' example, with rows for months 1 to 8, rows 7 and 8 are summed into "3° Trimestre".
+            ' The rows of a last quarter without its last month become one more quarter point. For
+            ' example, with rows for months 1 to 8, months 7 and 8 are summed into "3° Trimestre".
             ' That point keeps the series colour.
             If My.Settings.chartIvaTrimestrale And Not aggiuntoinserie Then
                 Dim pointa As New DataVisualization.Charting.DataPoint
