@@ -238,4 +238,8 @@ Partial Public Class frmConfigurazione
         If _autocompilanomeutente Then txtPECEmail.Text = txtEmailPec.Text
         If txtEmailPec.Text <> "" Then pnlParametriEmail.Visible = False
     End Sub
+
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        Process.Start("https://www.agenziaentrate.gov.it/portale/web/guest/schede/comunicazioni/fatture-e-corrispettivi")
+    End Sub
 End Class
