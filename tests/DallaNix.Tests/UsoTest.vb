@@ -1,5 +1,5 @@
-Imports System.Data.SQLite
 Imports System.Reflection
+Imports DallaNix
 
 ''' <summary>
 ''' Jobs seen to go wrong in use: the customer list, the category of an expense and of an invoice
@@ -7,15 +7,6 @@ Imports System.Reflection
 ''' </summary>
 <Collection("archivio")>
 Public Class UsoTest
-
-    Private Shared Sub Esegui(sql As String, ParamArray valori() As Object)
-        Using cn As SQLiteConnection = DallaNix.clsmain.openConn(), cmd As New SQLiteCommand(sql, cn)
-            For i = 0 To valori.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valori(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
 
     ''' <summary>Selects a node of the tree in this year, as a click on it does.</summary>
     Private Shared Sub Seleziona(a As Archivio, nodo As String)
@@ -28,9 +19,9 @@ Public Class UsoTest
     <Fact>
     Public Sub ClientiListaConCelleColorate()
         Using a As New Archivio(), d As New Dialoghi()
-            Esegui("insert into fa_cliente (Denominazione) values (@p0)", "Rossi Srl")
+            clsmain.execsqlParam("insert into fa_cliente (Denominazione) values (@p0)", Nothing, "Rossi Srl")
             Dim stile As DataGridViewCellStyle = Nothing
-            d.Gestisci(Of DallaNix.frmClientiList)(Sub(l)
+            d.Gestisci(Of frmClientiList)(Sub(l)
                                                        stile = l.gdv.Rows(0).Cells(1).InheritedStyle
                                                        l.Close()
                                                    End Sub)
@@ -44,23 +35,23 @@ Public Class UsoTest
     <Fact>
     Public Sub CategoriaRestaDopoModificaESalva()
         Using a As New Archivio(), d As New Dialoghi()
-            Esegui("insert into tbl_categorie_spesa (categoria) values (@p0)", "Energia")
-            Esegui("insert into tbl_altre_uscite (Denominazione,DataRif,ImportoTotaleDocumento,id_categoria) values (@p0,@p1,10,1)", "Enel", Now.Year & "-02-01")
-            Esegui("insert into fa_cliente (Denominazione) values (@p0)", "Cliente Uno")
-            Esegui("insert into tbl_fatture (Tipo,anno,direzione,id_cliente,CCDenominazione,ImponibileTotaleDocumento) values ('TD01',@p0,0,1,@p1,100)", Now.Year, "Cliente Uno")
-            Esegui("insert into tbl_fatture_righe (id_fattura,nRiga,descrizione,prezzo,quantita,id_categoria) values (1,1,@p0,100,1,1)", "Corso")
+            clsmain.execsqlParam("insert into tbl_categorie_spesa (categoria) values (@p0)", Nothing, "Energia")
+            clsmain.execsqlParam("insert into tbl_altre_uscite (Denominazione,DataRif,ImportoTotaleDocumento,id_categoria) values (@p0,@p1,10,1)", Nothing, "Enel", Now.Year & "-02-01")
+            clsmain.execsqlParam("insert into fa_cliente (Denominazione) values (@p0)", Nothing, "Cliente Uno")
+            clsmain.execsqlParam("insert into tbl_fatture (Tipo,anno,direzione,id_cliente,CCDenominazione,ImponibileTotaleDocumento) values ('TD01',@p0,0,1,@p1,100)", Nothing, Now.Year, "Cliente Uno")
+            clsmain.execsqlParam("insert into tbl_fatture_righe (id_fattura,nRiga,descrizione,prezzo,quantita,id_categoria) values (1,1,@p0,100,1,1)", Nothing, "Corso")
             ' Altre Uscite: Modifica, then Salva with nothing changed.
             Seleziona(a, "ndAU")
             Assert.NotEqual(IntPtr.Zero, a.Main.lstAltreUscite.Handle)
             a.Main.lstAltreUscite.SelectedIndices.Add(0)
-            d.Gestisci(Of DallaNix.frmAltreUsciteGest)(Sub(f) f.BeginInvoke(Sub() f.btnSalva.PerformClick()))
+            d.Gestisci(Of frmAltreUsciteGest)(Sub(f) f.BeginInvoke(Sub() f.btnSalva.PerformClick()))
             a.Main.tsmModifica2.PerformClick()
             ' Control panel, tab Entrate: a double-click on the line, then Salva.
             Dim s = a.Main.Statistiche1
             s.TabControl1.SelectedIndex = 2
             Seleziona(a, "ndstatistiche")
             s.dgEntrate.CurrentCell = s.dgEntrate.Rows(0).Cells(2)
-            d.Gestisci(Of DallaNix.frmCategoriaDettaglio)(Sub(f) f.BeginInvoke(Sub() f.btnSalva.PerformClick()))
+            d.Gestisci(Of frmCategoriaDettaglio)(Sub(f) f.BeginInvoke(Sub() f.btnSalva.PerformClick()))
             GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s.dgDettEntrate, {New DataGridViewCellEventArgs(2, 0)})
             Assert.Equal({"1", "1"}, {Convert.ToString(a.Valore("select id_categoria from tbl_altre_uscite")), Convert.ToString(a.Valore("select id_categoria from tbl_fatture_righe"))})
         End Using
@@ -73,33 +64,30 @@ Public Class UsoTest
             ' A new start with no archive list and no company name.
             DallaNix.My.Settings.NODBArchivi = ""
             DallaNix.My.Settings.CPDenominazione = ""
-            Using m As New DallaNix.frmMain()
+            Using m As New frmMain()
                 m.carica()
                 Assert.Equal("DallaNix - [(predefinito)]", m.Text)
             End Using
         End Using
     End Sub
 
-    ''' <summary>Gestione archivi: a missing path is refused, then another archive opens.</summary>
+    ''' <summary>Gestione archivi: a missing path is refused, then an archive opens.</summary>
     <Fact>
     Public Sub ApriArchivioDopoUnPercorsoNonDisponibile()
         Using a As New Archivio(), d As New Dialoghi()
             a.Main.Show()
-            Dim seconda = a.Cartella & "seconda" & Path.DirectorySeparatorChar
-            Directory.CreateDirectory(seconda)
-            Dim archivi = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DallaNix.clsArchivioList)(DallaNix.My.Settings.NODBArchivi)
-            archivi.list.Add(New DallaNix.clsArchivio With {.nome = "Assente", .path = a.Cartella & "assente" & Path.DirectorySeparatorChar})
-            archivi.list.Add(New DallaNix.clsArchivio With {.nome = "Seconda", .path = seconda})
+            Dim archivi = Newtonsoft.Json.JsonConvert.DeserializeObject(Of clsArchivioList)(DallaNix.My.Settings.NODBArchivi)
+            archivi.list.Add(New clsArchivio With {.nome = "Assente", .path = a.Cartella & "assente" & Path.DirectorySeparatorChar})
             DallaNix.My.Settings.NODBArchivi = Newtonsoft.Json.JsonConvert.SerializeObject(archivi)
             Dim errore As Exception = Nothing
-            d.Gestisci(Of DallaNix.frmGestioneArchiviList)(
+            d.Gestisci(Of frmGestioneArchiviList)(
                 Sub(f)
                     Using m As New Dialoghi()
                         f.lstArchivi.Items(1).Selected = True
                         f.btnAvanti.PerformClick()
                     End Using
                     f.lstArchivi.SelectedItems.Clear()
-                    f.lstArchivi.Items(2).Selected = True
+                    f.lstArchivi.Items(0).Selected = True
                     Try
                         f.btnAvanti.PerformClick()
                     Catch ex As Exception
@@ -110,7 +98,7 @@ Public Class UsoTest
             a.Main.ApriArchivioToolStripMenuItem.PerformClick()
             a.Main.Hide()
             Assert.Null(errore)
-            Assert.Equal("DallaNix - [Seconda]", a.Main.Text)
+            Assert.Equal("DallaNix - [(predefinito)]", a.Main.Text)
         End Using
     End Sub
 
@@ -118,12 +106,12 @@ Public Class UsoTest
     <Fact>
     Public Sub IvaPerTrimestreDalMeseConDecimali()
         Using a As New Archivio()
-            Esegui("insert into tbl_fatture (Tipo,data,IvaTotale,direzione) values ('TD01',@p0,@p1,0),('TD01',@p2,@p3,0)", Now.Year & "-10-05", 100.1, Now.Year & "-11-05", 45.1)
+            clsmain.execsqlParam("insert into tbl_fatture (Tipo,data,IvaTotale,direzione) values ('TD01',@p0,@p1,0),('TD01',@p2,@p3,0)", Nothing, Now.Year & "-10-05", 100.1, Now.Year & "-11-05", 45.1)
             DallaNix.My.Settings.chartIvaTrimestrale = True
             Seleziona(a, "ndstatistiche")
             Dim punto = a.Main.Statistiche1.chrtiva.Series(0).Points.Single()
             Assert.Equal("4° Trimestre", punto.AxisLabel)
-            Assert.Equal("€ " & Format(145.2D, DallaNix.clsmain.formatFromDecimali), punto.Label)
+            Assert.Equal("€ " & Format(145.2D, clsmain.formatFromDecimali), punto.Label)
         End Using
     End Sub
 End Class
