@@ -73,6 +73,7 @@ Public Class frmAltreUsciteGest
                     txtData.Text = Format(row.Item("datarif"), "dd/MM/yyyy")
                 End If
                 If Not IsDBNull(row.Item("id_categoria")) Then
+                    DdCategorie1.value = row.Item("id_categoria")
                     _idcategoria = row.Item("id_categoria")
 
                 End If

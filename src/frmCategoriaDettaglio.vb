@@ -18,6 +18,7 @@ Public Class frmCategoriaDettaglio
 
         If Not (IsNothing(idcat)) AndAlso Not IsDBNull(idcat) Then
 
+            DdCategorie1.value = CStr(idcat)
             _idcategoria = idcat
         End If
     End Sub

@@ -119,8 +119,8 @@ Public Class AltriJobTest
             Sub(f)
                 f.denominazione.Text = "Energia Spa"
                 f.txtnrif.Text = "B-12"
-                ' Day and month alike: the mask's date reads the same in any culture.
-                f.txtData.Text = "02/02/" & Anno
+                ' Typed as an Italian user does: 10 February.
+                f.txtData.Text = "10/02/" & Anno
                 f.txtimporto.Text = "80"
                 f.txtIVA.Text = "8"
                 f.btnSalva.PerformClick()
@@ -313,7 +313,7 @@ Public Class AltriJobTest
                     f.btnSalva.PerformClick()
                 End Sub)
             a.Main.tsmModifica2.PerformClick()
-            Assert.Equal("Energia Spa|B-12|02/02/" & Anno & "|True", letti)
+            Assert.Equal("Energia Spa|B-12|10/02/" & Anno & "|True", letti)
             Assert.Equal(95D, CDec(a.Valore("select ImportoTotaleDocumento from tbl_altre_uscite where saldata")))
             Assert.Equal(1L, CLng(a.Valore("select count(*) from tbl_altre_uscite")))
         End Using

@@ -160,7 +160,7 @@ Public Class FatturaTest
                 Cliente(f, "Rossi Mario Srl", "12345678903", "", "0000000")
                 Tipo(f, "TD01")
                 Riga(d, f, "Consulenza", "2", "100")
-                Riga(d, f, "Materiale", "1", "50.5")
+                Riga(d, f, "Materiale", "1", "50,5")
                 MetodoPagamento(f, "Riba 30 - 60 giorni F.M")
                 Avanti(f)
             End Sub)
