@@ -104,7 +104,7 @@ Public Class AltriJobTest
         t.Start()
     End Sub
 
-    Private Shared Sub Seleziona(a As Archivio, nodo As String)
+    Friend Shared Sub Seleziona(a As Archivio, nodo As String)
         DallaNix.My.Settings.NODBannoesercizio = Anno
         ' Selecting the node already selected raises nothing: the list is read again as a user
         ' clicking another node and back.

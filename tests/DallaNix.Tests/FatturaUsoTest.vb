@@ -1,7 +1,7 @@
 Imports DallaNix
 
 ''' <summary>
-''' Issue 18, points 1, 2, 8 and 11: the amount boxes, the number of a new invoice, the end-of-month
+''' The amount boxes, the number of a new invoice, the end-of-month
 ''' due dates and the currencies of frmFatturaOrdinaria, made from Crea Fattura of the main window.
 ''' </summary>
 <Collection("archivio")>

@@ -8,13 +8,6 @@ Imports DallaNix
 <Collection("archivio")>
 Public Class UsoTest
 
-    ''' <summary>Selects a node of the tree in this year, as a click on it does.</summary>
-    Private Shared Sub Seleziona(a As Archivio, nodo As String)
-        DallaNix.My.Settings.NODBannoesercizio = Now.Year
-        a.Main.tw.SelectedNode = Nothing
-        a.Main.tw.SelectedNode = a.Main.tw.Nodes.Find(nodo, True).First()
-    End Sub
-
     ''' <summary>Tabelle > Clienti/Fornitori: the cells of the list have colours to be drawn with.</summary>
     <Fact>
     Public Sub ClientiListaConCelleColorate()
@@ -41,7 +34,7 @@ Public Class UsoTest
             clsmain.execsqlParam("insert into tbl_fatture (Tipo,anno,direzione,id_cliente,CCDenominazione,ImponibileTotaleDocumento) values ('TD01',@p0,0,1,@p1,100)", Nothing, Now.Year, "Cliente Uno")
             clsmain.execsqlParam("insert into tbl_fatture_righe (id_fattura,nRiga,descrizione,prezzo,quantita,id_categoria) values (1,1,@p0,100,1,1)", Nothing, "Corso")
             ' Altre Uscite: Modifica, then Salva with nothing changed.
-            Seleziona(a, "ndAU")
+            AltriJobTest.Seleziona(a, "ndAU")
             Assert.NotEqual(IntPtr.Zero, a.Main.lstAltreUscite.Handle)
             a.Main.lstAltreUscite.SelectedIndices.Add(0)
             d.Gestisci(Of frmAltreUsciteGest)(Sub(f) f.BeginInvoke(Sub() f.btnSalva.PerformClick()))
@@ -49,7 +42,7 @@ Public Class UsoTest
             ' Control panel, tab Entrate: a double-click on the line, then Salva.
             Dim s = a.Main.Statistiche1
             s.TabControl1.SelectedIndex = 2
-            Seleziona(a, "ndstatistiche")
+            AltriJobTest.Seleziona(a, "ndstatistiche")
             s.dgEntrate.CurrentCell = s.dgEntrate.Rows(0).Cells(2)
             d.Gestisci(Of frmCategoriaDettaglio)(Sub(f) f.BeginInvoke(Sub() f.btnSalva.PerformClick()))
             GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s.dgDettEntrate, {New DataGridViewCellEventArgs(2, 0)})
@@ -108,7 +101,7 @@ Public Class UsoTest
         Using a As New Archivio()
             clsmain.execsqlParam("insert into tbl_fatture (Tipo,data,IvaTotale,direzione) values ('TD01',@p0,@p1,0),('TD01',@p2,@p3,0)", Nothing, Now.Year & "-10-05", 100.1, Now.Year & "-11-05", 45.1)
             DallaNix.My.Settings.chartIvaTrimestrale = True
-            Seleziona(a, "ndstatistiche")
+            AltriJobTest.Seleziona(a, "ndstatistiche")
             Dim punto = a.Main.Statistiche1.chrtiva.Series(0).Points.Single()
             Assert.Equal("4° Trimestre", punto.AxisLabel)
             Assert.Equal("€ " & Format(145.2D, clsmain.formatFromDecimali), punto.Label)
