@@ -57,11 +57,13 @@ Public Class ddCategorie
             For i As Int16 = 0 To ddCategoria.Items.Count - 1
                 If ddCategoria.Items(i)("Categoria") = frm.txtcategoria.Text Then
                     ddCategoria.SelectedIndex = i
+                    frm.Dispose()
                     Exit Sub
 
                 End If
             Next
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub btnMod_Click(sender As System.Object, e As System.EventArgs) Handles btnMod.Click
@@ -74,12 +76,14 @@ Public Class ddCategorie
                 For i As Int16 = 0 To ddCategoria.Items.Count - 1
                     If ddCategoria.Items(i)("Categoria") = frm.txtcategoria.Text Then
                         ddCategoria.SelectedIndex = i
+                        frm.Dispose()
                         Exit Sub
 
                     End If
                 Next
 
             End If
+            frm.Dispose()
 
         End If
 

@@ -29,6 +29,7 @@ Public Class frmClientiList
         If frm.ShowDialog = DialogResult.OK Then
             vis()
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub gdv_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles gdv.CellDoubleClick

@@ -39,6 +39,7 @@ Public Class frmConticorrentiList
             If _frm.ShowDialog = DialogResult.OK Then
                 vis()
             End If
+            _frm.Dispose()
         End If
 
     End Sub
@@ -48,6 +49,7 @@ Public Class frmConticorrentiList
         If _frm.ShowDialog = DialogResult.OK Then
             vis()
         End If
+        _frm.Dispose()
     End Sub
 
     Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click
@@ -72,6 +74,7 @@ Public Class frmConticorrentiList
         If _frm.ShowDialog = DialogResult.OK Then
             vis()
         End If
+        _frm.Dispose()
 
     End Sub
 

@@ -33,6 +33,7 @@ Partial Public Class frmFatturaOrdinaria
             If f.ShowDialog() = DialogResult.OK Then
                 gestDettaglioPag()
             End If
+            f.Dispose()
         End If
     End Sub
     Private Sub dgDettagliPagamenti_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgDettagliPagamenti.CellValueChanged
@@ -50,6 +51,7 @@ Partial Public Class frmFatturaOrdinaria
                     If f.ShowDialog() <> DialogResult.OK Then
                         dgDettagliPagamenti.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = False
                     End If
+                    f.Dispose()
                 Else
                     ' Detail rows are stored 1-based in numerorigadettaglio. The loop runs
                     ' backwards so that RemoveAt does not skip adjacent matches.
@@ -516,6 +518,7 @@ Partial Public Class frmFatturaOrdinaria
     Private Sub btnaddconto_Click(sender As Object, e As EventArgs) Handles btnaddconto.Click
         Dim frm As New frmConticorrentiList
         frm.ShowDialog()
+        frm.Dispose()
         fillcombo(ddConto, "select id, Banca || ' ' || Iban as nome from tbl_banche", True)
     End Sub
 

@@ -184,6 +184,7 @@ Public Class frmFatturaSemplificata
         frm._frmFatturaSemplificata = Me
         frm._NumeroLinea = benieservizilist.Count + 1
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnModifica_Click(sender As Object, e As EventArgs) Handles btnModifica.Click
@@ -192,6 +193,7 @@ Public Class frmFatturaSemplificata
         frm._frmFatturaSemplificata = Me
         frm._riga = benieservizilist(DataGridView1.CurrentRow.Index)
         frm.ShowDialog()
+        frm.Dispose()
         setDatiRiepilogo(benieservizilist)
     End Sub
 

@@ -76,6 +76,7 @@ Partial Public Class frmFatturaOrdinaria
         f._NumeroLinea = nriga
         f._frmFatturaOrdinaria = Me
         f.ShowDialog()
+        f.Dispose()
         DataGridView1.Refresh()
 
     End Sub
@@ -90,6 +91,7 @@ Partial Public Class frmFatturaOrdinaria
             ' DettaglioLinee.
             f._riga = fbodyitem.DatiBeniServizi.DettaglioLinee(e.RowIndex)
             f.ShowDialog()
+            f.Dispose()
             DataGridView1.Refresh()
         End If
     End Sub
@@ -430,6 +432,7 @@ Partial Public Class frmFatturaOrdinaria
 
         xfrm.TabControl1.SelectedIndex = _selectedtab
         xfrm.ShowDialog()
+        xfrm.Dispose()
 
     End Sub
 
@@ -462,6 +465,7 @@ Partial Public Class frmFatturaOrdinaria
             gestDettaglioPag()
 
         End If
+        f.Dispose()
     End Sub
 
     ''' <summary>

@@ -122,6 +122,7 @@ Public Class frmGestioneArchiviList
                 read()
             Case Else
         End Select
+        frmGG.Dispose()
     End Sub
 
     Sub resetPredefinito()
@@ -201,6 +202,7 @@ Public Class frmGestioneArchiviList
             Case Windows.Forms.DialogResult.OK
                 read()
         End Select
+        frmGG.Dispose()
     End Sub
 
     Private Sub tbtnElimina_Click(sender As Object, e As EventArgs) Handles tbtnElimina.Click
@@ -265,6 +267,7 @@ Public Class frmGestioneArchiviList
             Case Windows.Forms.DialogResult.OK
                 read()
         End Select
+        frmGG.Dispose()
     End Sub
 
     Private Sub frmGestioneArchiviList_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing

@@ -138,6 +138,7 @@ Public Class frmGestionePagamenti
                     ' this handler again, and it takes the unchecked branch.
                     dgDettagliPagamenti.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = False
                 End If
+                pg.Dispose()
             Else
                 ' Unchecking removes the payment tied to this instalment and clears its pagata
                 ' flag.
@@ -222,6 +223,7 @@ Public Class frmGestionePagamenti
             Else
                 caricapag()
             End If
+            pg.Dispose()
         End If
 
         ' saldata is stored on every change that is not made during loading, including changes
@@ -246,6 +248,7 @@ Public Class frmGestionePagamenti
         If pg.ShowDialog = DialogResult.OK Then
             caricapag()
         End If
+        pg.Dispose()
     End Sub
 
     Private Sub dgDettagliPagamenti_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDettagliPagamenti.CellContentClick

@@ -862,6 +862,7 @@ Partial Public Class frmMain
                 My.Settings.Save()
                 Dim frmConfig As New frmConfigurazione
                 frmConfig.ShowDialog()
+                frmConfig.Dispose()
             End If
 
             patches.Add("11")

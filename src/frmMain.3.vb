@@ -232,6 +232,7 @@ Partial Public Class frmMain
             Dim listArchivi As New frmGestioneArchiviList
             listArchivi._frmmain = Me
             Dim d As DialogResult = listArchivi.ShowDialog
+            listArchivi.Dispose()
             If d = DialogResult.Cancel Then
                 If IsNothing(Me) Then
                     End
@@ -298,6 +299,7 @@ Partial Public Class frmMain
                             Dim r As New frmReadOnlyPath
                             r.txtpath.Text = userpath
                             Dim rv = r.ShowDialog()
+                            r.Dispose()
                             If rv = DialogResult.Abort Then
                                 Me.Close()
                                 Return
@@ -426,6 +428,7 @@ Partial Public Class frmMain
     Private Sub ConfigurazioneToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConfigurazioneToolStripMenuItem.Click
         Dim frm As New frmConfigurazione()
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Public Function visualizzaAltreUscite(ByVal where As String) As Integer

@@ -218,11 +218,13 @@ Partial Public Class frmMain
                 tw_AfterSelect(tw, Nothing)
                 conteggioNodi()
             End If
+            f.Dispose()
         Else
             If MessageBox.Show(Me, "La configurazione della casella di posta elettronica certificata è incompleta o mancante, per ricevere le fatture con DallaNix è necessario inserire tutti i dati relativi alla PEC nella sezione File/Configurazione/PEC." & vbCrLf & "Vuoi configurare la PEC ora?", "Errore", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
                 Dim f As New frmConfigurazione
                 f.tabs.SelectedIndex = 1
                 f.ShowDialog()
+                f.Dispose()
 
             End If
 
@@ -274,6 +276,7 @@ Partial Public Class frmMain
 
                 Me.Cursor = Cursors.Default
                 f.ShowDialog()
+                f.Dispose()
                 refeshthree()
             End If
 
@@ -310,6 +313,7 @@ Partial Public Class frmMain
             End If
             f._file = clsmain.getUserPath(folder) & dtFatture.Rows(lstfatture.SelectedIndices(0))("File")
             f.ShowDialog()
+            f.Dispose()
             refeshthree()
         End If
     End Sub
@@ -450,12 +454,14 @@ Partial Public Class frmMain
     Private Sub ImportaFattureToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImportaFattureToolStripMenuItem.Click
         Dim f As New frmImportFatture With {.frmmain = Me}
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub TipiPagamentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TipiPagamentoToolStripMenuItem.Click
         Dim f As New frmTipiPagamento
         frmTipiPagamento.ShowDialog()
         frmTipiPagamento.Close()
+        frmTipiPagamento.Dispose()
     End Sub
 
 
@@ -487,6 +493,7 @@ Partial Public Class frmMain
                 End If
 
             End If
+            f.Dispose()
 
         Else
 
@@ -502,6 +509,7 @@ Partial Public Class frmMain
     Private Sub btnArchivia_Click(sender As Object, e As EventArgs) Handles tbtnArchivia.Click
         Dim f As New frmInviaA
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub ArchiviaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ArchiviaToolStripMenuItem.Click
@@ -515,6 +523,7 @@ Partial Public Class frmMain
     Private Sub InfoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InfoToolStripMenuItem.Click
         Dim f As New frmInfo
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     ' Shown only when the loaded plugin has showImpostazioni (carica); the plugin gets the main
@@ -526,6 +535,7 @@ Partial Public Class frmMain
     Private Sub ClientiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClientiToolStripMenuItem.Click
         Dim f As New frmClientiList
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub frmMain_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing

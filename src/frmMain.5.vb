@@ -31,6 +31,7 @@ Partial Public Class frmMain
                     tw_AfterSelect(tw, Nothing)
                     conteggioNodi()
                 End If
+                frm.Dispose()
             End If
         End If
 
@@ -96,6 +97,7 @@ Partial Public Class frmMain
             End If
         Next
         frm.ShowDialog()
+        frm.Dispose()
         ' Refreshes whether or not the dialog was confirmed, because duplicaFattura has already
         ' created the copy.
         tw_AfterSelect(tw, Nothing)
@@ -120,14 +122,17 @@ Partial Public Class frmMain
                     ' Opens the configuration on its second tab.
                     frmconf.tabs.SelectedIndex = 1
                     frmconf.ShowDialog()
+                    frmconf.Dispose()
                 End If
             End If
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub ProdottiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProdottiToolStripMenuItem.Click
         Dim frmc As New frmProdottiList
         frmc.ShowDialog()
+        frmc.Dispose()
     End Sub
     Private Sub lstfatture_ColumnClick(sender As Object, e As ColumnClickEventArgs) Handles lstfatture.ColumnClick
         ' Every branch below sets this value, so this initial value is never used.
@@ -166,6 +171,7 @@ Partial Public Class frmMain
     Private Sub ContiCorrentiBancariToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ContiCorrentiBancariToolStripMenuItem.Click
         Dim frmc As New frmConticorrentiList
         frmc.ShowDialog()
+        frmc.Dispose()
     End Sub
     Private Sub frmMain_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' For example, a form 1000 pixels wide gives a panel 970 pixels wide.
@@ -349,6 +355,7 @@ Partial Public Class frmMain
             tw_AfterSelect(tw, Nothing)
             conteggioNodi()
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub SemplificataToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SemplificataToolStripMenuItem1.Click
@@ -367,6 +374,7 @@ Partial Public Class frmMain
             tw_AfterSelect(tw, Nothing)
             conteggioNodi()
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub CreaFatturaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles CreaFatturaToolStripMenuItem1.Click, FatturaTD01ToolStripMenuItem.Click

@@ -138,6 +138,7 @@ Partial Public Class frmMain
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Me.Refresh()
         End If
+        f.Dispose()
     End Sub
 
     Private Sub lstAltreUscite_RetrieveVirtualItem(sender As Object, e As RetrieveVirtualItemEventArgs) Handles lstAltreUscite.RetrieveVirtualItem
@@ -272,6 +273,7 @@ Partial Public Class frmMain
             tw_AfterSelect(tw, Nothing)
             conteggioNodi()
         End If
+        f.Dispose()
 
     End Sub
 
@@ -326,6 +328,7 @@ Partial Public Class frmMain
                         Catch ex As Exception
 
                         End Try
+                        FormToLoad.Dispose()
 
                     Else
                         MessageBox.Show(Me, "Impossibile modificare questo tipo di fattura, si possono modificare solo fatture non ancora inviate allo SDI o se sono state scartate", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -347,6 +350,7 @@ Partial Public Class frmMain
                         tw_AfterSelect(tw, Nothing)
                         conteggioNodi()
                     End If
+                    f.Dispose()
                 End If
             End If
         End If
@@ -394,6 +398,7 @@ Partial Public Class frmMain
 
 
                         End If
+                        f.Dispose()
 
                     Else
                         MessageBox.Show(Me, "Impossibile modificare questo tipo di fattura, si possono modificare solo fatture non ancora inviate allo SDI o se sono state scartate", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -415,6 +420,7 @@ Partial Public Class frmMain
             ' Refreshes the advertising box after a successful registration.
             adwbox()
         End If
+        f.Dispose()
     End Sub
 
 End Class

@@ -44,6 +44,7 @@ Public Class frmProdottiList
         If frm.ShowDialog = DialogResult.OK Then
             vis()
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -53,6 +54,7 @@ Public Class frmProdottiList
         If frm.ShowDialog = DialogResult.OK Then
             vis()
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click
@@ -72,6 +74,7 @@ Public Class frmProdottiList
         If frm.ShowDialog = DialogResult.OK Then
             vis()
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub frmProdottiList_Closed(sender As Object, e As EventArgs) Handles MyBase.Closed

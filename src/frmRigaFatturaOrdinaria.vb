@@ -280,6 +280,7 @@ Public Class frmRigaFatturaOrdinaria
         Dim p As New frmScontiMaggiorazioni
         p._frmpadre = Me
         p.ShowDialog()
+        p.Dispose()
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
@@ -316,6 +317,7 @@ Public Class frmRigaFatturaOrdinaria
         Dim f As New frmAltriDatiGestionali
         f._frmpadre = Me
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub btnDatiGestRem_Click(sender As Object, e As EventArgs) Handles btnDatiGestRem.Click

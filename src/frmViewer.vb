@@ -371,6 +371,7 @@ Public Class frmViewer
 
 
             myFrm.ShowDialog()
+            myFrm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
 
@@ -422,6 +423,7 @@ Public Class frmViewer
             frmMain.tw_AfterSelect(frmMain.tw, Nothing)
             frmMain.conteggioNodi()
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -469,6 +471,7 @@ Public Class frmViewer
             myFrm.f = f
         End If
         myFrm.ShowDialog()
+        myFrm.Dispose()
     End Sub
 
     Private Sub ToolStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles ToolStrip1.ItemClicked

@@ -165,6 +165,7 @@ Public Class partCassaPrevidenziale
                 End If
             End If
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub dgvDatiCassa_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvDatiCassa.CellMouseDoubleClick
@@ -179,6 +180,7 @@ Public Class partCassaPrevidenziale
                 If frm.ShowDialog() = DialogResult.OK Then
                     RaiseEvent changed()
                 End If
+                frm.Dispose()
             End If
         End If
     End Sub

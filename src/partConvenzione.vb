@@ -75,6 +75,7 @@ Public Class partConvenzione
         If frm.ShowDialog = DialogResult.OK Then
             daticonvenzionelist.Add(c)
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub partConvenzione_Resize(sender As Object, e As EventArgs) Handles Me.Resize

@@ -74,6 +74,7 @@ Public Class partDatiFattureCollegate
         If frm.ShowDialog() = DialogResult.OK Then
             datiList.Add(d)
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub partDatiOrdineAcquisto_Resize(sender As Object, e As EventArgs) Handles Me.Resize

@@ -77,6 +77,7 @@ Public Class partDatiOrdineAcquisto
         If frm.ShowDialog() = DialogResult.OK Then
             datiOrdineAcquistolist.Add(d)
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub partDatiOrdineAcquisto_Resize(sender As Object, e As EventArgs) Handles Me.Resize

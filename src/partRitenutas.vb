@@ -128,6 +128,7 @@ Public Class partRitenutas
             ritenutelist.Add(ritenuta)
             salva(Me.f)
         End If
+        f.Dispose()
     End Sub
 
     Private Sub btnRem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRem.Click
@@ -158,6 +159,7 @@ Public Class partRitenutas
             ' salva or carica.
             Dim f As New frmRitenuta With {.parent = Me, .curIndex = e.RowIndex, ._new = False, .carica = ritenutelist(e.RowIndex)}
             If f.ShowDialog = Windows.Forms.DialogResult.OK Then RaiseEvent changed()
+            f.Dispose()
         End If
     End Sub
 End Class

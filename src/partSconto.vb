@@ -78,6 +78,7 @@ Public Class partSconto
             f.FatturaElettronicaBody(0).DatiGenerali.DatiGeneraliDocumento.ScontoMaggiorazione = scontilist.ToList
             RaiseEvent changed()
         End If
+        fed.Dispose()
 
     End Sub
 
@@ -100,6 +101,7 @@ Public Class partSconto
                     f.FatturaElettronicaBody(0).DatiGenerali.DatiGeneraliDocumento.ScontoMaggiorazione = scontilist.ToList
                     RaiseEvent changed()
                 End If
+                fed.Dispose()
             End If
         End If
     End Sub

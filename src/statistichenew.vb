@@ -577,6 +577,7 @@ Public Class statistichenew
             If frm.ShowDialog = DialogResult.OK Then
                 daPagare()
             End If
+            frm.Dispose()
         End If
     End Sub
     Private Sub dgDaIncassare_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDaIncassare.CellDoubleClick
@@ -590,6 +591,7 @@ Public Class statistichenew
             If frm.ShowDialog = DialogResult.OK Then
                 daIncassare()
             End If
+            frm.Dispose()
         End If
     End Sub
     Private Sub CMSVisualizza_Click(sender As Object, e As EventArgs) Handles CMSVisualizza.Click
@@ -603,6 +605,7 @@ Public Class statistichenew
             If frm.ShowDialog = DialogResult.OK Then
                 daRinnovare()
             End If
+            frm.Dispose()
         End If
     End Sub
     Private Sub CMSCrea_Click(sender As Object, e As EventArgs) Handles CMSCrea.Click
@@ -642,6 +645,7 @@ Public Class statistichenew
                     _frmmain.tw_AfterSelect(_frmmain.tw, Nothing)
                     _frmmain.conteggioNodi()
                 End If
+                newfrm.Dispose()
             End If
             Me.Cursor = Cursors.Default
         End If
@@ -889,6 +893,7 @@ Public Class statistichenew
                 If frm.ShowDialog = DialogResult.OK Then
                     visuscite()
                 End If
+                frm.Dispose()
 
             Else
                 If Not IsDBNull(dgUscite.Rows(e.RowIndex).Cells(0).Value) Then
@@ -897,6 +902,7 @@ Public Class statistichenew
                     If frm.ShowDialog = DialogResult.OK Then
                         visuscite()
                     End If
+                    frm.Dispose()
 
                 End If
             End If
@@ -988,6 +994,7 @@ Public Class statistichenew
                 If frm.ShowDialog = DialogResult.OK Then
                     visEntrate()
                 End If
+                frm.Dispose()
 
             End If
         End If
@@ -1006,6 +1013,7 @@ Public Class statistichenew
                 If frm.ShowDialog = DialogResult.OK Then
                     dgEntrate_SelectionChanged(Nothing, Nothing)
                 End If
+                frm.Dispose()
 
             End If
         End If
@@ -1022,6 +1030,7 @@ Public Class statistichenew
                     dgUscite_SelectionChanged(Nothing, Nothing)
 
                 End If
+                frm.Dispose()
 
             End If
         End If
