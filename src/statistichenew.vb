@@ -576,6 +576,7 @@ Public Class statistichenew
             If frm.ShowDialog = DialogResult.OK Then
                 daPagare()
             End If
+            frm.Dispose()
         End If
     End Sub
     Private Sub dgDaIncassare_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDaIncassare.CellDoubleClick
@@ -589,6 +590,7 @@ Public Class statistichenew
             If frm.ShowDialog = DialogResult.OK Then
                 daIncassare()
             End If
+            frm.Dispose()
         End If
     End Sub
     Private Sub CMSVisualizza_Click(sender As Object, e As EventArgs) Handles CMSVisualizza.Click
@@ -602,6 +604,7 @@ Public Class statistichenew
             If frm.ShowDialog = DialogResult.OK Then
                 daRinnovare()
             End If
+            frm.Dispose()
         End If
     End Sub
     Private Sub CMSCrea_Click(sender As Object, e As EventArgs) Handles CMSCrea.Click
@@ -641,6 +644,7 @@ Public Class statistichenew
                     _frmmain.tw_AfterSelect(_frmmain.tw, Nothing)
                     _frmmain.conteggioNodi()
                 End If
+                newfrm.Dispose()
             End If
             Me.Cursor = Cursors.Default
         End If
@@ -888,6 +892,7 @@ Public Class statistichenew
                 If frm.ShowDialog = DialogResult.OK Then
                     visuscite()
                 End If
+                frm.Dispose()
 
             Else
                 If Not IsDBNull(dgUscite.Rows(e.RowIndex).Cells(0).Value) Then
@@ -896,6 +901,7 @@ Public Class statistichenew
                     If frm.ShowDialog = DialogResult.OK Then
                         visuscite()
                     End If
+                    frm.Dispose()
 
                 End If
             End If
@@ -987,6 +993,7 @@ Public Class statistichenew
                 If frm.ShowDialog = DialogResult.OK Then
                     visEntrate()
                 End If
+                frm.Dispose()
 
             End If
         End If
@@ -1005,6 +1012,7 @@ Public Class statistichenew
                 If frm.ShowDialog = DialogResult.OK Then
                     dgEntrate_SelectionChanged(Nothing, Nothing)
                 End If
+                frm.Dispose()
 
             End If
         End If
@@ -1021,6 +1029,7 @@ Public Class statistichenew
                     dgUscite_SelectionChanged(Nothing, Nothing)
 
                 End If
+                frm.Dispose()
 
             End If
         End If
