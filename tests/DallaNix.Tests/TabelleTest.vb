@@ -27,7 +27,7 @@ Public Class TabelleTest
     End Sub
 
     ''' <summary>Raises a grid's protected cell event, as a click or double-click on that cell does.</summary>
-    Private Shared Sub Evento(grid As DataGridView, nome As String, colonna As Integer, riga As Integer)
+    Friend Shared Sub Evento(grid As DataGridView, nome As String, colonna As Integer, riga As Integer)
         grid.GetType().GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(DataGridViewCellEventArgs)}, Nothing).Invoke(grid, {New DataGridViewCellEventArgs(colonna, riga)})
     End Sub
 

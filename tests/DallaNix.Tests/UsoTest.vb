@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports DallaNix
 
 ''' <summary>
@@ -45,7 +44,7 @@ Public Class UsoTest
             AltriJobTest.Seleziona(a, "ndstatistiche")
             s.dgEntrate.CurrentCell = s.dgEntrate.Rows(0).Cells(2)
             d.Gestisci(Of frmCategoriaDettaglio)(Sub(f) f.BeginInvoke(Sub() f.btnSalva.PerformClick()))
-            GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s.dgDettEntrate, {New DataGridViewCellEventArgs(2, 0)})
+            TabelleTest.Evento(s.dgDettEntrate, "OnCellDoubleClick", 2, 0)
             Assert.Equal({"1", "1"}, {Convert.ToString(a.Valore("select id_categoria from tbl_altre_uscite")), Convert.ToString(a.Valore("select id_categoria from tbl_fatture_righe"))})
         End Using
     End Sub
