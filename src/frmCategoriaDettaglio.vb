@@ -8,13 +8,13 @@ Public Class frmCategoriaDettaglio
     End Sub
 
     Private Sub btnSalva_Click(sender As Object, e As EventArgs) Handles btnSalva.Click
-        execsql("update tbl_fatture_righe set id_categoria=" + DdCategorie1.value + " where descrizione='" + _descrizione.Replace("'", "''") + "' and id_fattura=(select id from tbl_fatture where id_cliente=" + CStr(_id_cf) + ")", Nothing)
+        execsql("update tbl_fatture_righe set id_categoria=" + DdCategorie1.value + " where descrizione='" + _descrizione.Replace("'", "''") + "' and id_fattura in (select id from tbl_fatture where id_cliente=" + CStr(_id_cf) + ")", Nothing)
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
     Private Sub frmCategoriaDettaglio_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim idcat = getSqlValue("select id_categoria from tbl_fatture_righe  where descrizione='" + _descrizione.Replace("'", "''") + "' and id_fattura=(select id from tbl_fatture where id_cliente=" + CStr(_id_cf) + ")", Nothing)
+        Dim idcat = getSqlValue("select id_categoria from tbl_fatture_righe  where descrizione='" + _descrizione.Replace("'", "''") + "' and id_fattura in (select id from tbl_fatture where id_cliente=" + CStr(_id_cf) + ")", Nothing)
 
         If Not (IsNothing(idcat)) AndAlso Not IsDBNull(idcat) Then
 

@@ -4,6 +4,8 @@ Imports System.Data.SQLite
 Public Class frmClientiList
 
     Private Sub frmClientiList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' The designer's width of the box, which Mono does not give the hosted TextBox.
+        txtCerca.TextBox.Width = 200
         vis()
     End Sub
 

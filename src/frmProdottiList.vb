@@ -4,6 +4,8 @@ Public Class frmProdottiList
 
     Private Sub frmClientiList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         My.Settings.NODBwindowsstate.Restore(Me, False, True, True)
+        ' The designer's width of the box, which Mono does not give the hosted TextBox.
+        txtCerca.TextBox.Width = 200
 
         vis()
     End Sub

@@ -295,6 +295,7 @@ Namespace FatturaElettronica.Validators
             RuleFor(Function(x) x.FatturaElettronicaHeader.CedentePrestatore.Sede).SetValidator(New SedeValidator(Of S.FatturaElettronicaHeader.CedentePrestatore.SedeCedentePrestatore))
             RuleFor(Function(x) x.FatturaElettronicaHeader.CedentePrestatore.RegimeFiscale).NotEmpty().Codice(New RegimeFiscale)
             RuleFor(Function(x) x.FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.IdFiscaleIVA).Must(Function(x, v) Valorizzato(v) OrElse Pieno(x.FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.CodiceFiscale)).WithMessage(MancaIdentificativo)
+            RuleFor(Function(x) x.FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.IdFiscaleIVA).SetValidator(New IdFiscaleIVAValidator).When(Function(x) Valorizzato(x.FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.IdFiscaleIVA))
             RuleFor(Function(x) x.FatturaElettronicaBody).NotEmpty()
             RuleForEach(Function(x) x.FatturaElettronicaBody).ChildRules(
                 Sub(b)

@@ -19,6 +19,17 @@ Public Class FormeTest
         End Sub)
     End Sub
 
+    ''' <summary>Number S1 to Bar Centrale, Milano, with no VAT number yet.</summary>
+    Private Shared Sub Cliente(f As frmFatturaSemplificata)
+        f.denominazione.Text = "Bar Centrale"
+        f.indirizzoSede.Text = "Via Roma 1"
+        f.capSede.Text = "20100"
+        f.comuneSede.Text = "Milano"
+        f.provinciaSede.SelectedValue = "MI"
+        f.codiceDestinatario.Text = "0000000"
+        f.numeroDocumento.Text = "S1"
+    End Sub
+
     ''' <summary>
     ''' A simplified invoice S1 to Bar Centrale with two lines (100 at 10%, 2 at 4%), made from
     ''' Fatture > Nuova Fattura > Semplificata and saved, then selected in the shown list. Gives the
@@ -28,14 +39,8 @@ Public Class FormeTest
         FatturaTest.Azienda()
         Dim totale As String = Nothing
         FatturaTest.Apri(Of frmFatturaSemplificata)(d, a.Main.SemplificataToolStripMenuItem1, Sub(f)
-            f.denominazione.Text = "Bar Centrale"
+            Cliente(f)
             f.idCodiceDatiAnagrafici.Text = "12345678903"
-            f.indirizzoSede.Text = "Via Roma 1"
-            f.capSede.Text = "20100"
-            f.comuneSede.Text = "Milano"
-            f.provinciaSede.SelectedValue = "MI"
-            f.codiceDestinatario.Text = "0000000"
-            f.numeroDocumento.Text = "S1"
             Riga(d, f, "Pranzo di lavoro", "100", 10D)
             Riga(d, f, "Giornale", "2", 4D)
             totale = f.lbltotaledoc.Text
@@ -73,6 +78,27 @@ Public Class FormeTest
             Assert.Equal("Pranzo di lavoro", clsmain.readFatturaElettronicaSemplificata(a.Percorso("da inviare") & file, False).FatturaElettronicaBody(0).DatiBeniServizi.Single().Descrizione)
             Assert.Equal(110D, CDec(a.Valore("select ImportoTotaleDocumento from tbl_fatture where file=@p0", file)))
             Assert.Equal(1L, CLng(a.Valore("select count(*) from tbl_fatture")))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A Salva refused for the empty VAT number clears its country; with the number typed, Salva is
+    ''' refused again for the missing country, as in the ordinary invoice, and nothing is written.
+    ''' </summary>
+    <Fact>
+    Public Sub SemplificataSenzaIdPaeseRifiutata()
+        Using a As New Archivio(), d As New Dialoghi()
+            FatturaTest.Azienda()
+            FatturaTest.Apri(Of frmFatturaSemplificata)(d, a.Main.SemplificataToolStripMenuItem1, Sub(f)
+                Cliente(f)
+                Riga(d, f, "Pranzo di lavoro", "100", 10D)
+                f.btnSalva.PerformClick()
+                f.idCodiceDatiAnagrafici.Text = "12345678903"
+                f.btnSalva.PerformClick()
+            End Sub)
+            Assert.Equal(2, d.Messaggi.Count)
+            Assert.Contains("Id Paese", d.Messaggi(1))
+            Assert.Equal(0L, CLng(a.Valore("select count(*) from tbl_fatture")))
         End Using
     End Sub
 

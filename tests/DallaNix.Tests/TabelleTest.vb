@@ -97,8 +97,9 @@ Public Class TabelleTest
         Using a As New Archivio(), d As New Dialoghi()
             Archivio.Sql("insert into fa_cliente (Denominazione) values (@p0)", "Cliente Uno")
             Archivio.Sql("insert into tbl_categorie_spesa (categoria) values (@p0)", "Formazione")
-            Archivio.Sql("insert into tbl_fatture (Tipo,anno,direzione,id_cliente,CCDenominazione,ImponibileTotaleDocumento) values (@p0,@p1,0,1,@p2,100)", "TD01", If(DallaNix.My.Settings.NODBannoesercizio = 9999, Now.Year, DallaNix.My.Settings.NODBannoesercizio), "Cliente Uno")
-            Archivio.Sql("insert into tbl_fatture_righe (id_fattura,nRiga,descrizione,prezzo,quantita) values (1,1,@p0,100,1)", "Corso base")
+            ' Two invoices of the customer, each with a line "Corso base": the category reaches both.
+            Archivio.Sql("insert into tbl_fatture (Tipo,anno,direzione,id_cliente,CCDenominazione,ImponibileTotaleDocumento) values (@p0,@p1,0,1,@p2,100),(@p0,@p1,0,1,@p2,100)", "TD01", If(DallaNix.My.Settings.NODBannoesercizio = 9999, Now.Year, DallaNix.My.Settings.NODBannoesercizio), "Cliente Uno")
+            Archivio.Sql("insert into tbl_fatture_righe (id_fattura,nRiga,descrizione,prezzo,quantita) values (1,1,@p0,100,1),(2,1,@p0,100,1)", "Corso base")
             ' Tab "Entrate" of the control panel (the main form is not shown, so it is chosen first).
             Dim s = a.Main.Statistiche1
             s.TabControl1.SelectedIndex = 2
@@ -111,8 +112,9 @@ Public Class TabelleTest
                 End Sub))
             Evento(s.dgDettEntrate, "OnCellDoubleClick", 2, 0)
 
-            Assert.Equal(1L, CLng(a.Valore("select id_categoria from tbl_fatture_righe")))
+            Assert.Equal(2L, CLng(a.Valore("select count(*) from tbl_fatture_righe where id_categoria=1")))
             Assert.Equal("Formazione", s.dgDettEntrate.Rows(0).Cells(1).Value)
+            Assert.Equal(1, s.dgDettEntrate.Rows.Count)
         End Using
     End Sub
 

@@ -2,7 +2,8 @@ Imports DallaNix
 
 ''' <summary>
 ''' Jobs seen to go wrong in use: the customer list, the category of an expense and of an invoice
-''' line, the first start, Apri archivio after a missing path, the VAT by quarter.
+''' line, the first start, Apri archivio after a missing path, the VAT by quarter, the search box
+''' of the lists.
 ''' </summary>
 <Collection("archivio")>
 Public Class UsoTest
@@ -104,6 +105,25 @@ Public Class UsoTest
             Dim punto = a.Main.Statistiche1.chrtiva.Series(0).Points.Single()
             Assert.Equal("4° Trimestre", punto.AxisLabel)
             Assert.Equal("€ " & Format(145.2D, clsmain.formatFromDecimali), punto.Label)
+        End Using
+    End Sub
+
+    ''' <summary>Tabelle > Beni e Servizi and Clienti/Fornitori: the "Cerca:" box has its designer width.</summary>
+    <Fact>
+    Public Sub CercaConLaSuaLarghezza()
+        Using a As New Archivio(), d As New Dialoghi()
+            Dim larghezze As New List(Of Integer)
+            d.Gestisci(Of frmProdottiList)(Sub(l) TabelleTest.Dopo(d, l, Sub()
+                                                                            larghezze.Add(l.txtCerca.TextBox.Width)
+                                                                            l.Close()
+                                                                        End Sub))
+            d.Gestisci(Of frmClientiList)(Sub(l) TabelleTest.Dopo(d, l, Sub()
+                                                                           larghezze.Add(l.txtCerca.TextBox.Width)
+                                                                           l.Close()
+                                                                       End Sub))
+            a.Main.ProdottiToolStripMenuItem.PerformClick()
+            a.Main.ClientiToolStripMenuItem.PerformClick()
+            Assert.Equal({200, 200}, larghezze)
         End Using
     End Sub
 End Class
