@@ -625,7 +625,7 @@ Partial Class statistichenew
         Me.TableLayoutPanel9.ColumnCount = 2
         Me.TableLayoutPanel9.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanel9.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        Me.TableLayoutPanel9.Controls.Add(Me.lblTotSpe, 0, 2)
+        Me.TableLayoutPanel9.Controls.Add(Me.lblTotSpe, 1, 2)
         Me.TableLayoutPanel9.Controls.Add(Me.lblTotFatt, 1, 1)
         Me.TableLayoutPanel9.Controls.Add(Me.Label1, 0, 1)
         Me.TableLayoutPanel9.Controls.Add(Me.Label3, 0, 2)
@@ -813,9 +813,9 @@ Partial Class statistichenew
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblTotUscite.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTotUscite.Location = New System.Drawing.Point(101, 5)
+        Me.lblTotUscite.Location = New System.Drawing.Point(101, 3)
         Me.lblTotUscite.Name = "lblTotUscite"
-        Me.lblTotUscite.Size = New System.Drawing.Size(459, 14)
+        Me.lblTotUscite.Size = New System.Drawing.Size(459, 18)
         Me.lblTotUscite.TabIndex = 0
         Me.lblTotUscite.Text = "-"
         Me.lblTotUscite.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1054,9 +1054,9 @@ Partial Class statistichenew
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lbltotentrate.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbltotentrate.Location = New System.Drawing.Point(101, 5)
+        Me.lbltotentrate.Location = New System.Drawing.Point(101, 3)
         Me.lbltotentrate.Name = "lbltotentrate"
-        Me.lbltotentrate.Size = New System.Drawing.Size(463, 14)
+        Me.lbltotentrate.Size = New System.Drawing.Size(463, 18)
         Me.lbltotentrate.TabIndex = 0
         Me.lbltotentrate.Text = "-"
         Me.lbltotentrate.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -124,4 +124,28 @@ Public Class UsoTest
             Assert.Equal({200, 200}, larghezze)
         End Using
     End Sub
+
+    ''' <summary>Pannello di controllo, once laid out: the Entrate total is high enough for its font to be drawn, the Spese amount beside its label.</summary>
+    <Fact>
+    Public Sub TotaliDelPannelloLeggibili()
+        Using a As New Archivio()
+            clsmain.execsqlParam("insert into tbl_fatture (Tipo,anno,data,direzione,CCDenominazione,ImponibileTotaleDocumento) values ('TD07',@p0,@p1,0,@p2,150)", Nothing, Now.Year, Now.Year & "-03-01", "Bar Centrale")
+            a.Main.Show()
+            AltriJobTest.Seleziona(a, "ndstatistiche")
+            Dim s = a.Main.Statistiche1
+            Assert.NotEqual(IntPtr.Zero, s.TabControl1.Handle)
+            s.TabControl1.SelectedIndex = 2
+            Application.DoEvents()
+            a.Main.Hide()
+            ' Under Mono a label lower than its font's line height draws no text.
+            Assert.Equal("€. 150,00", s.lbltotentrate.Text)
+            Dim l = s.lbltotentrate
+            Using immagine As New Drawing.Bitmap(l.Width, l.Height)
+                l.DrawToBitmap(immagine, New Drawing.Rectangle(0, 0, l.Width, l.Height))
+                Dim punti = Enumerable.Range(0, l.Width * l.Height).Select(Function(i) immagine.GetPixel(i Mod l.Width, i \ l.Width).ToArgb())
+                Assert.Contains(l.ForeColor.ToArgb(), punti)
+            End Using
+            Assert.Equal({New TableLayoutPanelCellPosition(0, 2), New TableLayoutPanelCellPosition(1, 2)}, {s.TableLayoutPanel9.GetPositionFromControl(s.Label3), s.TableLayoutPanel9.GetPositionFromControl(s.lblTotSpe)})
+        End Using
+    End Sub
 End Class
