@@ -3,7 +3,7 @@ Imports DallaNix
 ''' <summary>
 ''' Jobs seen to go wrong in use: the customer list, the category of an expense and of an invoice
 ''' line, the first start, Apri archivio after a missing path, the VAT by quarter, the search box
-''' of the lists.
+''' of the lists, the totals of the control panel.
 ''' </summary>
 <Collection("archivio")>
 Public Class UsoTest
