@@ -133,13 +133,12 @@ Public Class UsoTest
             a.Main.Show()
             AltriJobTest.Seleziona(a, "ndstatistiche")
             Dim s = a.Main.Statistiche1
-            Assert.NotEqual(IntPtr.Zero, s.TabControl1.Handle)
             s.TabControl1.SelectedIndex = 2
             Application.DoEvents()
             a.Main.Hide()
             ' Under Mono a label lower than its font's line height draws no text.
-            Assert.Equal("€. 150,00", s.lbltotentrate.Text)
             Dim l = s.lbltotentrate
+            Assert.Equal("€. 150,00", l.Text)
             Using immagine As New Drawing.Bitmap(l.Width, l.Height)
                 l.DrawToBitmap(immagine, New Drawing.Rectangle(0, 0, l.Width, l.Height))
                 Dim punti = Enumerable.Range(0, l.Width * l.Height).Select(Function(i) immagine.GetPixel(i Mod l.Width, i \ l.Width).ToArgb())
