@@ -54,6 +54,7 @@ Partial Public Class clsmain
         End If
         If pfa = True Then
             Dim ct As SQLiteConnection = openConn()
+            Try
             For i As Short = 0 To f.FatturaElettronicaBody.Count - 1
                 ' The stored file name is set once, before the first body, and all bodies of the
                 ' file share it. By default it is the bare file name without its folder.
@@ -236,6 +237,7 @@ Partial Public Class clsmain
                     Next
                     ds.Clear()
                 End If
+                idcliente = -1
                 ' For an incoming invoice the counterpart is the seller, saved with
                 ' fornitore=true. For an outgoing invoice it is the buyer, saved with
                 ' fornitore=false.
@@ -245,7 +247,7 @@ Partial Public Class clsmain
                     ' fa_cliente keeps the VAT code without its prefix, unlike tbl_fatture.piva.
                     ' The prefix goes into PartitaIvaPre.
                     If Not IsNothing(cliente.DatiAnagrafici.IdFiscaleIVA) AndAlso Not IsNothing(cliente.DatiAnagrafici.IdFiscaleIVA.IdCodice) Then query = "Select id From fa_cliente where partitaiva='" & cliente.DatiAnagrafici.IdFiscaleIVA.IdCodice.Replace("'", "''") & "'"
-                    If query <> "" AndAlso Not IsNothing(cliente.DatiAnagrafici.CodiceFiscale) Then query = "select id From fa_cliente where CodiceFiscale='" & cliente.DatiAnagrafici.CodiceFiscale.Replace("'", "''") & "'"
+                    If query = "" AndAlso Not IsNothing(cliente.DatiAnagrafici.CodiceFiscale) Then query = "select id From fa_cliente where CodiceFiscale='" & cliente.DatiAnagrafici.CodiceFiscale.Replace("'", "''") & "'"
                     If query <> "" Then
                         idcliente = getSqlValue(query, Nothing)
                         Dim partitaiva As String = "NULL"
@@ -397,11 +399,13 @@ Partial Public Class clsmain
                     End If
                 End If
                 ' The invoice is linked to the counterpart only when an id was found.
-                If Not idcliente = 0 Then execsql("update tbl_fatture set id_cliente=" & idcliente & " where id=" & pid, ct)
+                If idcliente > 0 Then execsql("update tbl_fatture set id_cliente=" & idcliente & " where id=" & pid, ct)
                 ritorno.Add(pid)
             Next
+            Finally
             ' One connection serves all bodies and is closed once at the end.
             If Not IsNothing(ct) Then ct.Close()
+            End Try
         End If
         Return ritorno
     End Function
