@@ -72,6 +72,7 @@ Partial Public Class clsmain
     End Sub
 
     Public Shared Function readFatturaElettronicaSemplificata(_file As String, ByRef firmaok As Boolean, sr As Stream) As Semplificata.FatturaSemplificata
+        sr = convertIfBase64Stream(sr)
         sr.Position = 0
 
         Dim fattura As Semplificata.FatturaSemplificata
@@ -290,6 +291,7 @@ Partial Public Class clsmain
         Dim BLMainForm As frmMain = _mainform
         Dim conn As SQLiteConnection = openConn()
         Dim tbl_uids As Data.DataSet
+        Try
 
         ' The already-read keys cover the same window as the mail search: one month before the
         ' last read. Force loads an empty table so every message is processed again.
@@ -443,13 +445,17 @@ Partial Public Class clsmain
             End If
         Next
 
-        folder.Close()
+        Finally
+        If folder.IsOpen Then
+            folder.Close()
+        End If
 
         If Not IsNothing(conn) Then
 
             conn.Close()
 
         End If
+        End Try
     End Sub
 
     Public Shared Sub storeNumeratori()
