@@ -167,16 +167,16 @@ Public Class frmAltreUsciteGest
 
             If IsNumeric(txtimporto.Text) Then
                 If Not txtimporto.Text = "" Then
-                    ' The decimal comma becomes a dot so SQL reads it as a number, e.g. "12,50" is
-                    ' written as 12.50.
-                    ImportoTotaleDocumento_value = txtimporto.Text.Replace(",", ".")
+                    ' The amount is written with a dot as decimal separator so SQL reads it as a
+                    ' number, e.g. "12,50" is written as 12.5.
+                    ImportoTotaleDocumento_value = CDec(txtimporto.Text).ToString(Globalization.CultureInfo.InvariantCulture)
                 End If
             End If
 
             If Not txtIVA.Text = "" Then
                 If IsNumeric(txtIVA.Text) Then
                     If Not txtIVA.Text = "" Then
-                        importoIVA_Value = txtIVA.Text.Replace(",", ".")
+                        importoIVA_Value = CDec(txtIVA.Text).ToString(Globalization.CultureInfo.InvariantCulture)
                     End If
                 End If
             End If
