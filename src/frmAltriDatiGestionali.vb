@@ -48,6 +48,8 @@ Public Class frmAltriDatiGestionali
 
         If (e.KeyCode = Keys.Delete) Then
             Me.txtrifdato.Select()
+            _value.RiferimentoData = Nothing
+            dataset = False
             Me.txtridata.CustomFormat = " "
             Me.txtridata.Format = DateTimePickerFormat.Custom
 
@@ -61,6 +63,9 @@ Public Class frmAltriDatiGestionali
 
         If dataset = False Then
             Me.txtridata.Value = Now.Date
+            ' The same date raises no ValueChanged, so the binding would not write it back.
+            _value.RiferimentoData = Me.txtridata.Value
+            dataset = True
         End If
     End Sub
 
