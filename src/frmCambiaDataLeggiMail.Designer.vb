@@ -62,7 +62,7 @@ Partial Class frmCambiaDataLeggiMail
         '
         'dtUltimaLettura
         '
-        Me.dtUltimaLettura.CustomFormat = "dd/MM/yyyy hh:mm:ss"
+        Me.dtUltimaLettura.CustomFormat = "dd/MM/yyyy HH:mm:ss"
         Me.dtUltimaLettura.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!)
         Me.dtUltimaLettura.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtUltimaLettura.Location = New System.Drawing.Point(11, 61)
