@@ -58,6 +58,7 @@ Public Class frmCassaPrevidenziale
                 ' CheckedChanged, which saves the setting and recomputes.
                 chksommacontrprec.Checked = My.Settings("faCPsommaprec" & curIndex)
                 parent.calcoloImporto(_value)
+                bindingSource.ResetBindings(False)
             Else
                 chksommacontrprec.Enabled = False
             End If
@@ -146,11 +147,13 @@ Public Class frmCassaPrevidenziale
                     ' parses as a number.
                     e.KeyChar = dsep
                 End If
-                Dim alp As Object = sender.Text.IndexOf(dsep)
+                Dim nuovo As String = sender.Text.Remove(sender.SelectionStart, sender.SelectionLength).Insert(sender.SelectionStart, e.KeyChar.ToString())
+                Dim alp As Object = nuovo.IndexOf(dsep)
                 If alp > -1 Then
-                    ' Once two digits follow the separator, further keys are refused. For "4,50"
-                    ' the separator is at 1 and the length is 4, so 4 - 1 = 3.
-                    If (sender.Text.Length - alp) >= 3 Then
+                    ' A key is refused when the text it would make, in place of the selection, has a
+                    ' second separator or more than two digits after it. For "4,505" the separator
+                    ' is at 1 and the length is 5, so 5 - 1 = 4.
+                    If nuovo.LastIndexOf(dsep) <> alp OrElse (nuovo.Length - alp) > 3 Then
                         e.Handled = True
                     End If
                 End If
