@@ -51,7 +51,7 @@ Public Class frmConticorrentiGest
             End If
         Next
 
-        Dim rx As New Regex("[a-zA-Z]{2}[0-9]{2}[a-zA-Z0-9]{4}[0-9]{7}([a-zA-Z0-9]?){0,16}")
+        Dim rx As New Regex("^[a-zA-Z]{2}[0-9]{2}[a-zA-Z0-9]{4}[0-9]{7}[a-zA-Z0-9]{0,19}\z")
         Dim ibanok As Match = rx.Match(txtIban.Text)
         If Not ibanok.Success Then
             MessageBox.Show("Formato iban non valido")
