@@ -20,6 +20,7 @@ Public Class frmDatoConvenzione
         Set(ByVal value As DatiConvenzione)
 
             Me._value = value
+            dataset = value IsNot Nothing AndAlso value.Data.HasValue
             ' The source must point at the value before the controls are bound to its properties.
             bindingSource.DataSource = Me._value
 
@@ -57,16 +58,21 @@ Public Class frmDatoConvenzione
 
         If Not dataset Then
             dataDocumento.Value = Now().Date
+            ' The same date raises no ValueChanged, so the binding would not write it back.
+            _value.Data = dataDocumento.Value
+            dataset = True
         End If
     End Sub
 
     Private Sub dataDocumento_KeyDown(sender As Object, e As KeyEventArgs) Handles dataDocumento.KeyDown
         If e.KeyCode = Keys.Delete Then
-            ' Focus leaves first, so the next entry raises GotFocus and restores the format. Only
-            ' the display is blanked; Value keeps its date.
+            ' Focus leaves first, so the next entry raises GotFocus and restores the format. The
+            ' display is blanked and the date removed.
             txtNumeroDocumento.Select()
             dataDocumento.CustomFormat = " "
             dataDocumento.Format = DateTimePickerFormat.Custom
+            _value.Data = Nothing
+            dataset = False
         End If
     End Sub
 
