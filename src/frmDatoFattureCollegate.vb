@@ -15,6 +15,7 @@ Public Class frmDatoFattureCollegate
             _value = Value
 
             bindingSource.DataSource = _value
+            dataset = _value IsNot Nothing AndAlso _value.Data.HasValue
 
             SetDataBindings(bindingSource, txtNumeroDocumento, "IdDocumento", False)
             SetDataBindings(bindingSource, dataDocumento, "Data", True)
@@ -33,7 +34,7 @@ Public Class frmDatoFattureCollegate
     End Sub
 
     Private Sub btnSalva_Click(sender As Object, e As EventArgs) Handles btnSalva.Click
-        Dim validator = New Validators.DatiOrdineAcquistoValidator
+        Dim validator = New Validators.DatiFattureCollegateValidator
         Dim risultato As FluentValidation.Results.ValidationResult = validator.Validate(_value)
         showErrorMessages(Me, risultato)
 
@@ -53,6 +54,9 @@ Public Class frmDatoFattureCollegate
         dataDocumento.Format = DateTimePickerFormat.Short
         If dataset = False Then
             dataDocumento.Value = Now.Date
+            ' The same date raises no ValueChanged, so the binding would not write it back.
+            _value.Data = dataDocumento.Value
+            dataset = True
         End If
     End Sub
 
@@ -63,6 +67,8 @@ Public Class frmDatoFattureCollegate
             ' so the next GotFocus fires again and restores the short date format.
             dataDocumento.CustomFormat = " "
             dataDocumento.Format = DateTimePickerFormat.Custom
+            _value.Data = Nothing
+            dataset = False
         End If
     End Sub
 

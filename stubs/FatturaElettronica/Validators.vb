@@ -175,6 +175,10 @@ Namespace FatturaElettronica.Validators
         Inherits DatiDocumentoValidator
     End Class
 
+    Public Class DatiFattureCollegateValidator
+        Inherits DatiDocumentoValidator
+    End Class
+
     Public Class AltriDatiGestionaliValidator
         Inherits ValidatorBase(Of OB.DatiBeniServizi.AltriDatiGestionali)
         Public Sub New()
