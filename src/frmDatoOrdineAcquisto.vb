@@ -17,6 +17,7 @@ Public Class frmDatoOrdineAcquisto
 		End Get
 		Set(value As DatiOrdineAcquisto)
 			_value = value
+			dataset = _value IsNot Nothing AndAlso _value.Data.HasValue
 
 			' The bindings below read through bindingSource, so it must point at the new value
 			' first.
@@ -54,6 +55,9 @@ Public Class frmDatoOrdineAcquisto
 		dataDocumento.Format = DateTimePickerFormat.Short
 		If dataset = False Then
 			dataDocumento.Value = Now().Date
+			' The same date raises no ValueChanged, so the binding would not write it back.
+			_value.Data = dataDocumento.Value
+			dataset = True
 		End If
 	End Sub
 
@@ -64,6 +68,8 @@ Public Class frmDatoOrdineAcquisto
 			' focus moves away first so the next focus re-enters GotFocus.
 			dataDocumento.CustomFormat = " "
 			dataDocumento.Format = DateTimePickerFormat.Custom
+			_value.Data = Nothing
+			dataset = False
 		End If
 	End Sub
 
