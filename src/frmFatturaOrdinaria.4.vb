@@ -140,7 +140,7 @@ Partial Public Class frmFatturaOrdinaria
             If dr.EsigibilitaIVA = "S" Then
                 chkSPaggiungiIva.Visible = True
             Else
-                chkSPaggiungiIva.Visible = False
+                chkSPaggiungiIva.Visible = lst.Any(Function(x) x.EsigibilitaIVA = "S")
             End If
 
             ' Under split payment ("S") VAT stays out of the document total unless the checkbox is
