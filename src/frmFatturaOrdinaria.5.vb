@@ -64,9 +64,9 @@ Partial Public Class frmFatturaOrdinaria
                     End If
                     If My.Settings.CPPIVA <> "" Then
                         .DatiAnagrafici.IdFiscaleIVA.IdCodice = My.Settings.CPPIVA
-                        ' The country here is CPPREIVA as stored, without the "IT" fallback used
-                        ' for the transmitter.
-                        .DatiAnagrafici.IdFiscaleIVA.IdPaese = My.Settings.CPPREIVA
+                        ' The country here is CPPREIVA when set, otherwise the "IT" set above,
+                        ' as for the transmitter.
+                        If My.Settings.CPPREIVA <> "" Then .DatiAnagrafici.IdFiscaleIVA.IdPaese = My.Settings.CPPREIVA
                     Else
                         ' With no VAT number the whole IdFiscaleIVA is cleared, leaving
                         ' CodiceFiscale as the only identifier.
