@@ -230,7 +230,7 @@ Partial Public Class frmFatturaOrdinaria
                     Dim r_fatture As DataRow = getSqlRow("select esito,NotificaEsito from tbl_fatture where file='" & FileName.Replace("'", "''") & "'", cn)
                     Dim esitoprecedente As Short = r_fatture("esito")
                     Dim nextpg As Long
-                    If esitoprecedente = clsmain.Stati.NonRecapitata AndAlso Not IsNothing(r_fatture("NotificaEsito")) Then
+                    If esitoprecedente = clsmain.Stati.NonRecapitata AndAlso Not IsDBNull(r_fatture("NotificaEsito")) Then
                         nextpg = getNextInvioFatture(cn)
                     End If
                     ' For a signed .p7m file the row keeps the signed name and also gets the
@@ -251,7 +251,7 @@ Partial Public Class frmFatturaOrdinaria
                     If esitoprecedente = clsmain.Stati.NonRecapitata Then
                         Dim curFileName As String = Replace(FileName, ".p7m", "")
                         Dim newFile As String
-                        If Not IsNothing(r_fatture("NotificaEsito")) Then
+                        If Not IsDBNull(r_fatture("NotificaEsito")) Then
                             Dim newname As String = getXmlFileName(nextpg)
                             execsql("update tbl_fatture set esito=-1,file='" & newname.Replace("'", "''") & "' where file='" & curFileName.Replace("'", "''") & "'", cn)
                             curFileName = newname
