@@ -268,14 +268,14 @@ Partial Public Class frmFatturaOrdinaria
 
         End If
         If Not IsNothing(drow) Then
-            _curcodpag = drow("fa_modalita_pagamento")
+            _curcodpag = drow("fa_modalita_pagamento").ToString
             If Not IsDBNull(drow("beneficiario")) Then
                 txtBeneficiario.Text = drow("beneficiario")
             Else
                 txtBeneficiario.Text = ""
             End If
 
-            If drow("fa_modalita_pagamento") = "MP05" Then
+            If drow("fa_modalita_pagamento").ToString = "MP05" Then
                 lblconto.Visible = True
                 ddConto.Visible = True
                 btnaddconto.Visible = True
@@ -393,11 +393,12 @@ Partial Public Class frmFatturaOrdinaria
     End Sub
 
     Private Sub btnVies_Click(sender As Object, e As EventArgs) Handles btnVies.Click
+        Dim vc As viescheck.checkVatPortTypeClient = Nothing
         Try
             ' Codes shorter than 9 characters do nothing, with no message.
             If idCodiceDatiAnagrafici.Text.Length >= 9 Then
                 Me.Cursor = Cursors.WaitCursor
-                Dim vc As New viescheck.checkVatPortTypeClient
+                vc = New viescheck.checkVatPortTypeClient
                 Dim check As Boolean = True
                 Dim nomeVies As String = ""
                 Dim address As String = ""
@@ -439,6 +440,10 @@ Partial Public Class frmFatturaOrdinaria
             End If
 
         Catch ex As Exception
+            If Not IsNothing(vc) Then
+                vc.Abort()
+            End If
+            Me.Cursor = Cursors.Default
             MessageBox.Show(Me, ex.Message, "Errore comunicazione vies", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
