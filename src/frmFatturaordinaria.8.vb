@@ -69,9 +69,12 @@ Partial Public Class frmFatturaOrdinaria
     End Sub
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
 
-        ' The new line number assumes the existing lines are numbered 1 to n. Example: 3 lines
-        ' give 4.
-        Dim nriga = fbodyitem.DatiBeniServizi.DettaglioLinee.Count + 1
+        ' The new line number follows the highest existing one. Example: lines 1, 2 and 4
+        ' give 5.
+        Dim nriga = 1
+        For Each linea In fbodyitem.DatiBeniServizi.DettaglioLinee
+            If linea.NumeroLinea >= nriga Then nriga = linea.NumeroLinea + 1
+        Next
         Dim f As frmRigaFatturaOrdinaria = New frmRigaFatturaOrdinaria
         f._NumeroLinea = nriga
         f._frmFatturaOrdinaria = Me
@@ -379,6 +382,7 @@ Partial Public Class frmFatturaOrdinaria
                 codiceDestinatario.Text = ""
                 PECDestinatario.Text = ""
                 riferimentoAmministrazione.Text = ""
+                txtemailamm.Text = ""
             End If
         End If
 
