@@ -50,9 +50,9 @@ Public Class frmGestioneArchiviGest
                 For Each itm In lstArchivi.list
                     If itm.nome.ToLower = txtnomearchivio.Text.ToLower Then i = i + 1
                 Next
-                If Not IsNothing(n) Then
-                    'in caso di modifica se ci sono due record lo segnalo , uno deve essere il record stesso che sto modificando
-                    If i > 1 Then
+                If Not IsNothing(n) AndAlso Not _duplica Then
+                    'in caso di modifica segnalo se il nome è usato da un altro record; il record stesso può comparire una volta
+                    If i > If(n.nome.ToLower = txtnomearchivio.Text.ToLower, 1, 0) Then
                         MessageBox.Show(Me, "Il nome dell'archivio scelto è già usato per un'altro archivio", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         txtnomearchivio.Focus()
                         Me.Cursor = Cursors.Default
@@ -72,9 +72,9 @@ Public Class frmGestioneArchiviGest
                 For Each itm In lstArchivi.list
                     If itm.path.ToLower = txtpercorso.Text.ToLower Then i = i + 1
                 Next
-                If Not IsNothing(n) Then
-                    'in caso di modifcia se ci sono due record lo segnalo , uno deve essere il record stesso che sto modificando
-                    If i > 1 Then
+                If Not IsNothing(n) AndAlso Not _duplica Then
+                    'in caso di modifica segnalo se il percorso è usato da un altro record; il record stesso può comparire una volta
+                    If i > If(n.path.ToLower = txtpercorso.Text.ToLower, 1, 0) Then
                         MessageBox.Show(Me, "Il percorso scelto è già usato per un'altro archivio", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         txtpercorso.Focus()
                         Me.Cursor = Cursors.Default
@@ -91,7 +91,7 @@ Public Class frmGestioneArchiviGest
                 End If
 
                 'qui ci arrivo se ho ok su tutto e salvo
-                If chkPredefinito.Checked Then
+                If chkPredefinito.Checked AndAlso Not (_duplica AndAlso Not IsNothing(n)) Then
                     ' This runs before any predefino flag is assigned below, so the record saved
                     ' here keeps its own flag.
                     _frmGestioneArchiviList.resetPredefinito()
@@ -113,7 +113,16 @@ Public Class frmGestioneArchiviGest
                         n.predefino = chkPredefinito.Checked
                     Else
                         'in caso di duplica copio tutto e creo nuovo record a partire dalla cartella indicata in archivio
-                        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(n.path, txtpercorso.Text, FileIO.UIOption.AllDialogs)
+                        Try
+                            Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(n.path, txtpercorso.Text, FileIO.UIOption.AllDialogs)
+                        Catch ex As Exception
+                            MessageBox.Show(Me, ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Me.Cursor = Cursors.Default
+                            Exit Sub
+                        End Try
+                        If chkPredefinito.Checked Then
+                            _frmGestioneArchiviList.resetPredefinito()
+                        End If
                         ' This line is reached only if CopyDirectory completes. With AllDialogs,
                         ' cancelling the copy throws, so no record is added.
                         Dim _a As New clsArchivio
