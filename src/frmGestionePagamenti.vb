@@ -54,8 +54,6 @@ Public Class frmGestionePagamenti
 
         Dim pagata As DataGridViewColumn = New DataGridViewCheckBoxColumn
 
-        dgDettagliPagamenti.DataSource = dettagliopagamentolist
-
         dgPagamenti.Columns.Clear()
         dgPagamenti.AutoGenerateColumns = False
         Dim cid As DataGridViewColumn = New DataGridViewTextBoxColumn With {
@@ -103,6 +101,7 @@ Public Class frmGestionePagamenti
             chkSaldata.Checked = r
         End If
         Me.id_fattura = _id_fattura
+        dgDettagliPagamenti.DataSource = dettagliopagamentolist
         caricapag()
         _load = False
     End Sub
