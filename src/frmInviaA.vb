@@ -66,6 +66,7 @@ Public Class frmInviaA
                 Dim conn As SQLite.SQLiteConnection = clsmain.openConn()
 
                 Dim z As New ZipFile
+                Try
                 Dim esportati As String = ""
 
                 Dim sb As New StringBuilder
@@ -78,7 +79,9 @@ Public Class frmInviaA
                 For Each li As ListViewItem In lstDaInviare.Items
                     If li.Checked Then
                         lblInfo.Text = "Estrazione " & li.SubItems(1).Text & "-" & li.Text
-                        Dim dsf As DataSet = clsmain.getSqlDataset("select distinct file,esito,direzione,esitomsg,CCDenominazione,piva,cdf,data,DataRicezioneInvio from tbl_fatture where " & getcrt(" and anno=" & li.Text & " and mese=" & li.SubItems(1).Text), conn)
+                        Dim crtMese As String = " and anno=" & li.Text & If(li.SubItems(1).Text = "", " and mese is null", " and mese=" & li.SubItems(1).Text)
+                        If rdbdataSDI.Checked Then crtMese = " and strftime('%Y',dataRicezioneInvio)='" & li.Text & "' and strftime('%m',dataRicezioneInvio)='" & li.SubItems(1).Text & "'"
+                        Dim dsf As DataSet = clsmain.getSqlDataset("select distinct file,esito,direzione,esitomsg,CCDenominazione,piva,cdf,data,DataRicezioneInvio from tbl_fatture where " & getcrt(crtMese), conn)
                         If Not IsNothing(dsf) Then
                             ProgressBar1.Value = 0
                             ProgressBar1.Maximum = dsf.Tables(0).Rows.Count
@@ -176,7 +179,6 @@ Public Class frmInviaA
 
                     z.AddFile(si, "\")
                     z.Save(esportati)
-                    z.Dispose()
 
                     clsmain.execsql("insert into tbl_storico_invii_comm (destinatari,data,descrizione) values ('esportazione', date('now'),'" & ds.Replace("'", "''") & "')", conn)
                     ' The row just inserted is taken as the one with the highest id.
@@ -197,6 +199,12 @@ Public Class frmInviaA
                 Else
                     MessageBox.Show("Nulla da esportare")
                 End If
+                Finally
+                    If Not IsNothing(conn) Then conn.Close()
+                    z.Dispose()
+                    Me.Cursor = Cursors.Default
+                    btnAvanti.Enabled = True
+                End Try
             End If
             btnAvanti.Enabled = True
         End If
