@@ -20,6 +20,7 @@ Partial Public Class frmMain
         End If
 
         Dim conn = clsmain.openConn
+        Try
         If Not patches.Contains("1") Then
             If clsmain.checkColumnExist("fa_prodotti", "ritenuta", conn) = False Then
                 clsmain.execsql("ALTER TABLE fa_prodotti ADD COLUMN ritenuta BOOLEAN", conn)
@@ -251,7 +252,7 @@ Partial Public Class frmMain
             Dim di As New IO.DirectoryInfo(clsmain.getUserPath(clsmain.getFolderFromEsito(clsmain.Stati.NotSet, False)))
             ' On Windows a pattern with a three-letter extension also matches longer extensions
             ' starting with it, e.g. ".zipx". The exact Extension test below drops those.
-            Dim aryFi As IO.FileSystemInfo() = di.GetFileSystemInfos("*.zip")
+            Dim aryFi As IO.FileSystemInfo() = di.GetFiles("*.zip")
             Dim fi As IO.FileInfo
 
             ' Zips are processed oldest first. When an invoice file name appears in several zips,
@@ -262,12 +263,13 @@ Partial Public Class frmMain
                     Dim invioExists = clsmain.getSqlValue("select id from tbl_invii where file='" & fi.Name.Replace("'", "''") & "'", conn)
                     If Not IsNothing(invioExists) Then
                         Dim invioID As Long = invioExists
-                        Dim zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(fi.FullName)
+                        Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(fi.FullName)
                         For Each e As String In zip.EntryFileNames
                             ' Every entry name is tried; entries with no invoice of that name
                             ' update no rows.
                             clsmain.execsql("update tbl_fatture set id_invio=" & invioID & " where file='" & e.Replace("'", "''") & "'", conn)
                         Next
+                        End Using
                     End If
                 End If
             Next
@@ -287,7 +289,9 @@ Partial Public Class frmMain
                 ' later zip replaces a same-named one from an earlier zip.
                 Dim tempzipextractdir As String = clsmain.getUserPath("temp")
 
-                Ionic.Zip.ZipFile.Read(clsmain.getUserPath(clsmain.getFolderFromEsito(clsmain.Stati.NotSet, False)) & t("zip")).ExtractAll(tempzipextractdir, Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
+                Using zipDoppi As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(clsmain.getUserPath(clsmain.getFolderFromEsito(clsmain.Stati.NotSet, False)) & t("zip"))
+                    zipDoppi.ExtractAll(tempzipextractdir, Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
+                End Using
                 Dim fileTrovato As Boolean = False
                 For Each filex As String In IO.Directory.GetFiles(clsmain.getUserPath(clsmain.getFolderFromEsito(t("esito"), False)), "*.xml")
 
@@ -348,6 +352,7 @@ Partial Public Class frmMain
             For Each t As DataRow In iddFattureGiaPagate.Tables(0).Rows
                 If t("saldata") Then
                     If IsNothing(clsmain.getSqlValue("select id from fa_dettaglio_pagamenti where id_fattura=" & t("id"), conn)) Then
+                        importo = 0
                         If Not IsDBNull(t("ImportoTotaleDocumento")) Then
                             importo = t("ImportoTotaleDocumento")
                         End If
@@ -736,7 +741,7 @@ Partial Public Class frmMain
 
 
             Dim dir As New IO.DirectoryInfo(clsmain.getUserPath(clsmain.getFolderFromEsito(clsmain.Stati.NotSet, False)))
-            Dim ai As IO.FileSystemInfo() = dir.GetFileSystemInfos()
+            Dim ai As IO.FileSystemInfo() = dir.GetFiles()
             Dim fInfo As IO.FileInfo
 
             For Each fInfo In ai.OrderBy(Function(f) f.CreationTime)
@@ -745,7 +750,7 @@ Partial Public Class frmMain
                     Dim invioExists = clsmain.getSqlValue("select id from tbl_invii where file='" & fInfo.Name.Replace("'", "''") & "'", conn)
                     If Not IsNothing(invioExists) Then
                         Dim invioID As Long = invioExists
-                        Dim zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(fInfo.FullName)
+                        Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(fInfo.FullName)
 
                         For Each e As String In zip.EntryFileNames
                             If e.ToLower.EndsWith(".p7m") Then
@@ -769,6 +774,7 @@ Partial Public Class frmMain
                                 End If
                             End If
                         Next
+                        End Using
 
                     End If
                 End If
@@ -784,7 +790,7 @@ Partial Public Class frmMain
         If Not patches.Contains("8") Then
 
             Dim dir As New IO.DirectoryInfo(clsmain.getUserPath(clsmain.getFolderFromEsito(clsmain.Stati.NotSet, False)))
-            Dim ai As IO.FileSystemInfo() = dir.GetFileSystemInfos()
+            Dim ai As IO.FileSystemInfo() = dir.GetFiles()
             Dim fInfo As IO.FileInfo
 
             For Each fInfo In ai.OrderBy(Function(f) f.CreationTime)
@@ -793,7 +799,7 @@ Partial Public Class frmMain
                     Dim invioExists = clsmain.getSqlValue("select id from tbl_invii where file='" & fInfo.Name.Replace("'", "''") & "'", conn)
                     If Not IsNothing(invioExists) Then
                         Dim invioID As Long = invioExists
-                        Dim zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(fInfo.FullName)
+                        Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(fInfo.FullName)
 
                         For Each e As String In zip.EntryFileNames
                             ' For an entry without ".p7m" both names are the same, so the file is
@@ -809,6 +815,7 @@ Partial Public Class frmMain
                                 End If
                             End If
                         Next
+                        End Using
                     End If
 
                 End If
@@ -835,7 +842,7 @@ Partial Public Class frmMain
 
         If Not patches.Contains("11") Then
             Dim forzaConfigurazione As Boolean = False
-            If IsNothing(My.Settings.emailaddress) AndAlso My.Settings.emailaddress = "" AndAlso Not IsNothing(My.Settings.emailuser) Then
+            If (IsNothing(My.Settings.emailaddress) OrElse My.Settings.emailaddress = "") AndAlso My.Settings.emailuser <> "" Then
                 'scambio email con username
                 If My.Settings.emailuser.Contains("@") Then
                     My.Settings.emailaddress = My.Settings.emailuser
@@ -844,7 +851,7 @@ Partial Public Class frmMain
                 End If
             End If
 
-            If My.Settings.nmailattiva AndAlso IsNothing(My.Settings.nemailaddress) AndAlso My.Settings.nemailaddress = "" AndAlso Not IsNothing(My.Settings.nmailuser) Then
+            If My.Settings.nmailattiva AndAlso (IsNothing(My.Settings.nemailaddress) OrElse My.Settings.nemailaddress = "") AndAlso My.Settings.nmailuser <> "" Then
                 'scambio email con username
                 If My.Settings.nmailuser.Contains("@") Then
                     My.Settings.nemailaddress = My.Settings.nmailuser
@@ -1224,8 +1231,10 @@ Partial Public Class frmMain
         End If
 
 
+        Finally
         ' Closes the one connection shared by every step.
         If Not IsNothing(conn) Then conn.Close()
+        End Try
 
         ' Progress is written only here, e.g. "1;2;3;4". If an exception escapes any step, this
         ' line is skipped, so every step done in this run runs again next time. Settings saved
