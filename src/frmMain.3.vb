@@ -139,9 +139,9 @@ Partial Public Class frmMain
                 If Now.Year = rw("anno") Then
                     current = True
                 End If
-                ' Years come back in ascending order, so annoMax ends as the highest stored year
+                ' annoMax ends as the later of the current year and the highest stored year
                 ' plus one. With no rows it stays the current year.
-                annoMax = CInt(rw("anno")) + 1
+                annoMax = Math.Max(CInt(annoMax), CInt(rw("anno")) + 1)
 
                 AddHandler tbtn.Click, AddressOf tbtnanno_ItemClicked
                 tsbtnanno.DropDownItems.Add(tbtn)
