@@ -47,6 +47,7 @@ Partial Public Class frmMain
     Private Sub frmMain_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         ' Saves the window state on close so it can be restored on the next start.
         My.Settings.NODBwindowsstate.Save(Me, True, True)
+        If _fontGrassettoLista IsNot Nothing Then _fontGrassettoLista.Dispose()
     End Sub
     Private Sub tsmModifica_Click(sender As Object, e As EventArgs) Handles tsmModifica.Click
         ModificaConFormToolStripMenuItem_Click(Nothing, Nothing)
@@ -182,6 +183,8 @@ Partial Public Class frmMain
     End Sub
 
 
+    Private _fontGrassettoLista As Font
+
     ''' <summary>
     ''' Virtual list: item index N is read straight from dtFatture row N, so the table's row order
     ''' must match the order shown. Sorting therefore rewrites dtFatture rather than using a
@@ -225,6 +228,8 @@ Partial Public Class frmMain
                 If Not TrovatoTD Then
                     lvi.SubItems.Add("")
                 End If
+            Else
+                lvi.SubItems.Add("")
             End If
             If Not IsDBNull(dr!DataRicezioneInvio) Then
                 lvi.SubItems.Add(dr!DataRicezioneInvio)
@@ -261,7 +266,8 @@ Partial Public Class frmMain
                 ' Only received invoices that are not yet read are shown in bold.
                 If Not dr!letto Then
                     If lvi.SubItems.Count > 0 Then
-                        Dim nfont = New Font(lvi.SubItems(0).Font, FontStyle.Bold)
+                        If _fontGrassettoLista Is Nothing Then _fontGrassettoLista = New Font(lvi.SubItems(0).Font, FontStyle.Bold)
+                        Dim nfont = _fontGrassettoLista
                         For Each it As ListViewItem.ListViewSubItem In lvi.SubItems
                             it.Font = nfont
                         Next
@@ -423,18 +429,23 @@ Partial Public Class frmMain
         ' InputBox returns "" on Cancel, which aborts the rename.
         If newname <> "" Then
             If MessageBox.Show(Me, "Sicuro di volre rinominare la fattura? Ricorda che se il nome non corrisponde al nome originale della fattura e non è nel formato corretto, la fattura verrà scartata e le notifiche non verranno associate ad essa, continuare?", "Rinomina fattura", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = System.Windows.Forms.DialogResult.Yes Then
-                ' Single quotes are doubled to escape the SQL literal. The table is updated before
-                ' the file is renamed; if the rename throws, only the message is shown and the new
-                ' name stays in the table.
-                execsql("update tbl_fatture set file='" & newname.Replace("'", "''") & "' where file='" & currfile.Replace("'", "''") & "'")
-                Dim folder As String = getUserPath(getFolderFromEsito(dtFatture.Rows(lstfatture.SelectedIndices(0)).Item("esito"), dtFatture.Rows(lstfatture.SelectedIndices(0)).Item("direzione")))
+                ' Single quotes are doubled to escape the SQL literal. The file is renamed before
+                ' the table is updated; if the rename throws, only the message is shown and the
+                ' table keeps the old name.
+                Dim statoFile As Stati = Stati.ricevute
+                If Not IsDBNull(dtFatture.Rows(lstfatture.SelectedIndices(0)).Item("esito")) Then
+                    statoFile = dtFatture.Rows(lstfatture.SelectedIndices(0)).Item("esito")
+                End If
+                Dim folder As String = getUserPath(getFolderFromEsito(statoFile, dtFatture.Rows(lstfatture.SelectedIndices(0)).Item("direzione")))
                 If IO.File.Exists(folder & currfile) Then
                     Try
                         My.Computer.FileSystem.RenameFile(folder & currfile, newname)
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End If
+                execsql("update tbl_fatture set file='" & newname.Replace("'", "''") & "' where file='" & currfile.Replace("'", "''") & "'")
                 ' Updates the in-memory row so the list shows the new name without a reload.
                 dtFatture.Rows(lstfatture.SelectedIndices(0)).Item("File") = newname
             End If
