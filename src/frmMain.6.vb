@@ -136,7 +136,8 @@ Partial Public Class frmMain
     Private Sub tbtncreaaltrauscita_Click(sender As Object, e As EventArgs) Handles tbtncreaaltrauscita.Click
         Dim f As New frmAltreUsciteGest
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Me.Refresh()
+            tw_AfterSelect(tw, Nothing)
+            conteggioNodi()
         End If
         f.Dispose()
     End Sub
@@ -319,14 +320,16 @@ Partial Public Class frmMain
                         End Select
 
                         FormToLoad.caricaFattura(getUserPath(path) & dtFatture.Rows(lstfatture.SelectedIndices(0)).Item("File"))
-                        ' An exception from the dialog is discarded and the list is not refreshed.
+                        ' An exception from the dialog is shown to the user and the list is refreshed.
                         Try
                             If FormToLoad.ShowDialog = Windows.Forms.DialogResult.OK Then
                                 tw_AfterSelect(tw, Nothing)
                                 conteggioNodi()
                             End If
                         Catch ex As Exception
-
+                            MessageBox.Show(Me, ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            tw_AfterSelect(tw, Nothing)
+                            conteggioNodi()
                         End Try
                         FormToLoad.Dispose()
 
