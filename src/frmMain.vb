@@ -73,8 +73,8 @@ Partial Public Class frmMain
             ' by a trailing backslash. The string must therefore name the file right after
             ' "{path}", with no separator of its own.
             Dim db As New SQLite.SQLiteConnection(My.Settings.connstr.Replace("{path}", clsmain.getUserPath("database") & "\"), True)
-            db.Open()
             Try
+                db.Open()
                 Dim cmd As New SQLite.SQLiteCommand("select id from tbl_fatture", db)
                 ' The value itself is discarded. The query only has to run, so an empty table
                 ' still counts as readable. A missing table or an unreadable file throws, and the
