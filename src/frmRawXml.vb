@@ -70,9 +70,9 @@ Public Class frmRawXml
    Public Function ver(Optional okmessage As Boolean = True) As Boolean
       Dim doc As New XmlDocument
       Try
-         ' Clears the red line markers from the previous check. Only Invisible markers are
+         ' Clears the red line markers from the previous check. Only SolidBlock markers are
          ' removed, which is the type used for them below.
-         TextEditorControl1.Document.MarkerStrategy.RemoveAll(Function(x) x.TextMarkerType = TextMarkerType.Invisible)
+         TextEditorControl1.Document.MarkerStrategy.RemoveAll(Function(x) x.TextMarkerType = TextMarkerType.SolidBlock)
          Dim resolver As New MyXmlResolver(New System.Uri("file:///" + Application.StartupPath.Replace("\", "/")))
          resolver.UriMap.Add("http://ivaservizi.agenziaentrate.gov.it/docs/xsd/fatture/v1.2", "Schema_del_file_xml_FatturaPA_versione_1.2.1.xsd")
          Dim settings As New XmlReaderSettings
@@ -99,7 +99,7 @@ Public Class frmRawXml
             ' any other exception this throws and the empty Catch skips the marker. The number is
             ' 1-based, hence the -1.
             Dim LineNumber As Short = CObj(ex).linenumber
-            Dim myMark As New TextMarker(TextEditorControl1.Document.LineSegmentCollection(LineNumber - 1).Offset, TextEditorControl1.Document.LineSegmentCollection(LineNumber - 1).Length, TextMarkerType.Invisible, Drawing.Color.Red)
+            Dim myMark As New TextMarker(TextEditorControl1.Document.LineSegmentCollection(LineNumber - 1).Offset, TextEditorControl1.Document.LineSegmentCollection(LineNumber - 1).Length, TextMarkerType.SolidBlock, Drawing.Color.Red)
             TextEditorControl1.Document.MarkerStrategy.AddMarker(myMark)
          Catch ex2 As Exception
 

@@ -130,6 +130,7 @@ Namespace ICSharpCode.TextEditor.Document
 
     Public Enum TextMarkerType
         Invisible
+        SolidBlock
     End Enum
 
     Public Class TextMarker
@@ -147,7 +148,7 @@ Namespace ICSharpCode.TextEditor.Document
     End Class
 
     ''' <summary>
-    ''' The document's markers. A marker is shown by drawing its text in the marker's colour
+    ''' The document's markers. A visible marker is shown by drawing its text in the marker's colour
     ''' (the error line marked by frmRawXml.ver); Mono's RichTextBox keeps a background colour
     ''' but does not draw it.
     ''' </summary>
@@ -183,7 +184,7 @@ Namespace ICSharpCode.TextEditor.Document
             Try
                 area.SelectAll()
                 area.SelectionColor = area.ForeColor
-                For Each m As TextMarker In _markers
+                For Each m As TextMarker In _markers.Where(Function(x) x.TextMarkerType <> TextMarkerType.Invisible)
                     Dim first As Integer = _document.ToAreaIndex(m.Offset)
                     area.Select(first, _document.ToAreaIndex(m.Offset + m.Length) - first)
                     area.SelectionColor = m.Color
