@@ -61,7 +61,7 @@ Public Class frmRegPagamenti
 
             If Not (IsNothing(_frmGestionePagamenti)) Then
 
-                frmGestionePagamenti.addPagamento(_pagamento)
+                Me._frmGestionePagamenti.addPagamento(_pagamento)
 
             End If
 
