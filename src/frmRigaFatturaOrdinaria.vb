@@ -161,7 +161,7 @@ Public Class frmRigaFatturaOrdinaria
             If id_prodotto = 0 Then
                 'prodotto non esistente nell'anagrafica prodotti lo aggiungo
                 clsmain.execsql("insert into fa_prodotti (codice,descrizione,ritenuta,cassaprev) values ('" & txtcodice.Text.Replace("'", "''") & "','" & txtdescrizione.Text.Replace("'", "''").Replace(vbCr, "").Replace(vbLf, " ") & "'," & chkRitenuta.Checked & "," & chkCassaPrev.Checked & " )", conn)
-                id_prodotto = clsmain.getSqlValue("select id  from fa_prodotti where codice='" & txtcodice.Text.Replace("'", "''") & "' COLLATE NOCASE", conn)
+                id_prodotto = clsmain.getSqlValue("select last_insert_rowid()", conn)
                 ' A base price on list 1 is written only if none exists. Natura is stored only
                 ' while its combo is enabled (rate 0), otherwise NULL. Decimal commas become dots
                 ' for SQL.
@@ -228,6 +228,12 @@ Public Class frmRigaFatturaOrdinaria
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmRigaFatturaOrdinaria_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If Not IsNothing(_riga) Then
+            RemoveHandler _riga.prezzocalc, AddressOf prezzocalc
+        End If
     End Sub
     Sub findByCode(codice As String)
         Dim dr As DataRow
