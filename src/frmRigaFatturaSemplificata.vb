@@ -46,10 +46,8 @@ Public Class frmRigaFatturaSemplificata
         clsmain.SetDataBindings(bindingSource, txtdescrizione, "Descrizione", False)
         clsmain.SetDataBindings(bindingSource, txtpu, "Importo", False)
 
-        ' Since the rate is unbound, edit mode selects it by hand.
-        If _mod = True Then 'binding ddiva
-            Me.ddAliquota.SelectedValue = Me._riga.DatiIVA.Aliquota
-        End If
+        ' Since the rate is unbound, it is selected by hand from the line (or the saved default).
+        Me.ddAliquota.SelectedValue = Me._riga.DatiIVA.Aliquota 'binding ddiva
 
         If _mod = True Then
 
@@ -102,11 +100,11 @@ Public Class frmRigaFatturaSemplificata
                 prodottoid = clsmain.getSqlValue("select id from fa_prodotti where descrizione='" & txtdescrizione.Text.Replace("'", "''") & "' COLLATE NOCASE", conn)
             End If
 
-            ' An id of 0 means no match, so a new product is inserted and its id is read back by
-            ' code.
+            ' An id of 0 means no match, so a new product is inserted and its id is read back
+            ' from the insert.
             If prodottoid = 0 Then
                 clsmain.execsql("insert into fa_prodotti (codice,descrizione,ritenuta,cassaprev) values ('" & txtcodice.Text.Replace("'", "''") & "','" & txtdescrizione.Text.Replace("'", "''").Replace(vbCr, "").Replace(vbLf, " ") & "',false,false )", conn)
-                prodottoid = clsmain.getSqlValue("select id  from fa_prodotti where codice='" & txtcodice.Text.Replace("'", "''") & "' COLLATE NOCASE", conn)
+                prodottoid = clsmain.getSqlValue("select last_insert_rowid()", conn)
 
                 ' A list-1 price row is added only if the product has none. When the nature combo
                 ' is disabled, the nature is stored as NULL.
