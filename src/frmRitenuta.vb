@@ -107,16 +107,20 @@ Public Class frmRitenuta
 
     Private Sub txtRitenutaAliquota_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtRitenutaAliquota.KeyPress
         ' Backspace always passes. Either "." or "," becomes the culture's separator. Input stops
-        ' at two decimals: in "12,50" the separator is at 2 and 5 - 2 = 3, so further keys are
-        ' blocked.
+        ' at two decimals: a key is blocked when the text it would produce, in place of the
+        ' selection, has a second separator or more than two digits after the separator.
         If e.KeyChar <> ChrW(Keys.Back) Then
             If Char.IsNumber(e.KeyChar) Or e.KeyChar = "." Or e.KeyChar = "," Then
                 Dim sep As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
                 If (e.KeyChar = ".") Or (e.KeyChar = ",") Then
                     e.KeyChar = sep
                 End If
-                Dim separatorPos = sender.Text.IndexOf(sep)
-                If separatorPos > -1 AndAlso sender.Text.Length - separatorPos >= 3 Then
+                Dim selStart As Integer = sender.SelectionStart
+                Dim selLength As Integer = sender.SelectionLength
+                Dim curText As String = sender.Text
+                Dim newText As String = curText.Remove(selStart, selLength).Insert(selStart, e.KeyChar.ToString())
+                Dim separatorPos = newText.IndexOf(sep)
+                If separatorPos > -1 AndAlso (newText.LastIndexOf(sep) <> separatorPos OrElse newText.Length - separatorPos > 3) Then
                     e.Handled = True
                 End If
             Else
@@ -132,8 +136,12 @@ Public Class frmRitenuta
                 If (e.KeyChar = ".") Or (e.KeyChar = ",") Then
                     e.KeyChar = sep
                 End If
-                Dim separatorPos = sender.Text.IndexOf(sep)
-                If separatorPos > -1 AndAlso sender.Text.Length - separatorPos >= 3 Then
+                Dim selStart As Integer = sender.SelectionStart
+                Dim selLength As Integer = sender.SelectionLength
+                Dim curText As String = sender.Text
+                Dim newText As String = curText.Remove(selStart, selLength).Insert(selStart, e.KeyChar.ToString())
+                Dim separatorPos = newText.IndexOf(sep)
+                If separatorPos > -1 AndAlso (newText.LastIndexOf(sep) <> separatorPos OrElse newText.Length - separatorPos > 3) Then
                     e.Handled = True
                 End If
             Else
