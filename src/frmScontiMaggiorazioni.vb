@@ -99,11 +99,13 @@ Public Class frmScontiMaggiorazioni
                     ' finds it whichever key was typed.
                     e.KeyChar = dc
                 End If
-                Dim t As Integer = DirectCast(sender, TextBox).Text.IndexOf(dc)
-                ' Once a separator is present, keys are refused when two characters already follow
-                ' it. Example: "12,34" has the separator at 2 and length 5, and 5 - 2 = 3, so
-                ' further input is blocked.
-                If t > -1 AndAlso DirectCast(sender, TextBox).Text.Length - t >= 3 Then
+                Dim tb As TextBox = DirectCast(sender, TextBox)
+                Dim nuovo As String = tb.Text.Remove(tb.SelectionStart, tb.SelectionLength).Insert(tb.SelectionStart, e.KeyChar.ToString())
+                Dim t As Integer = nuovo.IndexOf(dc)
+                ' A key is refused when the text it would make, in place of the selection, has a
+                ' second separator or more than two characters after it. Example: "12,345" has the
+                ' separator at 2 and length 6, and 6 - 2 = 4, so the key is blocked.
+                If t > -1 AndAlso (nuovo.LastIndexOf(dc) <> t OrElse nuovo.Length - t > 3) Then
                     e.Handled = True
                     Return
                 End If
@@ -124,8 +126,10 @@ Public Class frmScontiMaggiorazioni
                 If e.KeyChar = "." Or e.KeyChar = "," Then
                     e.KeyChar = dc
                 End If
-                Dim t As Integer = DirectCast(sender, TextBox).Text.IndexOf(dc)
-                If t > -1 AndAlso DirectCast(sender, TextBox).Text.Length - t >= 3 Then
+                Dim tb As TextBox = DirectCast(sender, TextBox)
+                Dim nuovo As String = tb.Text.Remove(tb.SelectionStart, tb.SelectionLength).Insert(tb.SelectionStart, e.KeyChar.ToString())
+                Dim t As Integer = nuovo.IndexOf(dc)
+                If t > -1 AndAlso (nuovo.LastIndexOf(dc) <> t OrElse nuovo.Length - t > 3) Then
                     e.Handled = True
                     Return
                 End If
