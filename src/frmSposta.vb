@@ -18,6 +18,7 @@ Public Class frmSposta
     End Sub
 
     Private Sub btnSalva_Click(sender As Object, e As EventArgs) Handles btnSalva.Click
+        If ddstato.SelectedIndex < 0 Then Exit Sub
         ' The row is keyed by file name only, while _file keeps the full path for the move.
         clsmain.execsql("update tbl_fatture set esito=" & ddstato.SelectedIndex - 1 & " where file='" & _filename.Replace("'", "''") & "'", Nothing)
         ' sposta il file nella corretta cartella
