@@ -156,7 +156,7 @@ Public Class frmTipiPagamento
                     End If
                 End If
             Next
-            If tot < 99.99 Then
+            If tot < 99.99 Or tot > 100.01 Then
                 MessageBox.Show(Me, "Il totale della colonna 2 deve essere 100", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Me.grdscaglioni.Focus()
                 Exit Sub
@@ -227,7 +227,7 @@ Public Class frmTipiPagamento
     Private Sub grdscaglioni_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles grdscaglioni.DataError
         Select Case e.ColumnIndex
             Case 0
-                If grdscaglioni.Rows(e.RowIndex).Cells(e.ColumnIndex).Value Then
+                If Not IsNothing(grdscaglioni.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) AndAlso Not IsDBNull(grdscaglioni.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
                     If Not IsNumeric(grdscaglioni.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
                         grdscaglioni.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = 1
                         e.Cancel = True
@@ -333,6 +333,7 @@ Public Class frmTipiPagamento
                     If btnSalva.Enabled = True Then
                         If MessageBox.Show(Me, "Salvare i cambiamenti apportati?", "Informazione", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
                             btnsalva_Click(Nothing, Nothing)
+                            If btnSalva.Enabled = True Then Exit Sub
                         End If
                     End If
                     If IsDBNull(e.Row.Cells(0).Value) = False Then
