@@ -380,10 +380,11 @@ Public Class frmViewer
     End Sub
     Public Sub printpdf(Filepath As String)
         Using dlg As New PrintDialog
-            dlg.ShowDialog()
+            If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             Dim ps As ProcessStartInfo = New ProcessStartInfo()
-            ps.Verb = "print"
+            ps.Verb = "printto"
+            ps.Arguments = """" & dlg.PrinterSettings.PrinterName & """"
             ps.CreateNoWindow = True
             ps.FileName = Filepath
             ps.WindowStyle = ProcessWindowStyle.Hidden
