@@ -9,6 +9,7 @@ Public Class frminviaASDI
     Private Sub btnAvanti_Click(sender As Object, e As EventArgs) Handles btnAvanti.Click
         Me.Cursor = Cursors.WaitCursor
         Dim cn As SQLiteConnection = openConn()
+        Try
         Dim id As Long = 1
         ' The literal "NULL" is spliced into the update SQL as is. Only the zip path below
         ' replaces it, so invoices sent through the plugin get a NULL id_invio.
@@ -50,7 +51,7 @@ Public Class frminviaASDI
         Application.DoEvents()
         If lFiles.Count > 0 Then
             If hasmethod(_plugin, "sendXML") = False Then
-                Dim zipFile As New Ionic.Zip.ZipFile
+                Using zipFile As New Ionic.Zip.ZipFile
                 For i As Integer = 0 To lFiles.Count - 1
                     zipFile.AddEntry(Path.GetFileName(lFiles(i).nome), lFiles(i).contenuto)
                 Next
@@ -69,7 +70,7 @@ Public Class frminviaASDI
                 If Not IsDBNull(o) Then
                     idinvio = o
                 End If
-                zipFile.Dispose()
+                End Using
             Else
                 _frmmain.tsprogressbar.Value = 0
                 _frmmain.tslabel.Text = "Invio fatture In corso..."
@@ -118,7 +119,9 @@ Public Class frminviaASDI
 
         ' Setting DialogResult closes the form when it is shown modally.
         Me.DialogResult = Windows.Forms.DialogResult.OK
+        Finally
         If Not IsNothing(cn) Then cn.Close()
+        End Try
         storeNumeratori()
         Me.Cursor = Cursors.Default
     End Sub
@@ -174,6 +177,8 @@ Public Class frminviaASDI
                         End If
                     Next
                     If t = False Then itm.SubItems.Add("")
+                Else
+                    itm.SubItems.Add("")
                 End If
                 itm.SubItems.Add(Format("€ " & Format(drFT("ImportoTotaleDocumento"), "#,##0.00"), ""))
                 If Not IsDBNull(drFT("CCDenominazione")) Then itm.SubItems.Add(drFT("CCDenominazione")) Else itm.SubItems.Add("") 'ditta
