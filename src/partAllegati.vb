@@ -114,9 +114,8 @@ Public Class partAllegati
     Private Sub btnRem_Click(sender As Object, e As EventArgs) Handles btnRem.Click
         If Not IsNothing(fo) Then
             If Not IsNothing(dgvDatiAllegati.CurrentCell) Then
-                ' Grid rows are matched to the body list by position. This relies on both lists
-                ' having the same order, which _salva keeps by copying allegatilist.
-                allegatilist.Remove(fo.FatturaElettronicaBody(0).Allegati(dgvDatiAllegati.CurrentCell.RowIndex))
+                ' Grid rows are matched to allegatilist by position, since the grid is bound to it.
+                allegatilist.RemoveAt(dgvDatiAllegati.CurrentCell.RowIndex)
 
                 ' changed is raised twice per removal: once inside _salva and once just below.
                 salva(fo)
@@ -128,7 +127,7 @@ Public Class partAllegati
         If Not IsNothing(fs) Then
 
             If Not IsNothing(dgvDatiAllegati.CurrentCell) Then
-                allegatilist.Remove(fs.FatturaElettronicaBody(0).Allegati(dgvDatiAllegati.CurrentCell.RowIndex))
+                allegatilist.RemoveAt(dgvDatiAllegati.CurrentCell.RowIndex)
 
                 salva(fs)
 
@@ -175,11 +174,17 @@ Public Class partAllegati
             ' folder.
             Dim nome As String = IO.Path.GetFileName(Convert.ToString(dgvDatiAllegati.Rows(dgvDatiAllegati.SelectedRows.Item(0).Index).Cells(0).Value))
             Dim tmp As String = getUserPath("temp") & Guid.NewGuid().ToString("N") & "-" & nome
+            Dim ext As String = IO.Path.GetExtension(nome).ToLowerInvariant()
+            Dim estensioniApribili() As String = {".pdf", ".jpg", ".jpeg", ".png", ".gif", ".bmp", ".tif", ".tiff", ".txt"}
 
             With allegatilist(dgvDatiAllegati.SelectedRows.Item(0).Index)
                 If Not IsNothing(.Attachment) Then
                     IO.File.WriteAllBytes(tmp, .Attachment)
-                    Process.Start(tmp)
+                    If Array.IndexOf(estensioniApribili, ext) >= 0 Then
+                        Process.Start(tmp)
+                    Else
+                        Process.Start("explorer.exe", "/select,""" & tmp & """")
+                    End If
                 Else
                     MessageBox.Show("Allegato non disponibile", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
