@@ -48,7 +48,7 @@ Public Class partCassaPrevidenziale
             _set = True
             ' Remembered defaults are added only to a new invoice. A slot with an empty type is
             ' skipped.
-            If _nuova And My.Settings.faCassaPrev Then
+            If _nuova And My.Settings.faCassaPrev And Not _save Then
                 For i As Short = 1 To 3
                     If Not IsNothing(My.Settings("faCPtipo" & i)) Then
                         If My.Settings("faCPtipo" & i) <> "" Then
@@ -83,13 +83,15 @@ Public Class partCassaPrevidenziale
 
     Private Sub btnRem_Click(sender As Object, e As EventArgs) Handles btnRem.Click
         If Not IsNothing(dgvDatiCassa.CurrentCell) Then
-            Dim curIndex As Short = cassaprevlist.Count
-            My.Settings("faCPtipo" & curIndex) = Nothing
-            My.Settings("faCPaliquota" & curIndex) = Nothing
-            My.Settings("faCPiva" & curIndex) = Nothing
-            My.Settings("faCPnatura" & curIndex) = Nothing
-            My.Settings("faCPritenuta" & curIndex) = Nothing
-            My.Settings.Save()
+            Dim curIndex As Short = dgvDatiCassa.CurrentCell.RowIndex + 1
+            If curIndex <= 3 Then
+                My.Settings("faCPtipo" & curIndex) = Nothing
+                My.Settings("faCPaliquota" & curIndex) = Nothing
+                My.Settings("faCPiva" & curIndex) = Nothing
+                My.Settings("faCPnatura" & curIndex) = Nothing
+                My.Settings("faCPritenuta" & curIndex) = Nothing
+                My.Settings.Save()
+            End If
             cassaprevlist.Remove(cassaprevlist.Item(dgvDatiCassa.CurrentCell.RowIndex))
             salva(f)
             RaiseEvent changed()
