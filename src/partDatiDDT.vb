@@ -50,7 +50,7 @@ Public Class partDatiDDT
             If Not IsNothing(_f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT) Then
                 For y As Short = 0 To _f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT.Count - 1
                     If _f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT(y).RiferimentoNumeroLinea.Count > 0 Then
-                        If x + 1 = _f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT(y).RiferimentoNumeroLinea(0) Then
+                        If _f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT(y).RiferimentoNumeroLinea.Contains(x + 1) Then
                             dgvDatiDDT.Rows(x).Cells(5).Value = _f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT(y).NumeroDDT
                             dgvDatiDDT.Rows(x).Cells(6).Value = _f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT(y).DataDDT
                         End If
@@ -69,10 +69,13 @@ Public Class partDatiDDT
     Private Sub dgvDatiDDT_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgvDatiDDT.CellValueChanged
         If edit Then
             Dim edited As Boolean = False
+            If IsNothing(f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT) Then f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT = New List(Of FatturaElettronicaBody.DatiGenerali.DatiDDT)
             ' Runs backwards because entries are removed from DatiDDT inside the loop.
             For y As Short = f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT.Count - 1 To 0 Step -1
                 ' An entry with no line reference is claimed by the edited row.
                 If f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT(y).RiferimentoNumeroLinea.Count = 0 Then f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT(y).RiferimentoNumeroLinea.Add(e.RowIndex + 1)
+                ' An entry shared with other lines lets the edited row go; the row gets its own entry below.
+                If f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT(y).RiferimentoNumeroLinea.Count > 1 Then f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT(y).RiferimentoNumeroLinea.Remove(e.RowIndex + 1)
                 If f.FatturaElettronicaBody(0).DatiGenerali.DatiDDT(y).RiferimentoNumeroLinea(0) = e.RowIndex + 1 Then
                     ' A Nothing cell compares equal to "" here, so an empty number counts as
                     ' blank.
