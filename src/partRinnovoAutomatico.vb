@@ -39,9 +39,9 @@ Public Class partRinnovoAutomatico
                 chkFineMese.Checked = myrow("rinnovofinemese")
             End If
             If Not IsDBNull(myrow("rinnovail")) Then
+                chkRinnovaTra.Checked = True
                 ddtrail.SelectedIndex = 1
                 dtil.Value = myrow("rinnovail")
-                chkRinnovaTra.Checked = True
             End If
         End If
     End Function
@@ -62,7 +62,7 @@ Public Class partRinnovoAutomatico
                     Return False
                 End If
             Else
-                If dtil.Value <= Now.Date Then
+                If dtil.Value.Date <= Now.Date Then
                     MessageBox.Show(Me, "La data di rinnovo non puo essere minore o uaguale alla data di oggi", "Rinnovo Automatico", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.Visible = True
                     Return False
