@@ -40,7 +40,7 @@ Public Class partRitenutas
             End If
             dgvDatiCassa.DataSource = ritenutelist
             _set = True
-            If _nuova Then
+            If _nuova And Not ricaricato Then
                 If My.Settings.faRitenuta Then
                     ' Up to four saved defaults; a slot with an empty or missing type is skipped.
                     For i As Int16 = 0 To 3
@@ -133,9 +133,8 @@ Public Class partRitenutas
 
     Private Sub btnRem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRem.Click
         If Not IsNothing(dgvDatiCassa.CurrentCell) Then
-            ' The cleared default slot comes from the entry count before removal, not from the
-            ' selected row.
-            Dim i As Int16 = ritenutelist.Count
+            ' The cleared default slot is the one of the selected row.
+            Dim i As Int16 = dgvDatiCassa.CurrentCell.RowIndex
             Dim idx As String = ""
             If i > 0 Then idx = i
 
