@@ -42,7 +42,7 @@ Partial Class partVeicolo
         'txtdata
         '
         Me.txtdata.CustomFormat = " "
-        Me.txtdata.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.txtdata.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.txtdata.Location = New System.Drawing.Point(293, 55)
         Me.txtdata.Name = "txtdata"
         Me.txtdata.Size = New System.Drawing.Size(176, 20)
