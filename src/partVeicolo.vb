@@ -41,6 +41,7 @@ Public Class partVeicolo
             ' moves away first, so coming back raises GotFocus and shows the date again.
             txtdata.CustomFormat = " "
             txtdata.Format = DateTimePickerFormat.Custom
+            If Not IsNothing(f) Then f.FatturaElettronicaBody(0).DatiVeicoli.Data = Nothing
         End If
     End Sub
 
