@@ -53,6 +53,7 @@ Partial Public Class clsmain
             Dim idfattura As Long
 
             Dim conn As SQLiteConnection = openConn()
+            Try
 
             ' Each body gets its own tbl_fatture row, keyed by file name plus its zero-based index
             ' in nbody.
@@ -256,10 +257,12 @@ Partial Public Class clsmain
                 ' was filtered out.
                 lista_id_fattura.Add(idfattura)
             Next
+            Finally
             ' The connection is shared by every body and closed once all of them have been stored.
             If Not IsNothing(conn) Then
                 conn.Close()
             End If
+            End Try
         End If
         Return lista_id_fattura
     End Function
