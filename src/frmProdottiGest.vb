@@ -146,7 +146,7 @@ Public Class frmProdottiGest
 
         ' Commas become dots so the SQL number parses, e.g. "12,50" becomes 12.50.
         Dim codiceiva As String = ddAliquota.SelectedValue.ToString.Replace(",", ".")
-        Dim pu As String = txtpu.Text.Replace(",", ".")
+        Dim pu As String = CDec(txtpu.Text).ToString(Globalization.CultureInfo.InvariantCulture)
         If txtcodice.Text <> "" Then
             codice = "'" & txtcodice.Text.Replace("'", "''") & "'"
         End If

@@ -171,7 +171,7 @@ Public Class frmRigaFatturaOrdinaria
                         natura = "'" & ddNatura.SelectedValue.Replace("'", "''") & "'"
                     End If
                     'inserisco prezzo base
-                    clsmain.execsql("insert into fa_prezzi (id_prodotto,prezzo,aliquotaiva,listino,natura) values (" & id_prodotto & "," & txtpu.Text.Replace(",", ".") & "," & ddAliquota.SelectedValue.ToString.Replace(",", ".") & ",1," & natura & ")", conn)
+                    clsmain.execsql("insert into fa_prezzi (id_prodotto,prezzo,aliquotaiva,listino,natura) values (" & id_prodotto & "," & CDec(txtpu.Text).ToString(Globalization.CultureInfo.InvariantCulture) & "," & ddAliquota.SelectedValue.ToString.Replace(",", ".") & ",1," & natura & ")", conn)
                 End If
             Else
                 ' For a known product only the two flags are updated. Price, rate and description
