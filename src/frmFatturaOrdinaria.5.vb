@@ -115,7 +115,7 @@ Partial Public Class frmFatturaOrdinaria
                     End If
                     If My.Settings.CPPIVA <> "" Then
                         .DatiAnagrafici.IdFiscaleIVA.IdCodice = My.Settings.CPPIVA
-                        .DatiAnagrafici.IdFiscaleIVA.IdPaese = My.Settings.CPPREIVA
+                        If My.Settings.CPPREIVA <> "" Then .DatiAnagrafici.IdFiscaleIVA.IdPaese = My.Settings.CPPREIVA
                     Else
                         .DatiAnagrafici.IdFiscaleIVA = Nothing
                     End If

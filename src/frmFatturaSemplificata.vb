@@ -60,7 +60,7 @@ Public Class frmFatturaSemplificata
                 If My.Settings.CPCDF <> "" Then .CodiceFiscale = My.Settings.CPCDF
                 If My.Settings.CPPIVA <> "" Then
                     .IdFiscaleIVA.IdCodice = My.Settings.CPPIVA
-                    .IdFiscaleIVA.IdPaese = My.Settings.CPPREIVA
+                    .IdFiscaleIVA.IdPaese = If(My.Settings.CPPREIVA <> "", My.Settings.CPPREIVA, "IT")
                 Else
                     .IdFiscaleIVA = Nothing
                 End If
