@@ -184,7 +184,7 @@ Public Class partBollo
                 row.Natura = "N1"
                 row.AliquotaIVA = 0
             End If
-            row.NumeroLinea = f.FatturaElettronicaBody(0).DatiBeniServizi.DettaglioLinee.Count + 1
+            row.NumeroLinea = f.FatturaElettronicaBody(0).DatiBeniServizi.DettaglioLinee.Select(Function(x) x.NumeroLinea).DefaultIfEmpty(0).Max() + 1
             frmfatt.benieservizilist.Add(row)
             f.FatturaElettronicaBody(0).DatiBeniServizi.DettaglioLinee.Add(row)
             ' Lines subject to cassa previdenziale are tracked by line number.
