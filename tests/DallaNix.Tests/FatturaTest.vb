@@ -175,6 +175,8 @@ Public Class FatturaTest
             Assert.Equal({152.8D, 152.81D}, letta.FatturaElettronicaBody(0).DatiPagamento(0).DettaglioPagamento.Select(Function(p) CDec(p.ImportoPagamento)))
             Assert.Equal("TD01|1|305.61|0|-1", a.Valore("select Tipo||'|'||numero||'|'||ImportoTotaleDocumento||'|'||direzione||'|'||esito from tbl_fatture"))
             Assert.Equal("Consulenza 200;Materiale 50.5", a.Valore("select group_concat(descrizione||' '||(prezzo*quantita),';') from (select * from tbl_fatture_righe order by nRiga)"))
+            ' Each new product without a code gets its own price in the catalogue.
+            Assert.Equal("Consulenza 100;Materiale 50.5", a.Valore("select group_concat(descrizione||' '||prezzo,';') from (select p.descrizione,z.prezzo from fa_prodotti p join fa_prezzi z on z.id_prodotto=p.id order by p.id)"))
             Assert.Equal("MP12 152.8;MP12 152.81", a.Valore("select group_concat(ModalitaPagamento||' '||ImportoPagamento,';') from (select * from fa_dettaglio_pagamenti order by numeroRiga)"))
             Assert.Equal("12345678903|Rossi Mario Srl|0000000", a.Valore("select PartitaIva||'|'||Denominazione||'|'||CodiceDestinatario from fa_cliente"))
 

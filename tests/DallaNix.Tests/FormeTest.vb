@@ -81,6 +81,28 @@ Public Class FormeTest
         End Using
     End Sub
 
+    ''' <summary>A line added without choosing the rate is saved at the default rate of the settings.</summary>
+    <Fact>
+    Public Sub SemplificataRigaConLAliquotaPredefinita()
+        Using a As New Archivio(), d As New Dialoghi()
+            FatturaTest.Azienda()
+            DallaNix.My.Settings.defaliquotaiva = "10"
+            FatturaTest.Apri(Of frmFatturaSemplificata)(d, a.Main.SemplificataToolStripMenuItem1, Sub(f)
+                Cliente(f)
+                f.idCodiceDatiAnagrafici.Text = "12345678903"
+                FatturaTest.Apri(Of frmRigaFatturaSemplificata)(d, f.btnAggiungi, Sub(r)
+                    r.txtdescrizione.Text = "Pranzo di lavoro"
+                    r.txtpu.Text = "100"
+                    r.btnSalva.PerformClick()
+                End Sub)
+                f.btnSalva.PerformClick()
+            End Sub)
+            Assert.Empty(d.Messaggi)
+            Dim file = FatturaTest.Elenco(a, "ndDaInviare").Single()
+            Assert.Equal(10D, CDec(clsmain.readFatturaElettronicaSemplificata(a.Percorso("da inviare") & file, False).FatturaElettronicaBody(0).DatiBeniServizi.Single().DatiIVA.Aliquota))
+        End Using
+    End Sub
+
     ''' <summary>
     ''' A Salva refused for the empty VAT number clears its country; with the number typed, Salva is
     ''' refused again for the missing country, as in the ordinary invoice, and nothing is written.
