@@ -198,6 +198,27 @@ Public Class FatturaEsistenteTest
             ' Dated on the renewal day, numbered after the invoices of that day's year.
             Assert.Equal(Today.AddMonths(1), data)
             Assert.Equal(If(Today.AddMonths(1).Year = Today.Year, "4", "1"), numero)
+            ' A fixed renewal date is kept when the viewer is just opened and closed.
+            Dim il = Format(Today.AddDays(10), "yyyy-MM-dd")
+            Archivio.Sql("update tbl_fatture set RinnovaIl=@p0,RinnovaOgni=null,rinnovofinemese=null where file=@p1", il, file)
+            Seleziona(a, "ndAccettate", file)
+            d.Gestisci(Of frmViewer)(Sub(v) v.Close())
+            a.Main.tbtnVisualizza.PerformClick()
+            Assert.Equal(il & "|", a.Valore("select ifnull(RinnovaIl,'')||'|'||ifnull(RinnovaOgni,'') from tbl_fatture where file=@p0", file))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ModificaDiUnaScartataTieneNomeEProgressivo()
+        Using a As New Archivio(), d As New Dialoghi()
+            Dim file = Nuova("4", esito:=clsmain.Stati.NonRecapitata)
+            Dim progressivo = DallaNix.My.Settings.progressivoInvioFatture
+            Seleziona(a, "ndErrori", file)
+            FatturaTest.Apri(Of frmFatturaOrdinaria)(d, a.Main.ModificaConFormToolStripMenuItem, AddressOf FatturaTest.Avanti)
+            ' Saved without a notification of the outcome, it goes back to Da Inviare under the same name.
+            Assert.Equal(progressivo, DallaNix.My.Settings.progressivoInvioFatture)
+            Assert.Equal({file}, FatturaTest.Elenco(a, "ndDaInviare"))
+            Assert.True(IO.File.Exists(a.Percorso("da inviare") & file))
         End Using
     End Sub
 

@@ -124,7 +124,7 @@ Public Class FatturaTest
     End Sub
 
     ''' <summary>Avanti through the ticked sections; on the last one it saves.</summary>
-    Private Shared Sub Avanti(f As frmFatturaOrdinaria)
+    Friend Shared Sub Avanti(f As frmFatturaOrdinaria)
         Do Until f.islastchecked()
             f.btnAvanti.PerformClick()
         Loop
