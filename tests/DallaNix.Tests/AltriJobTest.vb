@@ -295,6 +295,16 @@ Public Class AltriJobTest
             ' The list is read again when the node is selected.
             Seleziona(a, "ndAUPagate")
             Assert.Equal(1, a.Main.lstAltreUscite.VirtualListSize)
+            ' An amount typed with the thousands separator, on editing it.
+            Assert.NotEqual(IntPtr.Zero, a.Main.lstAltreUscite.Handle)
+            a.Main.lstAltreUscite.SelectedIndices.Add(0)
+            d.Gestisci(Of frmAltreUsciteGest)(
+                Sub(f)
+                    f.txtimporto.Text = "1.234,50"
+                    f.btnSalva.PerformClick()
+                End Sub)
+            a.Main.tsmModifica2.PerformClick()
+            Assert.Equal(1234.5D, CDec(a.Valore("select ImportoTotaleDocumento from tbl_altre_uscite where saldata")))
             Seleziona(a, "ndAUDaPagare")
             Assert.Equal(0, a.Main.lstAltreUscite.VirtualListSize)
         End Using

@@ -240,7 +240,7 @@ Public Class PecTest
         Using a As New Archivio(), d As New Dialoghi()
             posta.Prepara()
             Inviata(a, 1)
-            posta.Deposita(Now, "Invio File 1234", Tuple.Create("IT09876543210_0000A.xml", Fattura("09876543210", "FORNITORE SPA", "01234567890", "NOI SRL", "F17")),
+            posta.Deposita(Now, "Invio File 1234", Tuple.Create("IT09876543210_0000A.xml", Fattura("09876543210", "FORNITORE SPA", "01234567890", "NOI SRL", "F17").Replace("<Anagrafica><Denominazione>FORNITORE", "<CodiceFiscale>09876543210</CodiceFiscale><Anagrafica><Denominazione>FORNITORE")),
                            Tuple.Create("IT09876543210_0000A_MT_001.xml", "<FileMetadati/>"))
             posta.Deposita(Now, "Ricevuta di consegna 1233", Notifica("RC", "IT01234567890_00001.xml"))
 
@@ -251,6 +251,9 @@ Public Class PecTest
             Assert.Contains("IT09876543210_0000A.xml", a.Main.finestraAggiorna.txtLog.Text)
             Assert.Equal("FORNITORE SPA", a.Valore("select CCDenominazione from tbl_fatture where direzione=1 and esito is null"))
             Assert.Equal("FORNITORE SPA", a.Valore("select Denominazione from fa_cliente where fornitore=1 and PartitaIva='09876543210'"))
+            ' The supplier with a fiscal code too is the counterpart already stored under its VAT code.
+            Assert.Equal(1L, CLng(a.Valore("select count(*) from fa_cliente where PartitaIva=@p0", "09876543210")))
+            Assert.Equal(a.Valore("select id from fa_cliente where PartitaIva=@p0", "09876543210"), a.Valore("select id_cliente from tbl_fatture where direzione=1"))
             Assert.Equal("IT01234567890_00001_RC_001.xml", a.Valore("select esitomsg from tbl_fatture where esito=2"))
             Assert.Equal("Ricevute (1)", Nodo(a, "ndRicevute").Text)
             Assert.Equal("Accettate (1)", Nodo(a, "ndAccettate").Text)
