@@ -301,7 +301,11 @@ Public Class frmViewer
             Dim g As Guid = Guid.NewGuid()
             Dim fullpath As String = clsmain.getUserPath("temp") & g.ToString("N") & "-" & Path.GetFileName(e.ClickedItem.Text)
             File.WriteAllBytes(fullpath, CType(e.ClickedItem.Tag, Byte()))
-            Process.Start(fullpath)
+            If Array.IndexOf({".pdf", ".jpg", ".jpeg", ".png", ".gif", ".bmp", ".tif", ".tiff", ".txt"}, Path.GetExtension(fullpath).ToLowerInvariant()) >= 0 Then
+                Process.Start(fullpath)
+            Else
+                Process.Start("explorer.exe", "/select,""" & fullpath & """")
+            End If
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
