@@ -43,6 +43,8 @@ Public Class TabelleTest
                     ' The grid of instalments (days;percent;end of month), as loaddata fills it.
                     f.setgrd("30;50;True~60;40;True")
                     f.btnSalva.PerformClick()
+                    f.setgrd("30;60;True~60;60;True")
+                    f.btnSalva.PerformClick()
                     f.setgrd("30;50;True~60;50;True")
                     f.btnSalva.PerformClick()
                     ' The new method becomes the default by a click on its Predefinito cell.
@@ -53,7 +55,7 @@ Public Class TabelleTest
                 End Sub))
             a.Main.TipiPagamentoToolStripMenuItem.PerformClick()
 
-            Assert.Equal({"Il totale della colonna 2 deve essere 100"}, d.Messaggi)
+            Assert.Equal({"Il totale della colonna 2 deve essere 100", "Il totale della colonna 2 deve essere 100"}, d.Messaggi)
             Assert.Equal("MP05|30;50;True~60;50;True|1", a.Valore("select fa_modalita_pagamento||'|'||scadenza||'|'||predefinito from tbl_metodi_pagamento where nome_pagamento='Bonifico 30/60'"))
             Assert.Equal(1L, CLng(a.Valore("select count(*) from tbl_metodi_pagamento where predefinito=1")))
         End Using
