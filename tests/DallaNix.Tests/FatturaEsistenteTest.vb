@@ -132,6 +132,17 @@ Public Class FatturaEsistenteTest
             Assert.True(IO.File.Exists(a.Percorso("inviate") & file))
             Assert.Empty(FatturaTest.Elenco(a, "ndDaInviare"))
             Assert.Equal({file}, FatturaTest.Elenco(a, "ndErrori"))
+            ' With no state chosen, as for a received invoice, Salva neither stores a state nor moves the file.
+            Dim ricevuta = Nuova("2", ricevuta:=True)
+            Archivio.Sql("update tbl_fatture set esito=null where file=@p0", ricevuta)
+            Seleziona(a, "ndRicevute", ricevuta)
+            d.Gestisci(Of frmSposta)(Sub(f)
+                                         f.btnSalva.PerformClick()
+                                         f.Close()
+                                     End Sub)
+            a.Main.SpostaToolStripMenuItem.PerformClick()
+            Assert.IsType(Of DBNull)(a.Valore("select esito from tbl_fatture where file=@p0", ricevuta))
+            Assert.True(IO.File.Exists(a.Percorso("ricevute") & ricevuta))
         End Using
     End Sub
 
