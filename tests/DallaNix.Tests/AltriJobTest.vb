@@ -5,7 +5,7 @@ Imports Semplice = FatturaElettronica.Semplificata
 Imports DallaNix
 
 ''' <summary>
-''' J50 import from folders, J52 export of a month, J53-J56 other outflows, J63-J65 control panel.
+''' Import from folders, export of a month, other outflows, control panel.
 ''' Invoices reach the archive through the import form, as a user brings them in.
 ''' </summary>
 <Collection("archivio")>

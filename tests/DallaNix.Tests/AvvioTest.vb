@@ -1,4 +1,4 @@
-''' <summary>J1, J6: the start-up path on an empty folder, and an invoice row under its node and year.</summary>
+''' <summary>The start-up path on an empty folder, and an invoice row under its node and year.</summary>
 <Collection("archivio")>
 Public Class AvvioTest
 

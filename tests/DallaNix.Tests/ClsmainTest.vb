@@ -4,7 +4,7 @@ Imports DallaNix
 Imports Defaults = FatturaElettronica.Defaults
 
 ''' <summary>
-''' Issue 5: the rules the program's own members rest on, on a real archive: folders and states,
+''' The rules the program's own members rest on, on a real archive: folders and states,
 ''' numbering, payments, receipts, settings per archive.
 ''' </summary>
 <Collection("archivio")>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J66: File > Configurazione. The values typed into its tabs are saved into the settings and the
+''' File > Configurazione. The values typed into its tabs are saved into the settings and the
 ''' archive, come back into the fields, stay with their own archive, and the PEC connection test
 ''' talks to the local mail servers.
 ''' </summary>

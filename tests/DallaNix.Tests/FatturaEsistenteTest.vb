@@ -2,7 +2,7 @@ Imports DallaNix
 Imports FatturaElettronica.Ordinaria
 Imports FatturaElettronica.Ordinaria.FatturaElettronicaBody
 
-''' <summary>J32-J44, J51: the jobs of the main window on an existing invoice, from their controls.</summary>
+''' <summary>The jobs of the main window on an existing invoice, from their controls.</summary>
 <Collection("archivio")>
 Public Class FatturaEsistenteTest
 

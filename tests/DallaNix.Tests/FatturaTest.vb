@@ -24,7 +24,7 @@ Public MustInherit Class ImpostazioniRipristinate
 End Class
 
 ''' <summary>
-''' J11-J16, J20-J22, J25: new invoices, variation notes and self-invoices made in frmFatturaOrdinaria
+''' New invoices, variation notes and self-invoices made in frmFatturaOrdinaria
 ''' from the Crea... items of the main window, compiled section by section and saved with Avanti.
 ''' </summary>
 <Collection("archivio")>

@@ -3,7 +3,7 @@ Imports DallaNix
 Imports Defaults = FatturaElettronica.Defaults
 
 ''' <summary>
-''' Issue 7: the files the program reads beside its executable: the template database, the
+''' The files the program reads beside its executable: the template database, the
 ''' viewer's stylesheets and the FatturaPA schema of the XML editor.
 ''' </summary>
 <Collection("archivio")>

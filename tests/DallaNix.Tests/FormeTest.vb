@@ -1,8 +1,8 @@
 Imports DallaNix
 
 ''' <summary>
-''' The forms of issue 6: J15, J16 the simplified invoice (frmFatturaSemplificata) made from its
-''' menu item and edited; J37 the export of an invoice (frmEsporta); J58 the customers and
+''' The simplified invoice (frmFatturaSemplificata) made from its menu item and edited; the
+''' export of an invoice (frmEsporta); the customers and
 ''' suppliers (frmClientiList, frmClientigest).
 ''' </summary>
 <Collection("archivio")>

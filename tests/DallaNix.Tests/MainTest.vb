@@ -1,7 +1,7 @@
 Imports System.Data.SQLite
 Imports System.Reflection
 
-''' <summary>J2-J10: the main window's own jobs, driven from its controls.</summary>
+''' <summary>The main window's own jobs, driven from its controls.</summary>
 <Collection("archivio")>
 Public Class MainTest
     Implements IDisposable
@@ -67,7 +67,7 @@ Public Class MainTest
                                                        End Sub)
     End Sub
 
-    ''' <summary>J2: File > Gestione archivi: new (a used name refused), duplicate, edit, delete; the list is stored.</summary>
+    ''' <summary>File > Gestione archivi: new (a used name refused), duplicate, edit, delete; the list is stored.</summary>
     <Fact>
     Public Sub GestioneArchiviNuovoDuplicaModificaElimina()
         Using a As New Archivio(), d As New Dialoghi()
@@ -109,7 +109,7 @@ Public Class MainTest
         End Using
     End Sub
 
-    ''' <summary>J3: Apri archivio on a missing path warns, on another archive opens it; the Archivi combo switches back.</summary>
+    ''' <summary>Apri archivio on a missing path warns, on another archive opens it; the Archivi combo switches back.</summary>
     <Fact>
     Public Sub ApriArchivioEPassaDaUnoAllAltro()
         Using a As New Archivio(), d As New Dialoghi()
@@ -150,7 +150,7 @@ Public Class MainTest
         End Using
     End Sub
 
-    ''' <summary>J1, J3: an archive folder that cannot be written opens frmReadOnlyPath until Riprova succeeds.</summary>
+    ''' <summary>An archive folder that cannot be written opens frmReadOnlyPath until Riprova succeeds.</summary>
     <Fact>
     Public Sub CartellaNonScrivibileRiprova()
         Using a As New Archivio(), d As New Dialoghi()
@@ -171,7 +171,7 @@ Public Class MainTest
         End Using
     End Sub
 
-    ''' <summary>J4, J6: an invoice shows under its nodes with count and amount in its year, not in another.</summary>
+    ''' <summary>An invoice shows under its nodes with count and amount in its year, not in another.</summary>
     <Fact>
     Public Sub FatturaSottoIlSuoNodoEAnno()
         Using a As New Archivio()
@@ -193,7 +193,7 @@ Public Class MainTest
         End Using
     End Sub
 
-    ''' <summary>J6: the other outflows and the send history, with their counts and their lists.</summary>
+    ''' <summary>The other outflows and the send history, with their counts and their lists.</summary>
     <Fact>
     Public Sub AltreUsciteEStoricoInviiConConteggi()
         Using a As New Archivio()
@@ -216,7 +216,7 @@ Public Class MainTest
         End Using
     End Sub
 
-    ''' <summary>J5: closing the window stores the settings in the archive, removes temp, marks invoices read.</summary>
+    ''' <summary>Closing the window stores the settings in the archive, removes temp, marks invoices read.</summary>
     <Fact>
     Public Sub ChiusuraSalvaImpostazioniELetture()
         Using a As New Archivio(), d As New Dialoghi()
@@ -233,7 +233,7 @@ Public Class MainTest
         End Using
     End Sub
 
-    ''' <summary>J7: Filtra shows the matching invoice, a refresh keeps it, a second click shows all again.</summary>
+    ''' <summary>Filtra shows the matching invoice, a refresh keeps it, a second click shows all again.</summary>
     <Fact>
     Public Sub FiltraMostraLaFatturaEPoiTutte()
         Using a As New Archivio(), d As New Dialoghi()
@@ -255,7 +255,7 @@ Public Class MainTest
         End Using
     End Sub
 
-    ''' <summary>J8: Numero sorts as a number, the order is remembered by the next reload, a second click reverses it.</summary>
+    ''' <summary>Numero sorts as a number, the order is remembered by the next reload, a second click reverses it.</summary>
     <Fact>
     Public Sub OrdinePerColonnaRicordato()
         Using a As New Archivio()
@@ -274,7 +274,7 @@ Public Class MainTest
         End Using
     End Sub
 
-    ''' <summary>J9: Ctrl+C puts the header and the selected rows' raw values on the clipboard.</summary>
+    ''' <summary>Ctrl+C puts the header and the selected rows' raw values on the clipboard.</summary>
     <Fact>
     Public Sub CtrlCCopiaLeRigheSelezionate()
         Using a As New Archivio()
@@ -307,7 +307,7 @@ Public Class MainTest
         t.Start()
     End Sub
 
-    ''' <summary>J10: Esporta Lista... overwrites the chosen file with every row of the list, tab-separated.</summary>
+    ''' <summary>Esporta Lista... overwrites the chosen file with every row of the list, tab-separated.</summary>
     <Fact>
     Public Sub EsportaListaScriveTutteLeRighe()
         Using a As New Archivio(), d As New Dialoghi(DialogResult.Yes)

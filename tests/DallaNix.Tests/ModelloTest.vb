@@ -10,7 +10,7 @@ Imports FatturaElettronica.Semplificata
 Imports Defaults = FatturaElettronica.Defaults
 
 ''' <summary>
-''' Issue 3: the invoice model as the program uses it. Invoices written by clsmain.writefile (or
+''' The invoice model as the program uses it. Invoices written by clsmain.writefile (or
 ''' WriteXml as the forms call it) read back through clsmain's readers, signed ones too; the
 ''' validators' messages reach the fields of the forms through clsmain.showErrorMessages.
 ''' </summary>

@@ -123,7 +123,7 @@ Public Class ServerPosta
 End Class
 
 ''' <summary>
-''' J38, J45-J49: the PEC jobs against the local mail servers, from the program's controls.
+''' The PEC jobs against the local mail servers, from the program's controls.
 ''' </summary>
 <Collection("archivio")>
 Public Class PecTest

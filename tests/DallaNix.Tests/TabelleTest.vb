@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' J57-J62, J67, J69: the Tabelle menu (payment methods, customers and suppliers with their
+''' The Tabelle menu (payment methods, customers and suppliers with their
 ''' expense category, goods and services, bank accounts), the category of invoice lines from the
 ''' control panel, and the ? menu (supporter registration, info).
 ''' </summary>
