@@ -1,5 +1,5 @@
 ' Stand-in for AutoUpdater.NET (AutoUpdaterDotNET.AutoUpdater), written for DallaNix from its callers
-' (frmMain.3.vb:62-64). The update server cannot be reached from here: Start returns at once and
+' (frmMainCarica.vb:62-64). The update server cannot be reached from here: Start returns at once and
 ' raises nothing, so the program starts as it does offline.
 Namespace AutoUpdaterDotNET
 

@@ -1,5 +1,5 @@
 ' Stand-in for OpenHtmlToPdf, written for DallaNix from its callers (clsmain.vb:202 salvaPDF,
-' frmFatturaOrdinaria.7.vb:336). The fluent chain only gathers the settings; Content() hands the
+' frmFatturaOrdinariaAvanti.vb:336). The fluent chain only gathers the settings; Content() hands the
 ' HTML to Debian's wkhtmltopdf (package wkhtmltopdf) through a temp file and reads the PDF back.
 Imports System.Globalization
 Imports System.Runtime.CompilerServices

@@ -1,5 +1,5 @@
-' Stand-in for LeaxDev.WindowStates, written for DallaNix from its callers (frmMain.3.vb:335-337,
-' frmMain.5.vb:48, frmViewer.vb, frmProdottiList.vb, frmFatturaOrdinaria.9.vb:440). It is the type of
+' Stand-in for LeaxDev.WindowStates, written for DallaNix from its callers (frmMainCarica.vb:335-337,
+' frmMainFatture.vb:48, frmViewer.vb, frmProdottiList.vb, frmFatturaOrdinariaPagamenti.vb:440). It is the type of
 ' the user setting NODBwindowsstate, so it is kept as plain public properties the XmlSerializer
 ' can write into user.config: one entry per form name with its position, size and window state.
 Namespace LeaxDev.WindowStates
