@@ -85,7 +85,7 @@ Partial Class frmMain
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.tbtnModifica = New System.Windows.Forms.ToolStripDropDownButton()
         Me.ModificaConFormToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ModificaConEditrXmlToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ModificaConEditorXmlToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.tbtnElimina = New System.Windows.Forms.ToolStripButton()
         Me.tbtnVisualizza = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
@@ -644,7 +644,7 @@ Partial Class frmMain
         '
         'tbtnModifica
         '
-        Me.tbtnModifica.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ModificaConFormToolStripMenuItem, Me.ModificaConEditrXmlToolStripMenuItem})
+        Me.tbtnModifica.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ModificaConFormToolStripMenuItem, Me.ModificaConEditorXmlToolStripMenuItem})
         Me.tbtnModifica.Enabled = False
         Me.tbtnModifica.Image = CType(resources.GetObject("tbtnModifica.Image"), System.Drawing.Image)
         Me.tbtnModifica.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -658,11 +658,11 @@ Partial Class frmMain
         Me.ModificaConFormToolStripMenuItem.Size = New System.Drawing.Size(253, 26)
         Me.ModificaConFormToolStripMenuItem.Text = "Modifica con &Form"
         '
-        'ModificaConEditrXmlToolStripMenuItem
+        'ModificaConEditorXmlToolStripMenuItem
         '
-        Me.ModificaConEditrXmlToolStripMenuItem.Name = "ModificaConEditrXmlToolStripMenuItem"
-        Me.ModificaConEditrXmlToolStripMenuItem.Size = New System.Drawing.Size(253, 26)
-        Me.ModificaConEditrXmlToolStripMenuItem.Text = "Modifica con Editor &Xml"
+        Me.ModificaConEditorXmlToolStripMenuItem.Name = "ModificaConEditorXmlToolStripMenuItem"
+        Me.ModificaConEditorXmlToolStripMenuItem.Size = New System.Drawing.Size(253, 26)
+        Me.ModificaConEditorXmlToolStripMenuItem.Text = "Modifica con Editor &Xml"
         '
         'tbtnElimina
         '

@@ -404,7 +404,7 @@ Partial Public Class frmMain
                 tsmElimina.Enabled = True
                 tsmModifica.Enabled = True
                 tsmModificaXMLEditor.Enabled = True
-                ModificaConEditrXmlToolStripMenuItem.Enabled = True
+                ModificaConEditorXmlToolStripMenuItem.Enabled = True
             Else
                 ' A document that cannot be edited stays deletable when Direzione is true.
                 ' Otherwise delete is switched off and mnuNotaVar is enabled.
@@ -420,7 +420,7 @@ Partial Public Class frmMain
                 tbtnModifica.Enabled = False
                 tsmModifica.Enabled = False
                 tsmModificaXMLEditor.Enabled = False
-                ModificaConEditrXmlToolStripMenuItem.Enabled = False
+                ModificaConEditorXmlToolStripMenuItem.Enabled = False
             End If
 
             ' Duplicate and rename are offered only when Direzione is "false", compared without

@@ -58,7 +58,7 @@ Partial Public Class frmMain
         Next
         dt.Clear()
     End Sub
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         AutoUpdater.ShowSkipButton = False
         AddHandler AutoUpdater.ApplicationExitEvent, AddressOf autoUpdater_ApplicationExitEvent
         AutoUpdater.Start("https://www.updates.example/public/app/autoupdater.xml")

@@ -190,7 +190,7 @@ Partial Public Class frmMain
         tsmElimina2.Enabled = False
         tsmModifica2.Enabled = False
         ' The XML editor applies only to invoices, so it stays disabled for other expenses.
-        ModificaConEditrXmlToolStripMenuItem.Enabled = False
+        ModificaConEditorXmlToolStripMenuItem.Enabled = False
         If Not IsNothing(lstAltreUscite.SelectedIndices) Then
             If lstAltreUscite.SelectedIndices.Count > 0 Then
                 tbtnElimina.Enabled = True
@@ -359,7 +359,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ModificaConEditrXmlToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModificaConEditrXmlToolStripMenuItem.Click
+    Private Sub ModificaConEditorXmlToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModificaConEditorXmlToolStripMenuItem.Click
         If pnlFatture.Visible Then
             If Not IsNothing(lstfatture.SelectedIndices) Then
                 If lstfatture.SelectedIndices.Count > 0 Then
@@ -414,7 +414,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub tsmModificaXMLEditor_Click(sender As Object, e As EventArgs) Handles tsmModificaXMLEditor.Click
-        ModificaConEditrXmlToolStripMenuItem_Click(sender, e)
+        ModificaConEditorXmlToolStripMenuItem_Click(sender, e)
     End Sub
 
     Private Sub RegistraVersioneSupporterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RegistraVersioneSupporterToolStripMenuItem.Click

@@ -44,7 +44,7 @@ Partial Class frmMain
     Public WithEvents Statistiche1 As DallaNix.statistichenew
     Public WithEvents tbtnModifica As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents ModificaConFormToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ModificaConEditrXmlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModificaConEditorXmlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmModificaXMLEditor As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RegistraVersioneSupporterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents tbtnDIInvia As System.Windows.Forms.ToolStripButton

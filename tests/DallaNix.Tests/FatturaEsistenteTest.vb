@@ -251,7 +251,7 @@ Public Class FatturaEsistenteTest
                                                            ed.Text = ed.Text.Replace("<ImportoTotaleDocumento>", "<Numero>10</Numero><ImportoTotaleDocumento>")
                                                            f.ToolStripButton2.PerformClick()
                                                        End Sub))
-            a.Main.ModificaConEditrXmlToolStripMenuItem.PerformClick()
+            a.Main.ModificaConEditorXmlToolStripMenuItem.PerformClick()
             Assert.Equal("Formato corretto", d.Messaggi(0))
             Assert.Contains("'DatiGeneraliDocumento' has invalid child element 'ImportoTotaleDocumento'", d.Messaggi(1))
             Assert.Equal(2, d.Messaggi.Count)
