@@ -141,7 +141,7 @@ Partial Public Class frmMain
                 End If
                 ' annoMax ends as the later of the current year and the highest stored year
                 ' plus one. With no rows it stays the current year.
-                annoMax = Math.Max(CInt(annoMax), CInt(rw("anno")) + 1)
+                annoMax = Math.Max(annoMax, CInt(rw("anno")) + 1)
 
                 AddHandler tbtn.Click, AddressOf tbtnanno_ItemClicked
                 tsbtnanno.DropDownItems.Add(tbtn)

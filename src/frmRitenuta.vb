@@ -115,10 +115,7 @@ Public Class frmRitenuta
                 If (e.KeyChar = ".") Or (e.KeyChar = ",") Then
                     e.KeyChar = sep
                 End If
-                Dim selStart As Integer = sender.SelectionStart
-                Dim selLength As Integer = sender.SelectionLength
-                Dim curText As String = sender.Text
-                Dim newText As String = curText.Remove(selStart, selLength).Insert(selStart, e.KeyChar.ToString())
+                Dim newText As String = sender.Text.Remove(sender.SelectionStart, sender.SelectionLength).Insert(sender.SelectionStart, e.KeyChar.ToString())
                 Dim separatorPos = newText.IndexOf(sep)
                 If separatorPos > -1 AndAlso (newText.LastIndexOf(sep) <> separatorPos OrElse newText.Length - separatorPos > 3) Then
                     e.Handled = True
@@ -136,10 +133,7 @@ Public Class frmRitenuta
                 If (e.KeyChar = ".") Or (e.KeyChar = ",") Then
                     e.KeyChar = sep
                 End If
-                Dim selStart As Integer = sender.SelectionStart
-                Dim selLength As Integer = sender.SelectionLength
-                Dim curText As String = sender.Text
-                Dim newText As String = curText.Remove(selStart, selLength).Insert(selStart, e.KeyChar.ToString())
+                Dim newText As String = sender.Text.Remove(sender.SelectionStart, sender.SelectionLength).Insert(sender.SelectionStart, e.KeyChar.ToString())
                 Dim separatorPos = newText.IndexOf(sep)
                 If separatorPos > -1 AndAlso (newText.LastIndexOf(sep) <> separatorPos OrElse newText.Length - separatorPos > 3) Then
                     e.Handled = True
