@@ -64,6 +64,9 @@ Module ViesServer
                                          New XElement(XName.Get("Body", SoapNs), risposta))
             Dim bytes() As Byte = Encoding.UTF8.GetBytes(envelope.ToString(SaveOptions.DisableFormatting))
             ctx.Response.StatusCode = status
+            ' Each answer closes its connection: a kept-alive one, used again by Mono's client,
+            ' now and then lost an answer and the call waited for its timeout.
+            ctx.Response.KeepAlive = False
             ctx.Response.ContentType = "text/xml; charset=utf-8"
             ctx.Response.ContentLength64 = bytes.Length
             ctx.Response.OutputStream.Write(bytes, 0, bytes.Length)
