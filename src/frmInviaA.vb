@@ -189,7 +189,6 @@ Public Class frmInviaA
                         clsmain.execsql("update tbl_fatture set id_invio_comm=" & id & " where file='" & s.Replace("'", "''") & "'", conn)
                     Next
                 End If
-                If Not IsNothing(conn) Then conn.Close()
                 z.Save(SaveFileDialog1.FileName)
                 Me.Cursor = Cursors.Default
                 If ls.Count > 0 Then

@@ -301,7 +301,7 @@ Public Class frmViewer
             Dim g As Guid = Guid.NewGuid()
             Dim fullpath As String = clsmain.getUserPath("temp") & g.ToString("N") & "-" & Path.GetFileName(e.ClickedItem.Text)
             File.WriteAllBytes(fullpath, CType(e.ClickedItem.Tag, Byte()))
-            If Array.IndexOf({".pdf", ".jpg", ".jpeg", ".png", ".gif", ".bmp", ".tif", ".tiff", ".txt"}, Path.GetExtension(fullpath).ToLowerInvariant()) >= 0 Then
+            If Array.IndexOf(partAllegati.estensioniApribili, Path.GetExtension(fullpath).ToLowerInvariant()) >= 0 Then
                 Process.Start(fullpath)
             Else
                 Process.Start("explorer.exe", "/select,""" & fullpath & """")

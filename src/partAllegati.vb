@@ -6,6 +6,8 @@ Public Class partAllegati
     Private _set As Boolean = False
     Public Event changed()
     Public allegatilist As New BindingList(Of FatturaElettronica.Common.Allegati)
+    ' Attachments of these types are opened; others are only shown in their folder.
+    Friend Shared ReadOnly estensioniApribili() As String = {".pdf", ".jpg", ".jpeg", ".png", ".gif", ".bmp", ".tif", ".tiff", ".txt"}
 
     Dim fo As FatturaOrdinaria
     Dim fs As FatturaSemplificata
@@ -175,7 +177,6 @@ Public Class partAllegati
             Dim nome As String = IO.Path.GetFileName(Convert.ToString(dgvDatiAllegati.Rows(dgvDatiAllegati.SelectedRows.Item(0).Index).Cells(0).Value))
             Dim tmp As String = getUserPath("temp") & Guid.NewGuid().ToString("N") & "-" & nome
             Dim ext As String = IO.Path.GetExtension(nome).ToLowerInvariant()
-            Dim estensioniApribili() As String = {".pdf", ".jpg", ".jpeg", ".png", ".gif", ".bmp", ".tif", ".tiff", ".txt"}
 
             With allegatilist(dgvDatiAllegati.SelectedRows.Item(0).Index)
                 If Not IsNothing(.Attachment) Then
