@@ -286,7 +286,7 @@ Partial Public Class clsmain
         Return Not IsNothing(obj.GetType.GetMethod(method))
     End Function
 
-    Private Shared Sub readMessages(folder As IMailFolder, _mainform As frmMain, _lastread As Date, _messaggi As Long, firmeko As String, force As Boolean)
+    Private Shared Sub readMessages(folder As IMailFolder, _mainform As frmMain, _lastread As Date, _messaggi As Long, ByRef firmeko As String, force As Boolean)
         Dim uids As IList(Of MailKit.UniqueId)
         Dim BLMainForm As frmMain = _mainform
         Dim conn As SQLiteConnection = openConn()

@@ -10,10 +10,11 @@ Partial Public Class clsmain
     ''' every folder that cartellaDaLeggere allows goes through readMessages, with force passed on.
     ''' Without a last-read date (first read, or reset by an upgrade step) the mailbox is read from
     ''' 2014, when the SDI started. At the end the window is refreshed and the status bar tells how
-    ''' the reading went.
+    ''' the reading went, naming the invoices whose signature was not confirmed.
     ''' </summary>
     Public Shared Sub getMessages(_me As frmMain, force As Boolean)
         Dim esitoLettura As String = "Lettura PEC completata"
+        Dim firmeko As String = ""
         _me.BeginInvoke(Sub() _me.finestraAggiorna.Show())
         Try
             Using client As New ImapClient()
@@ -30,7 +31,7 @@ Partial Public Class clsmain
 
                 For Each folder As IMailFolder In client.GetFolders(client.PersonalNamespaces(0))
                     If cartellaDaLeggere(folder.FullName) AndAlso Not folder.Attributes.HasFlag(FolderAttributes.NoSelect) Then
-                        readMessages(folder, _me, ultimaLettura, 0, "", force)
+                        readMessages(folder, _me, ultimaLettura, 0, firmeko, force)
                     End If
                 Next
                 client.Disconnect(True)
@@ -38,6 +39,7 @@ Partial Public Class clsmain
                 My.Settings.emailUltimaLettura = CStr(inizioLettura)
                 My.Settings.Save()
             End Using
+            If firmeko <> "" Then esitoLettura &= " - firma non verificata: " & firmeko.Trim.Replace(vbCrLf, ", ")
         Catch ex As Exception
             esitoLettura = "Errore lettura PEC: " & ex.Message
         End Try

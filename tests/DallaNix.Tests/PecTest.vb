@@ -197,8 +197,8 @@ Public Class PecTest
         a.Main.tbtnDIInvia.PerformClick()
     End Sub
 
-    ''' <summary>Leggi PEC (or another way to start the reading), then waits until the reading on its own thread has ended.</summary>
-    Private Shared Sub LeggiPec(a As Archivio, Optional avvio As Action = Nothing)
+    ''' <summary>Leggi PEC (or another way to start the reading), then waits until the reading on its own thread has ended with the outcome expected.</summary>
+    Private Shared Sub LeggiPec(a As Archivio, Optional avvio As Action = Nothing, Optional esito As String = "Lettura PEC completata")
         ' The reading reports to the main window through BeginInvoke, which needs its handle
         ' (in the program the window is on screen).
         Dim finestra = a.Main.Handle
@@ -212,7 +212,7 @@ Public Class PecTest
             Threading.Thread.Sleep(20)
             If (Now - inizio).TotalSeconds > 60 Then Throw New TimeoutException()
         Loop
-        Assert.Equal("Lettura PEC completata", a.Main.tslabel.Text)
+        Assert.Equal(esito, a.Main.tslabel.Text)
     End Sub
 
     Private Shared Function Contenuto(allegato As MimePart) As MemoryStream
@@ -262,6 +262,23 @@ Public Class PecTest
             LeggiPec(a)
             Assert.Equal(1L, CLng(a.Valore("select count(*) from tbl_fatture where direzione=1")))
             Assert.Equal(2L, CLng(a.Valore("select count(*) from tbl_uids")))
+        End Using
+    End Sub
+
+    ''' <summary>A signed invoice is read and stored; its signature, not checked, is named at the end.</summary>
+    <Fact>
+    Public Sub LeggiPecNominaLaFatturaFirmataNonVerificata()
+        Using a As New Archivio(), d As New Dialoghi()
+            posta.Prepara()
+            Dim c = Function(nome As String) Path.Combine(a.Cartella, nome)
+            File.WriteAllText(c("f.xml"), Fattura("09876543210", "FORNITORE SPA", "01234567890", "NOI SRL", "F18"))
+            ServerPosta.Esegui("openssl", "req -x509 -newkey rsa:2048 -nodes -days 2 -subj /CN=Prova -keyout " & c("k.pem") & " -out " & c("c.pem"))
+            ServerPosta.Esegui("openssl", "cms -sign -nodetach -binary -outform DER -in " & c("f.xml") & " -signer " & c("c.pem") & " -inkey " & c("k.pem") & " -out " & c("f.p7m"))
+            posta.Deposita(Now, "Invio File 1236", Tuple.Create("IT09876543210_0000B.xml.p7m", Convert.ToBase64String(File.ReadAllBytes(c("f.p7m")))))
+
+            LeggiPec(a, esito:="Lettura PEC completata - firma non verificata: IT09876543210_0000B.xml.p7m")
+
+            Assert.Equal("F18", a.Valore("select numero from tbl_fatture where direzione=1"))
         End Using
     End Sub
 
