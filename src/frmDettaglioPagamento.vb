@@ -25,6 +25,7 @@ Public Class frmDettaglioPagamento
         clsmain.SetDataBindings(bindingSource, txtDataRiferimentoTerminiPagamento, "DataRiferimentoTerminiPagamento", False)
         clsmain.SetDataBindings(bindingSource, txtGiorniTerminiPagamento, "GiorniTerminiPagamento", True)
         clsmain.SetDataBindings(bindingSource, txtImportoPagamento, "ImportoPagamento", True)
+        clsmain.SetDataBindings(bindingSource, txtScontoPagamentoAnticipato, "ScontoPagamentoAnticipato", True)
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

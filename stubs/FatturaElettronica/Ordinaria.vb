@@ -288,6 +288,7 @@ Namespace FatturaElettronica.Ordinaria.FatturaElettronicaBody.DatiPagamento
         Public Property IstitutoFinanziario As String
         Public Property IBAN As String
         Public Property BIC As String
+        Public Property ScontoPagamentoAnticipato As Decimal?
     End Class
 
     Public Class DatiPagamento

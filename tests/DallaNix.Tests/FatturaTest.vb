@@ -186,9 +186,16 @@ Public Class FatturaTest
             Apri(Of frmFatturaOrdinaria)(d, a.Main.ModificaConFormToolStripMenuItem, Sub(f)
                 caricata = f.denominazione.Text & " " & f.benieservizilist.Count & " " & f.dgDettagliPagamenti.Rows.Count
                 Riga(d, f, "Trasferta", "1", "10")
+                ' A double-click on the first instalment, to give it an early-payment discount.
+                d.Gestisci(Of frmDettaglioPagamento)(Sub(p) p.BeginInvoke(Sub()
+                    p.txtScontoPagamentoAnticipato.Text = "5"
+                    p.btnSalva.PerformClick()
+                End Sub))
+                GetType(frmFatturaOrdinaria).GetMethod("dgDettagliPagamenti_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.dgDettagliPagamenti, New DataGridViewCellEventArgs(0, 0)})
                 Avanti(f)
             End Sub)
             Assert.Equal("Rossi Mario Srl 2 2", caricata)
+            Assert.Equal(5D, CDec(DaInviare(a, file).FatturaElettronicaBody(0).DatiPagamento(0).DettaglioPagamento(0).ScontoPagamentoAnticipato))
             Assert.Equal(317.81D, CDec(DaInviare(a, file).FatturaElettronicaBody(0).DatiGenerali.DatiGeneraliDocumento.ImportoTotaleDocumento))
             Assert.Equal("317.81|3|1", a.Valore("select ImportoTotaleDocumento||'|'||(select count(*) from tbl_fatture_righe)||'|'||(select count(*) from fa_cliente) from tbl_fatture"))
         End Using
