@@ -262,8 +262,8 @@ Partial Public Class clsmain
                         Dim comune As String = "NULL"
                         Dim provincia As String = "NULL"
                         Dim nazione As String = "NULL"
-                        ' Routing code and PEC are never read for suppliers, so they are always
-                        ' written as NULL.
+                        ' Routing code and PEC are never read for suppliers: a new one gets NULL,
+                        ' a stored one keeps its own.
                         Dim CodiceDestinatario As String = "NULL"
                         Dim PECDestinatario As String = "NULL"
                         Dim emailAmministrazione As String = "NULL"
@@ -311,8 +311,8 @@ Partial Public Class clsmain
                             execsql("INSERT INTO fa_cliente (fornitore, PartitaIva, PartitaIvaPre, CodiceFiscale, Denominazione, Nome, Cognome, Indirizzo, Civico, Cap, Comune, Provincia, Nazione, CodiceDestinatario, PECDestinatario ,emailAmministrazione ) values (true," & partitaiva & "," & partitaivan & "," & cdiva & "," & denominazione & "," & nome & "," & cognome & "," & indirizzo & "," & civico & "," & cap & "," & comune & "," & provincia & "," & nazione & "," & CodiceDestinatario & "," & PECDestinatario & "," & emailAmministrazione & ")", ct)
                         Else
                             ' Every column is overwritten, not merged, so a field missing from
-                            ' this invoice clears the stored value.
-                            execsql("UPDATE fa_cliente Set Fornitore=true,PartitaIva = " & partitaiva & ", PartitaIvaPre = " & partitaivan & ", CodiceFiscale = " & cdiva & ", Denominazione = " & denominazione & ", Nome = " & nome & ", Cognome = " & cognome & ", Indirizzo = " & indirizzo & ", Civico = " & civico & ", Cap = " & cap & ", Comune = " & comune & ", Provincia = " & provincia & ", Nazione = " & nazione & ", CodiceDestinatario = " & CodiceDestinatario & ", PECDestinatario = " & PECDestinatario & ",emailAmministrazione=" & emailAmministrazione & " where id=" & idcliente, ct)
+                            ' this invoice clears the stored value; a contact field missing keeps it.
+                            execsql("UPDATE fa_cliente Set Fornitore=true,PartitaIva = " & partitaiva & ", PartitaIvaPre = " & partitaivan & ", CodiceFiscale = " & cdiva & ", Denominazione = " & denominazione & ", Nome = " & nome & ", Cognome = " & cognome & ", Indirizzo = " & indirizzo & ", Civico = " & civico & ", Cap = " & cap & ", Comune = " & comune & ", Provincia = " & provincia & ", Nazione = " & nazione & ", CodiceDestinatario = ifnull(" & CodiceDestinatario & ", CodiceDestinatario), PECDestinatario = ifnull(" & PECDestinatario & ", PECDestinatario),emailAmministrazione=ifnull(" & emailAmministrazione & ", emailAmministrazione) where id=" & idcliente, ct)
                         End If
                     End If
                 Else 'fornitore (Siamo fornitore del nostro fornitore)

@@ -190,12 +190,15 @@ Partial Public Class clsmain
                 'AGGIUNTO RICERCA CLIENTI
                 Dim modelloCedente As FatturaElettronica.Semplificata.FatturaElettronicaHeader.CedentePrestatore.CedentePrestatore = f.FatturaElettronicaHeader.CedentePrestatore
                 Dim checkClienteSQL As String = ""
-                ' The supplier is matched by VAT code without country prefix, or by CodiceFiscale
-                ' when there is no VAT id; the lookup uses CedentePrestatore in both directions.
-                If Not IsNothing(modelloCedente.IdFiscaleIVA) Then
-                    checkClienteSQL = "Select id From fa_cliente where partitaiva='" & modelloCedente.IdFiscaleIVA.IdCodice.Replace("'", "''") & "'"
+                ' The counterpart is matched by VAT code without country prefix, or by CodiceFiscale
+                ' when there is no VAT code: the supplier (CedentePrestatore) of an incoming invoice,
+                ' the customer (CessionarioCommittente) of an outgoing one.
+                Dim idFiscaleControparte As FatturaElettronica.Common.IdFiscaleIVA = If(fatturaInEntrata, modelloCedente.IdFiscaleIVA, f.FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.IdFiscaleIVA)
+                Dim codiceFiscaleControparte As String = If(fatturaInEntrata, modelloCedente.CodiceFiscale, f.FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.CodiceFiscale)
+                If Not IsNothing(idFiscaleControparte) AndAlso Not IsNothing(idFiscaleControparte.IdCodice) Then
+                    checkClienteSQL = "Select id From fa_cliente where partitaiva='" & idFiscaleControparte.IdCodice.Replace("'", "''") & "'"
                 Else
-                    checkClienteSQL = "select id From fa_cliente where CodiceFiscale='" & modelloCedente.CodiceFiscale.Replace("'", "''") & "'"
+                    checkClienteSQL = "select id From fa_cliente where CodiceFiscale='" & codiceFiscaleControparte.Replace("'", "''") & "'"
                 End If
                 id_cliente = getSqlValue(checkClienteSQL, conn)
 
@@ -222,7 +225,7 @@ Partial Public Class clsmain
                     If Not IsNothing(modelloCedente.Sede.Provincia) Then clienteSQLProvincia = "'" & modelloCedente.Sede.Provincia.Replace("'", "''") & "'"
                     If Not IsNothing(modelloCedente.Sede.Nazione) Then clienteSQLNazione = "'" & modelloCedente.Sede.Nazione.Replace("'", "''") & "'"
 
-                    If Not IsNothing(modelloCedente.IdFiscaleIVA.IdCodice) Then clienteSQLIva = "'" & modelloCedente.IdFiscaleIVA.IdCodice.Replace("'", "''") & "'"
+                    If Not IsNothing(modelloCedente.IdFiscaleIVA) AndAlso Not IsNothing(modelloCedente.IdFiscaleIVA.IdCodice) Then clienteSQLIva = "'" & modelloCedente.IdFiscaleIVA.IdCodice.Replace("'", "''") & "'"
                     If Not IsNothing(modelloCedente.Denominazione) Then clienteSQLDenominazione = "'" & modelloCedente.Denominazione.Replace("'", "''") & "'"
                     If Not IsNothing(modelloCedente.CodiceFiscale) Then clienteSQLCdf = "'" & modelloCedente.CodiceFiscale.Replace("'", "''") & "'"
                     If Not IsNothing(modelloCedente.Nome) Then clienteSQLNome = "'" & modelloCedente.Nome.Replace("'", "''") & "'"
@@ -238,15 +241,16 @@ Partial Public Class clsmain
                         execsql("INSERT INTO fa_cliente (fornitore, PartitaIva, PartitaIvaPre, CodiceFiscale, Denominazione, Nome, Cognome, Indirizzo, Civico, Cap, Comune, Provincia, Nazione, CodiceDestinatario, PECDestinatario ,emailAmministrazione ) values (true," & clienteSQLIva & "," & clienteSQLPaese & "," & clienteSQLCdf & "," & clienteSQLDenominazione & "," & clienteSQLNome & "," & clienteSQLCognome & "," & clienteSQLIndirizzo & "," & clienteSQLCivico & "," & clienteSQLCap & "," & clienteSQLComune & "," & clienteSQLProvincia & "," & clienteSQLNazione & "," & clienteSQLCodiceDestinatario & "," & clienteSQLPECDestinatario & "," & clienteSQLEmailAmministrazione & ")", conn)
                     Else
                         ' The update writes every column, so any value missing from the invoice is
-                        ' stored as NULL over the old one, including the three contact fields.
-                        execsql("UPDATE fa_cliente Set PartitaIva = " & clienteSQLIva & ", PartitaIvaPre = " & clienteSQLPaese & ", CodiceFiscale = " & clienteSQLCdf & ", Denominazione = " & clienteSQLDenominazione & ", Nome = " & clienteSQLNome & ", Cognome = " & clienteSQLCognome & ", Indirizzo = " & clienteSQLIndirizzo & ", Civico = " & clienteSQLCivico & ", Cap = " & clienteSQLCap & ", Comune = " & clienteSQLComune & ", Provincia = " & clienteSQLProvincia & ", Nazione = " & clienteSQLNazione & ", CodiceDestinatario = " & clienteSQLCodiceDestinatario & ", PECDestinatario = " & clienteSQLPECDestinatario & ",emailAmministrazione=" & clienteSQLEmailAmministrazione & " where id=" & id_cliente, conn)
+                        ' stored as NULL over the old one; the three contact fields, never in the
+                        ' invoice, keep what is stored.
+                        execsql("UPDATE fa_cliente Set PartitaIva = " & clienteSQLIva & ", PartitaIvaPre = " & clienteSQLPaese & ", CodiceFiscale = " & clienteSQLCdf & ", Denominazione = " & clienteSQLDenominazione & ", Nome = " & clienteSQLNome & ", Cognome = " & clienteSQLCognome & ", Indirizzo = " & clienteSQLIndirizzo & ", Civico = " & clienteSQLCivico & ", Cap = " & clienteSQLCap & ", Comune = " & clienteSQLComune & ", Provincia = " & clienteSQLProvincia & ", Nazione = " & clienteSQLNazione & ", CodiceDestinatario = ifnull(" & clienteSQLCodiceDestinatario & ", CodiceDestinatario), PECDestinatario = ifnull(" & clienteSQLPECDestinatario & ", PECDestinatario),emailAmministrazione=ifnull(" & clienteSQLEmailAmministrazione & ", emailAmministrazione) where id=" & id_cliente, conn)
                     End If
 
                 End If
 
-                ' When no match was found, the row with the highest id is taken as the one just
-                ' inserted.
-                If id_cliente = 0 Then
+                ' When no supplier matched, the row with the highest id is taken as the one just
+                ' inserted. An outgoing invoice whose customer is not stored is linked to none.
+                If id_cliente = 0 AndAlso fatturaInEntrata Then
                     id_cliente = getSqlValue("select max(id) from fa_cliente", conn)
                 End If
                 ' The invoice is linked to its supplier only after the supplier row exists, which

@@ -156,9 +156,9 @@ Public Class frmImportFatture
                                         Dim dpag As Short = 1
                                         For Each dp As FatturaElettronica.Ordinaria.FatturaElettronicaBody.DatiPagamento.DettaglioPagamento In body.DettaglioPagamento
                                             ' Each DettaglioPagamento gets its own row numbered
-                                            ' from 1. Each row carries the full document total and
+                                            ' from 1. Each row carries its instalment's amount and
                                             ' uses the document date as both dates.
-                                            addPagamento(id, e.FatturaElettronicaBody(idx).DatiGenerali.DatiGeneraliDocumento.ImportoTotaleDocumento, e.FatturaElettronicaBody(idx).DatiGenerali.DatiGeneraliDocumento.Data, e.FatturaElettronicaBody(idx).DatiGenerali.DatiGeneraliDocumento.Data, idx, dpag, Nothing)
+                                            addPagamento(id, dp.ImportoPagamento, e.FatturaElettronicaBody(idx).DatiGenerali.DatiGeneraliDocumento.Data, e.FatturaElettronicaBody(idx).DatiGenerali.DatiGeneraliDocumento.Data, idx, dpag, Nothing)
                                             dpag += 1
                                         Next
                                     Else

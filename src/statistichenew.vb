@@ -55,13 +55,13 @@ Public Class statistichenew
                                                     dapag.tipo,dapag.importoPagamento -(case when pag.uscita is null then 0 else pag.uscita end) as DaIncassare, dapag.file,dapag.numero  || ' del ' || dapag.data as f,dapag.CCDenominazione,julianday('now') -julianday(dapag.DataScadenza) as gg 
                                                     from 
                                                     (select 
-                                                    id_fattura,tipo,file,numero,data,CCDenominazione,
+                                                    tf.id as id_fattura,tipo,file,numero,data,CCDenominazione,
                                                     (case when sum(importoPagamento) is null then tf.importoTotaleDocumento else sum(importoPagamento) end) as importoPagamento, 
                                                     min(date((case when detpag.DataRiferimentoTerminiPagamento is null then tf.data else detpag.DataRiferimentoTerminiPagamento end),
                                                     '+'||(case when detpag.GiorniTerminiPagamento is null then 0 else detpag.GiorniTerminiPagamento end)||' day')) as DataScadenza 
                                                     from 
                                                     tbl_fatture tf left join 
-                                                    fa_dettaglio_pagamenti detpag on tf.id=detpag.id_fattura where saldata=0 /*and (pagata=0 or pagata is null)*/ and (case when esito is null then 2 else esito end)=2 and direzione=false group by id_fattura,tipo,file,numero,data,CCDenominazione) as dapag left join
+                                                    fa_dettaglio_pagamenti detpag on tf.id=detpag.id_fattura where saldata=0 /*and (pagata=0 or pagata is null)*/ and (case when esito is null then 2 else esito end)=2 and direzione=false group by tf.id,tipo,file,numero,data,CCDenominazione) as dapag left join
                                                      (select id_fattura,sum(case when tbl_pagamenti.Uscita is null then 0 else tbl_pagamenti.Uscita end) as Uscita from tbl_pagamenti  group by id_fattura) as pag on dapag.id_fattura=pag.id_fattura
                                                      order by julianday('now') -julianday(dapag.datascadenza) desc", Nothing)
 
@@ -175,22 +175,21 @@ Public Class statistichenew
     ''' <summary>
     ''' Lists received bills (direzione=true) of managed document types (tip.gest) that are not
     ''' settled. There is one row per payment-detail line not flagged pagata. Payments match a line
-    ''' by numerorigadettaglio, or are taken when they name no line. An explicit
+    ''' by numerorigadettaglio, or are taken when they name no line, and are summed per line. An explicit
     ''' DataScadenzaPagamento wins over reference date plus term days. Without a detail line, the
     ''' signed document total is used.
     ''' </summary>
     Private Sub daPagare()
 
         Dim ds = clsmain.getSqlDataset("select (case when t.importopagamento is null then t.ImportoTotaleDocumento else t.importopagamento end) - t.uscita as DaPagare, t.file,t.numero  || ' del ' || t.data as f,t.CCDenominazione,julianday('now') -julianday(t.datascadenza) as gg from (
-                                                    select fa_dettaglio_pagamenti.importopagamento, (case when pag.uscita is null then 0 else pag.uscita end) as uscita ,tf.tipo,tf.ImportoTotaleDocumento  * tip.segno as ImportoTotaleDocumento, tf.file,tf.data,tf.Numero,tf.CCdenominazione,
+                                                    select fa_dettaglio_pagamenti.importopagamento, (select case when sum(pag.uscita) is null then 0 else sum(pag.uscita) end from tbl_pagamenti as pag where
+                                                     tf.id=pag.id_fattura and
+                                                     (pag.numerorigadettaglio=fa_dettaglio_pagamenti.id or pag.numerorigadettaglio is null)) as uscita ,tf.tipo,tf.ImportoTotaleDocumento  * tip.segno as ImportoTotaleDocumento, tf.file,tf.data,tf.Numero,tf.CCdenominazione,
                                                    (case when fa_dettaglio_pagamenti.DataScadenzaPagamento is null then date((case when fa_dettaglio_pagamenti.DataRiferimentoTerminiPagamento is null then tf.data else fa_dettaglio_pagamenti.DataRiferimentoTerminiPagamento end),
                                                     '+'||(case when fa_dettaglio_pagamenti.GiorniTerminiPagamento is null then 0 else fa_dettaglio_pagamenti.GiorniTerminiPagamento end)||' day') else fa_dettaglio_pagamenti.DataScadenzaPagamento end) as DataScadenza
                                                       from tbl_fatture tf
                                                  inner join tbl_segno_tipo_doc tip on tf.Tipo=tip.tipo
                                                     left join fa_dettaglio_pagamenti  on tf.id=fa_dettaglio_pagamenti.id_fattura
-                                                    left join tbl_pagamenti as pag on
-                                                     tf.id=pag.id_fattura and
-                                                     (pag.numerorigadettaglio=fa_dettaglio_pagamenti.id or pag.numerorigadettaglio is null)
                                                 where tip.gest=true and tf.saldata=false and (case when tf.esito is null then 2 else tf.esito end)=2 and (case when fa_dettaglio_pagamenti.pagata is null then false else  fa_dettaglio_pagamenti.pagata end)=false and tf.direzione=true) as t order by julianday('now') -julianday(t.datascadenza) desc", Nothing)
         dgDaPagare.Columns.Clear()
         dgDaPagare.AutoGenerateColumns = False

@@ -13,8 +13,8 @@ Public Class AltriJobTest
 
     Private Shared ReadOnly Anno As Integer = Now.Year
 
-    ''' <summary>An invoice written with the model: one line of 100 at 22%, one instalment of 122.</summary>
-    Private Shared Sub ScriviFattura(cartella As String, nome As String, numero As String, data As Date, cedente As String, cessionario As String, Optional pa As Boolean = False)
+    ''' <summary>An invoice written with the model: one line of 100 at 22%, paid in rate equal instalments of the 122.</summary>
+    Private Shared Sub ScriviFattura(cartella As String, nome As String, numero As String, data As Date, cedente As String, cessionario As String, Optional pa As Boolean = False, Optional rate As Integer = 1)
         Dim f = FatturaOrdinaria.CreateInstance(If(pa, FatturaElettronica.Defaults.Instance.PubblicaAmministrazione, FatturaElettronica.Defaults.Instance.Privati))
         With f.FatturaElettronicaHeader
             .CedentePrestatore.DatiAnagrafici.IdFiscaleIVA.IdPaese = "IT"
@@ -30,19 +30,26 @@ Public Class AltriJobTest
         b.DatiBeniServizi.DettaglioLinee.Add(New Corpo.DatiBeniServizi.DettaglioLinee With {.NumeroLinea = 1, .Descrizione = "Consulenza", .PrezzoUnitario = 100D, .PrezzoTotale = 100D, .AliquotaIVA = 22D})
         b.DatiBeniServizi.DatiRiepilogo.Add(New Corpo.DatiBeniServizi.DatiRiepilogo With {.AliquotaIVA = 22D, .ImponibileImporto = 100D, .Imposta = 22D, .EsigibilitaIVA = "I"})
         Dim pag As New Corpo.DatiPagamento.DatiPagamento With {.CondizioniPagamento = "TP02"}
-        pag.DettaglioPagamento.Add(New Corpo.DatiPagamento.DettaglioPagamento With {.ModalitaPagamento = "MP05", .ImportoPagamento = 122D})
-        b.DatiPagamento.Add(pag)
+        For r = 1 To rate
+            pag.DettaglioPagamento.Add(New Corpo.DatiPagamento.DettaglioPagamento With {.ModalitaPagamento = "MP05", .ImportoPagamento = 122D / rate})
+        Next
+        If rate > 0 Then b.DatiPagamento.Add(pag)
         f.FatturaElettronicaBody.Add(b)
         Directory.CreateDirectory(cartella)
         clsmain.writefile(Path.Combine(cartella, nome), f)
     End Sub
 
-    ''' <summary>A received simplified invoice (FSM10) of 12.20.</summary>
-    Private Shared Sub ScriviSemplificata(cartella As String, nome As String, data As Date)
+    ''' <summary>A simplified invoice (FSM10) of 12.20 from Bar Sport, by VAT number or only by the fiscal code given, to VAT number 09999999999.</summary>
+    Private Shared Sub ScriviSemplificata(cartella As String, nome As String, data As Date, Optional codiceFiscale As String = Nothing)
         Dim f = Semplice.FatturaSemplificata.CreateInstance(FatturaElettronica.Defaults.Instance.Semplificata)
         f.FatturaElettronicaHeader.CedentePrestatore.Denominazione = "Bar Sport"
-        f.FatturaElettronicaHeader.CedentePrestatore.IdFiscaleIVA.IdPaese = "IT"
-        f.FatturaElettronicaHeader.CedentePrestatore.IdFiscaleIVA.IdCodice = "01111111111"
+        f.FatturaElettronicaHeader.CedentePrestatore.CodiceFiscale = codiceFiscale
+        If codiceFiscale Is Nothing Then
+            f.FatturaElettronicaHeader.CedentePrestatore.IdFiscaleIVA.IdPaese = "IT"
+            f.FatturaElettronicaHeader.CedentePrestatore.IdFiscaleIVA.IdCodice = "01111111111"
+        End If
+        f.FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.IdFiscaleIVA.IdPaese = "IT"
+        f.FatturaElettronicaHeader.CessionarioCommittente.IdentificativiFiscali.IdFiscaleIVA.IdCodice = "09999999999"
         Dim b As New Semplice.FatturaElettronicaBody.FatturaElettronicaBody
         b.DatiGenerali.DatiGeneraliDocumento = New Semplice.FatturaElettronicaBody.DatiGenerali.DatiGeneraliDocumento With {.TipoDocumento = "TD07", .Divisa = "EUR", .Data = data, .Numero = "S1"}
         b.DatiBeniServizi.Add(New Semplice.FatturaElettronicaBody.DatiBeniServizi.DatiBeniServizi With {.Descrizione = "Pranzo", .Importo = 12.2D})
@@ -138,9 +145,10 @@ Public Class AltriJobTest
             Dim att = Path.Combine(a.Cartella, "attive"), pas = Path.Combine(a.Cartella, "passive"), noti = Path.Combine(a.Cartella, "notifiche")
             ScriviFattura(att, "IT01234567890_00001.xml", "1", New Date(Anno, 1, 15), "Mia Ditta", "Comune di Prova", True)
             ScriviRicevuta(noti, "IT01234567890_00001.xml", New Date(Anno, 1, 16))
-            ScriviFattura(pas, "IT05555555555_0AB12.xml", "F7", New Date(Anno, 2, 10), "Fornitore Uno", "Mia Ditta")
+            ScriviFattura(pas, "IT05555555555_0AB12.xml", "F7", New Date(Anno, 2, 10), "Fornitore Uno", "Mia Ditta", rate:=2)
             ScriviSemplificata(pas, "IT01111111111_S0001.xml", New Date(Anno, 2, 11))
             File.WriteAllText(Path.Combine(pas, "nota.xml"), "<nota>non una fattura</nota>")
+            Archivio.Sql("insert into fa_cliente (fornitore,PartitaIva,Denominazione,CodiceDestinatario) values (1,@p0,@p1,@p2)", "01234567893", "Fornitore Uno", "ABC1234")
             Importa(a, d, Sub(f)
                 f.rdbInviate.Checked = True
                 f.txtdirattive.Text = att
@@ -163,10 +171,40 @@ Public Class AltriJobTest
             ' "Importa come già pagate": all paid, one payment each (PA, ordinary and simplified).
             Assert.Equal(3L, CLng(a.Valore("select count(*) from tbl_fatture where saldata")))
             Assert.Equal(3L, CLng(a.Valore("select count(distinct id_fattura) from tbl_pagamenti")))
-            Assert.Equal(2L, CLng(a.Valore("select count(*) from fa_dettaglio_pagamenti where pagata")))
+            Assert.Equal(3L, CLng(a.Valore("select count(*) from fa_dettaglio_pagamenti where pagata")))
+            ' Each of F7's two instalments is paid with its own amount.
+            Assert.Equal("61|61", a.Valore("select group_concat(Uscita,'|') from tbl_pagamenti where id_fattura=(select id from tbl_fatture where numero='F7')"))
+            ' The supplier already stored keeps the routing code that no received invoice carries.
+            Assert.Equal("ABC1234", a.Valore("select CodiceDestinatario from fa_cliente where PartitaIva='01234567893'"))
             ' The options are kept for the next time.
             Assert.Equal(pas, DallaNix.My.Settings.NODBpathimportPassive)
             Assert.Equal(2S, CShort(DallaNix.My.Settings.NODBimportaIn))
+        End Using
+    End Sub
+
+    ''' <summary>Simplified invoices are linked to their counterpart: the supplier, found by VAT number or fiscal code, for a received one; the customer for an issued one.</summary>
+    <Fact>
+    Public Sub ImportaSemplificateCollegaLaControparte()
+        Using a As New Archivio(), d As New Dialoghi()
+            Dim att = Path.Combine(a.Cartella, "attive"), pas = Path.Combine(a.Cartella, "passive")
+            Directory.CreateDirectory(att)
+            Directory.CreateDirectory(pas)
+            ScriviSemplificata(pas, "IT01111111111_S0001.xml", New Date(Anno, 2, 11))
+            ScriviSemplificata(pas, "IT01111111111_S0002.xml", New Date(Anno, 2, 12), "BRSPRT80A01F205X")
+            ' Issued to 09999999999, a customer not in the archive.
+            ScriviSemplificata(att, "IT01234567890_S0003.xml", New Date(Anno, 2, 13))
+            Archivio.Sql("insert into fa_cliente (fornitore,PartitaIva,Denominazione,PECDestinatario) values (1,@p0,@p1,@p2)", "01111111111", "Bar Sport", "bar@pec.it")
+            Importa(a, d, Sub(f)
+                f.txtdirattive.Text = att
+                f.txtdirpassive.Text = pas
+            End Sub)
+            Assert.Equal({"Import Terminato"}, d.Messaggi)
+            Dim controparte = Function(file As String) a.Valore("select id_cliente from tbl_fatture where file=@p0", file)
+            ' The supplier already stored keeps the PEC that no invoice carries.
+            Assert.Equal("bar@pec.it", a.Valore("select PECDestinatario from fa_cliente where PartitaIva='01111111111'"))
+            Assert.Equal(a.Valore("select id from fa_cliente where PartitaIva='01111111111'"), controparte("IT01111111111_S0001.xml"))
+            Assert.Equal(a.Valore("select id from fa_cliente where CodiceFiscale='BRSPRT80A01F205X'"), controparte("IT01111111111_S0002.xml"))
+            Assert.Equal(0L, CLng(controparte("IT01234567890_S0003.xml")))
         End Using
     End Sub
 
@@ -366,13 +404,18 @@ Public Class AltriJobTest
             Dim sorgente = Path.Combine(a.Cartella, "sorgente")
             Dim pas = Path.Combine(a.Cartella, "passive")
             ScriviFattura(sorgente, "IT01234567890_00001.xml", "1", New Date(Anno, 1, 15), "Mia Ditta", "Cliente Uno")
-            ScriviFattura(sorgente, "IT01234567890_00002.xml", "2", New Date(Anno, 2, 15), "Mia Ditta", "Cliente Uno")
+            ScriviFattura(sorgente, "IT01234567890_00002.xml", "2", New Date(Anno, 2, 15), "Mia Ditta", "Cliente Uno", rate:=0)
             Importa(a, d, Sub(f)
                 f.txtdirattive.Text = sorgente
                 f.rdbInviate.Checked = True
             End Sub)
             ScriviFattura(pas, "IT05555555555_0AB12.xml", "F7", New Date(Anno, 2, 10), "Fornitore Uno", "Mia Ditta")
             Importa(a, d, Sub(f) f.txtdirpassive.Text = pas)
+            ' 40 collected of invoice 2, which has no instalments; F7 paid in two parts, 50 and 30.
+            clsmain.addPagamento(CLng(a.Valore("select id from tbl_fatture where numero='2'")), 40D, Today, Today, 0)
+            For Each parte In {50D, 30D}
+                clsmain.addPagamento(CLng(a.Valore("select id from tbl_fatture where numero='F7'")), parte, Today, Today, 0)
+            Next
             UnaAltraUscita(a, d)
             DallaNix.My.Settings.chartIvaTrimestrale = False
             Seleziona(a, "ndstatistiche")
@@ -387,11 +430,11 @@ Public Class AltriJobTest
             s.ddiva.SelectedIndex = 1
             Assert.True(DallaNix.My.Settings.chartIvaTrimestrale)
             Assert.Equal({"1° Trimestre=14"}, punti(s.chrtiva.Series(0)))
-            ' The unpaid received invoice is to pay; the two accepted issued ones to collect.
+            ' What is left of the received invoice is to pay; of the two accepted issued ones, to collect.
             Assert.Equal(1, s.dgDaPagare.Rows.Count)
-            Assert.Equal(122D, CDec(s.dgDaPagare.Rows(0).Cells(3).Value))
+            Assert.Equal(42D, CDec(s.dgDaPagare.Rows(0).Cells(3).Value))
             Assert.Equal(2, s.dgDaIncassare.Rows.Count)
-            Assert.Contains("244", s.lbltotdainc.Text)
+            Assert.Contains("204", s.lbltotdainc.Text)
         End Using
     End Sub
 
