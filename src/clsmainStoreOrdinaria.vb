@@ -311,7 +311,7 @@ Partial Public Class clsmain
                             execsql("INSERT INTO fa_cliente (fornitore, PartitaIva, PartitaIvaPre, CodiceFiscale, Denominazione, Nome, Cognome, Indirizzo, Civico, Cap, Comune, Provincia, Nazione, CodiceDestinatario, PECDestinatario ,emailAmministrazione ) values (true," & partitaiva & "," & partitaivan & "," & cdiva & "," & denominazione & "," & nome & "," & cognome & "," & indirizzo & "," & civico & "," & cap & "," & comune & "," & provincia & "," & nazione & "," & CodiceDestinatario & "," & PECDestinatario & "," & emailAmministrazione & ")", ct)
                         Else
                             ' Every column is overwritten, not merged, so a field missing from
-                            ' this invoice clears the stored value; a contact field missing keeps it.
+                            ' this invoice clears the stored value; only the contact fields keep it.
                             execsql("UPDATE fa_cliente Set Fornitore=true,PartitaIva = " & partitaiva & ", PartitaIvaPre = " & partitaivan & ", CodiceFiscale = " & cdiva & ", Denominazione = " & denominazione & ", Nome = " & nome & ", Cognome = " & cognome & ", Indirizzo = " & indirizzo & ", Civico = " & civico & ", Cap = " & cap & ", Comune = " & comune & ", Provincia = " & provincia & ", Nazione = " & nazione & ", CodiceDestinatario = ifnull(" & CodiceDestinatario & ", CodiceDestinatario), PECDestinatario = ifnull(" & PECDestinatario & ", PECDestinatario),emailAmministrazione=ifnull(" & emailAmministrazione & ", emailAmministrazione) where id=" & idcliente, ct)
                         End If
                     End If

@@ -175,9 +175,9 @@ Public Class statistichenew
     ''' <summary>
     ''' Lists received bills (direzione=true) of managed document types (tip.gest) that are not
     ''' settled. There is one row per payment-detail line not flagged pagata. Payments match a line
-    ''' by numerorigadettaglio, or are taken when they name no line, and are summed per line. An explicit
+    ''' by numerorigadettaglio, or are taken when they name no line. An explicit
     ''' DataScadenzaPagamento wins over reference date plus term days. Without a detail line, the
-    ''' signed document total is used.
+    ''' signed document total is used. The payments of a line are summed.
     ''' </summary>
     Private Sub daPagare()
 

@@ -54,6 +54,7 @@ Public Class AltriJobTest
         b.DatiGenerali.DatiGeneraliDocumento = New Semplice.FatturaElettronicaBody.DatiGenerali.DatiGeneraliDocumento With {.TipoDocumento = "TD07", .Divisa = "EUR", .Data = data, .Numero = "S1"}
         b.DatiBeniServizi.Add(New Semplice.FatturaElettronicaBody.DatiBeniServizi.DatiBeniServizi With {.Descrizione = "Pranzo", .Importo = 12.2D})
         f.FatturaElettronicaBody.Add(b)
+        Directory.CreateDirectory(cartella)
         Using w = Xml.XmlWriter.Create(Path.Combine(cartella, nome))
             f.WriteXml(w)
         End Using
@@ -187,8 +188,6 @@ Public Class AltriJobTest
     Public Sub ImportaSemplificateCollegaLaControparte()
         Using a As New Archivio(), d As New Dialoghi()
             Dim att = Path.Combine(a.Cartella, "attive"), pas = Path.Combine(a.Cartella, "passive")
-            Directory.CreateDirectory(att)
-            Directory.CreateDirectory(pas)
             ScriviSemplificata(pas, "IT01111111111_S0001.xml", New Date(Anno, 2, 11))
             ScriviSemplificata(pas, "IT01111111111_S0002.xml", New Date(Anno, 2, 12), "BRSPRT80A01F205X")
             ' Issued to 09999999999, a customer not in the archive.
